@@ -1,0 +1,50 @@
+Partial Class formMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsmiRefSchedulesText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSiteSchedulesExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSiteSchedulesText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiRefs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCustomers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSites As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiJobs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiRefsExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiRefsText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCustomersExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCustomersText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSitesExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSitesText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiJobsExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiJobsText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiToolBar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiStatusBar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiViewAllList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiViewRefForm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiViewCustomers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiViewSites As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiViewJobs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents WorkSchedulerWebPageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WorkSchedulerOnlineViewerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiEmail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiEmailRefs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiEmailRefsExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiEmailRefsText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiEmailSites As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiEmailSitesExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiEmailSitesText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPrintRefs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPrintRefsExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPrintRefsText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPrintSites As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPrintSiteExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPrintSiteText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPrinterSetup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiEmailRefsInternetPasswords As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSSSS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCurrentDatabase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSetAssignments As System.Windows.Forms.ToolStripMenuItem
+End Class

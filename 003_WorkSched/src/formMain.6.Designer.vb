@@ -1,0 +1,4 @@
+Partial Class formMain
+    Inherits System.Windows.Forms.Form
+
+End Class
