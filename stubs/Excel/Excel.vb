@@ -166,21 +166,25 @@ Namespace Microsoft.Office.Interop.Excel
         ''' <summary>Prints the used cells to the default printer, a page after another, with the page setup's orientation and centre header.</summary>
         Public Sub PrintOut()
             Dim Used As IXLRange = Sheet.RangeUsed()
-            Dim Header As String = Sheet.PageSetup.Header.Center.GetText(XLHFOccurrence.AllPages)
+            Dim Header As String = Sheet.PageSetup.Header.Center.GetText(XLHFOccurrence.OddPages)
             Dim R As Integer = 1
             Using pd As New PrintDocument, Fnt As New Drawing.Font("Arial", 9), Bold As New Drawing.Font("Arial", 9, FontStyle.Bold)
                 pd.DocumentName = Sheet.Name
                 pd.DefaultPageSettings.Landscape = Sheet.PageSetup.PageOrientation = XLOrientation.Landscape
+                AddHandler pd.QueryPageSettings, Sub(s As Object, e As QueryPageSettingsEventArgs) e.PageSettings.Landscape = pd.DefaultPageSettings.Landscape
                 AddHandler pd.PrintPage,
                     Sub(s As Object, e As PrintPageEventArgs)
-                        Dim b As Rectangle = e.MarginBounds, y As Single = b.Top
-                        e.Graphics.DrawString(Header, Bold, Brushes.Black, b.Left + b.Width / 2.0F - e.Graphics.MeasureString(Header, Bold).Width / 2, b.Top - 2 * Bold.Height)
+                        ' Drawn in points, the unit of row heights; the margins come in 1/100 inch.
+                        e.Graphics.PageUnit = GraphicsUnit.Point
+                        Dim m As Rectangle = e.MarginBounds, b As New RectangleF(m.X * 0.72F, m.Y * 0.72F, m.Width * 0.72F, m.Height * 0.72F), y As Single = b.Top
+                        e.Graphics.DrawString(Header, Bold, Brushes.Black, b.Left + (b.Width - e.Graphics.MeasureString(Header, Bold).Width) / 2, b.Top - 2 * Bold.SizeInPoints)
+                        Dim W() As Single = If(Used Is Nothing, {}, Enumerable.Range(1, Used.ColumnCount()).Select(Function(c) Used.Column(c).Cells().Max(Function(cl) e.Graphics.MeasureString(cl.GetFormattedString(), Bold).Width) + 6).ToArray())
                         Do While Used IsNot Nothing AndAlso R <= Used.RowCount() AndAlso y < b.Bottom
-                            Dim x As Single = b.Left, h As Single = CSng(Used.Row(R).WorksheetRow().Height * 100 / 72)
+                            Dim x As Single = b.Left, h As Single = CSng(Used.Row(R).WorksheetRow().Height)
                             For c As Integer = 1 To Used.ColumnCount()
-                                Dim cell As IXLCell = Used.Cell(R, c), w As Single = CSng(cell.WorksheetColumn().Width * 7.5)
-                                e.Graphics.DrawString(cell.GetFormattedString(), If(cell.Style.Font.Bold, Bold, Fnt), Brushes.Black, New RectangleF(x, y, w, h))
-                                x += w
+                                Dim cell As IXLCell = Used.Cell(R, c)
+                                e.Graphics.DrawString(cell.GetFormattedString(), If(cell.Style.Font.Bold, Bold, Fnt), Brushes.Black, x, y)
+                                x += W(c - 1)
                             Next
                             y += h
                             R += 1
