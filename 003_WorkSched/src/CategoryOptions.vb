@@ -22,3 +22,12 @@ Public Enum ShadingDirection
     BottomLeftToTopRight = 3
     BottomRightToTopLeft = 4
 End Enum
+Public Enum TextOutputType
+    FORMATTED = 1
+    CSV = 2
+    TAB = 3
+    HTML = 4
+End Enum
+Public Enum MailItemType
+    Deleted = 5
+End Enum

@@ -45,7 +45,7 @@ Public Class clsGlobals
     Public Const lMaxFileSize As Integer = 200000
     Public Shared frmRef As New formEmpAddEdit
     Public Shared frmTeam As New formTeamAddEdit
-    Public Shared frmTmem As New formTmemAddEdit
+    Public Shared frmTmem As New formTeamAddEdit
     Public Shared frmSch As New formCustomerAddEdit
     Public Shared frmSite As New formSiteAddEdit
     Public Shared frmJob As New formJobAddEdit
@@ -56,6 +56,8 @@ Public Class clsGlobals
     Public Shared EEDel As Char = ","c
 
     Public Shared ITextOutputType As Integer = 1
+    Public Const TEXT_FORMATTED As Integer = 1, TEXT_CSV As Integer = 2, TEXT_TAB As Integer = 3, TEXT_HTML As Integer = 4
+    Public Const pre As String = "WS"
     Public Shared bTextOutputTypeBold As Boolean = False
     Public Shared LicenseEmployee As String = "Test Employee"
     Public Shared bNotify As Boolean = True

@@ -1,5 +1,6 @@
 Public Class clsTeams : Inherits clsItems
 
+    Private Const FIRST_COL As Integer = 0
     Private T As clsTeam
     Public TNew As clsTeam
 

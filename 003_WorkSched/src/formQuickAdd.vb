@@ -11,6 +11,8 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Partial Public Class formQuickAdd
     Inherits System.Windows.Forms.Form
 
+    Dim IWidth As Integer
+    Dim IHeight As Integer
     ''' <summary>
     ''' ILoaded is set only at the end of Load, so resize events raised while the form is still
     ''' being built do not run Setup a second time.
@@ -236,7 +238,7 @@ Partial Public Class formQuickAdd
         btnSitesClose.Click, btnGamesClose.Click, btnAsssClose.Click
         Me.Close()
     End Sub
-    Private Sub btnRefsClear_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnRefsClear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRefsClear.Click
         If MessageBox.Show("Clear all displayed Employees?", "", MessageBoxButtons.YesNo) = DialogResult.Yes Then
             ' ReDim gives bounds 0 to NSlots with every element Nothing. Slot 0 is never used, and
             ' the loop refills 1 to NSlots so that no used slot stays Nothing.
