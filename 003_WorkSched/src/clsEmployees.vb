@@ -75,10 +75,10 @@ Public Class clsEmployees : Inherits clsItems
         If NoWrite() Then Return False
         ' Removes the company's employees and their unavailable days, assignments and team
         ' memberships. Each delete is a separate statement.
-        Dbo.GenNonQuerySql("Delete from WS_Employees Where Cmp_ID=" & Cmp_ID.ToString)
-        Dbo.GenNonQuerySql("Delete from WS_UnAvailableDays Where Cmp_ID=" & Cmp_ID.ToString)
-        Dbo.GenNonQuerySql("Delete from WS_Assignments Where Cmp_ID=" & Cmp_ID.ToString)
-        Dbo.GenNonQuerySql("Delete from WS_TeamMems Where Cmp_ID=" & Cmp_ID.ToString)
+        Dbo.GenNonQuerySql("Delete from WS_Employees Where Cmp_ID=" & clsGlobals.Cmp_ID.ToString)
+        Dbo.GenNonQuerySql("Delete from WS_UnAvailableDays Where Cmp_ID=" & clsGlobals.Cmp_ID.ToString)
+        Dbo.GenNonQuerySql("Delete from WS_Assignments Where Cmp_ID=" & clsGlobals.Cmp_ID.ToString)
+        Dbo.GenNonQuerySql("Delete from WS_TeamMems Where Cmp_ID=" & clsGlobals.Cmp_ID.ToString)
         GetItemsFromDB()
         oItem.SetReloadFlags("D")
         Return True

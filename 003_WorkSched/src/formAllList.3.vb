@@ -351,10 +351,10 @@ Partial Public Class formAllList
                     ElseIf ColNames(lCol - 1) = "SiteAddress" Then
                         'load Assignment object
                         IDNoAsss = thisrow(0)
-                        XAsss.FindItemWithID(IDNoAsss, A)
+                        XAsss.FindItemWithID(IDNoAsss, clsGlobals.A)
                         ' Spaces in the address become underscores, e.g. "12 High St" becomes
                         ' "12_High_St".
-                        CVals(RowCnt, iOutCol) = A.CustomerSiteAddress.Replace(" ", "_")
+                        CVals(RowCnt, iOutCol) = clsGlobals.A.CustomerSiteAddress.Replace(" ", "_")
                     Else
                         CVals(RowCnt, iOutCol) = thisrow(ColNames(lCol - 1)).ToString
                     End If

@@ -122,7 +122,7 @@ Partial Class formMain
         Me.tsmiEmailSitesExcel = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmiEmailSitesText = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmiEmailSitesCal = New System.Windows.Forms.ToolStripMenuItem
-        Me.tsmiVELLENIX = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmiSSSS = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmiCurrentDatabase = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmiPrint = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmiPrintRefs = New System.Windows.Forms.ToolStripMenuItem
@@ -995,7 +995,7 @@ Partial Class formMain
         '
         'tsmiEmail
         '
-        Me.tsmiEmail.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiEmailRefs, Me.tsmiEmailSites, Me.tsmiVELLENIX})
+        Me.tsmiEmail.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiEmailRefs, Me.tsmiEmailSites, Me.tsmiSSSS})
         Me.tsmiEmail.Image = My.Resources.Resources.NewMessageHS
         Me.tsmiEmail.Name = "tsmiEmail"
         Me.tsmiEmail.Size = New System.Drawing.Size(151, 22)
@@ -1084,11 +1084,11 @@ Partial Class formMain
         '
         'tsmiVELLENIX
         '
-        Me.tsmiVELLENIX.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiCurrentDatabase})
-        Me.tsmiVELLENIX.Image = My.Resources.Resources.Sailboat16only
-        Me.tsmiVELLENIX.Name = "tsmiVELLENIX"
-        Me.tsmiVELLENIX.Size = New System.Drawing.Size(187, 22)
-        Me.tsmiVELLENIX.Text = "To BraveLio"
+        Me.tsmiSSSS.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiCurrentDatabase})
+        Me.tsmiSSSS.Image = My.Resources.Resources.Sailboat16only
+        Me.tsmiSSSS.Name = "tsmiSSSS"
+        Me.tsmiSSSS.Size = New System.Drawing.Size(187, 22)
+        Me.tsmiSSSS.Text = "To BraveLio"
         '
         'tsmiCurrentDatabase
         '
