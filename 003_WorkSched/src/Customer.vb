@@ -222,7 +222,7 @@ End Class
         Return GetFldsFromDBSql() & " Where Cmp_ID=" & Cmp_ID.ToString & Constraints &
             " Order by CustomerName "
     End Function
-    Public Overrides Sub GetData(ByVal Rw As OleDb.OleDbDataReader)
+    Public Overrides Sub GetData(ByVal Rw As OleDbDataReader)
         ' CInt throws if Customer_ID is NULL. Every other column is reset to a default first, so a
         ' NULL column never keeps a value from an earlier row.
         Me.ItemID = CInt(Rw("Customer_ID"))

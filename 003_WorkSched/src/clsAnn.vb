@@ -66,7 +66,7 @@ Public Class clsAnn
         Return GetFldsFromDBSql() & " Where Cmp_ID=" & Cmp_ID.ToString & Constraints & " Order by SchClubName "
     End Function
 
-    Public Overrides Sub GetData(ByVal Rw As System.Data.OleDb.OleDbDataReader)
+    Public Overrides Sub GetData(ByVal Rw As OleDbDataReader)
         ItemID = Rw("Ann_ID")
         ' Resetting first means a null column leaves an empty value rather than one from the
         ' previously read row.

@@ -242,7 +242,7 @@ Public Class clsAss
     ''' previous row's value. FlatRateFee falls back to DBPrefs.DefEmpFee rather than 0. Any
     ''' exception is shown in a message box, and the fields read up to that point stay set.
     ''' </summary>
-    Public Overrides Sub GetData(ByVal Rw As OleDb.OleDbDataReader)
+    Public Overrides Sub GetData(ByVal Rw As OleDbDataReader)
         Try
             ItemID = CInt(Rw("Assign_ID"))
             Job_ID = 0

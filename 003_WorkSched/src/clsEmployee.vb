@@ -264,7 +264,7 @@ Public Class clsEmployee : Inherits clsItem
     Public Overrides Function GetItemsFromDBSql() As String
         Return GetFldsFromDBSql() & " Where Cmp_ID=" & Cmp_ID.ToString() & Constraints & " Order by Lastname,Firstname "
     End Function
-    Public Overrides Sub GetData(ByVal Rw As System.Data.OleDb.OleDbDataReader)
+    Public Overrides Sub GetData(ByVal Rw As OleDbDataReader)
         ItemID = Rw("Employee_ID")
         ' Every field gets its default first, so a NULL column leaves the default rather than the
         ' previous record's value; State and the login settings come from DBPrefs, ActiveFlag
@@ -375,7 +375,7 @@ Public Class clsEmployee : Inherits clsItem
         Next
     End Sub
     Public Sub RemoveTeamAssignments()
-        Dim Dr As OleDb.OleDbDataReader
+        Dim Dr As OleDbDataReader
         Dim aAlist As New ArrayList
         Dim sSql As String
         Dim AssID As Integer
@@ -405,7 +405,7 @@ Public Class clsEmployee : Inherits clsItem
     Public Sub AddTeamAssignments(ByVal Team_ID As Integer)
         Dim aAss As clsAss
         Dim sSql As String
-        Dim Dr As System.Data.OleDb.OleDbDataReader
+        Dim Dr As OleDbDataReader
         Dim iJob_ID As Integer
 
         If NoWrite() Then Exit Sub

@@ -18,7 +18,7 @@ Public MustInherit Class clsItems
         oItem As clsItem,
        ListName As String = "Items",
         bItemsChanged As Boolean,
-        Dr As OleDb.OleDbDataReader,
+        Dr As OleDbDataReader,
         IBlank As Integer,
         tmp As String,
         ImportFileName As String
@@ -83,7 +83,7 @@ Public MustInherit Class clsItems
     End Function
     Public Sub SetLastAutoNumber()
         Dim cmdGetID As _
-            New System.Data.OleDb.OleDbCommand("SELECT @@IDENTITY", dbo.cnn)
+            New OleDbCommand("SELECT @@IDENTITY", dbo.cnn)
         ' @@IDENTITY gives the last autonumber on this connection, so it must follow the insert on
         ' dbo.cnn.
         LastAutoNumber = CInt(cmdGetID.ExecuteScalar)

@@ -245,7 +245,7 @@ Public Class clsJob
         " Order by J.JobStartDate, C.CustomerName "
     End Function
     '.....................................................................
-    Public Overrides Sub GetData(ByVal Rw As System.Data.OleDb.OleDbDataReader)
+    Public Overrides Sub GetData(ByVal Rw As OleDbDataReader)
         ItemID = Rw.Item("Job_ID")
         ItemText = ""
         Site_ID = 0

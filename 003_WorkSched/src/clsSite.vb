@@ -148,7 +148,7 @@ Public Class clsSite
         GetItemsFromDBSql = GetFldsFromDBSql() & " Where WS_Sites.Cmp_ID=" & Cmp_ID.ToString & Constraints & " Order by CustomerName, WS_Sites.SiteName "
     End Function
     
-    Public Overrides Sub GetData(ByVal Rw As System.Data.OleDb.OleDbDataReader)
+    Public Overrides Sub GetData(ByVal Rw As OleDbDataReader)
         ' Every field is reset before reading, so a reused object never keeps a value from an
         ' earlier row. A null column keeps these defaults.
         ItemID = Rw.Item("Site_ID")

@@ -155,7 +155,7 @@ Imports SW = System.Windows
     ''' Null columns leave the previous values. Team and Emp come from the already loaded XTeams and
     ''' XEmployees lists, so those lists must be loaded first.
     ''' </summary>
-    Public Overrides Sub GetData(ByVal Rw As System.Data.OleDb.OleDbDataReader)
+    Public Overrides Sub GetData(ByVal Rw As OleDbDataReader)
         ItemID = CInt(Rw.Item("TeamMem_ID")) : ItemText = ""
         If IsDBNull(Rw.Item("DID")) = False Then DID = CInt(Rw.Item("DID"))
         If IsDBNull(Rw.Item("Team_ID")) = False Then Team = XTeams.oItems(Rw.Item("Team_ID"))

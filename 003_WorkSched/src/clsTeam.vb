@@ -158,7 +158,7 @@ Public Class clsTeam : Inherits clsItem
     Public Overrides Function GetItemsFromDBSql() As String
         Return GetFldsFromDBSql() & " Where Cmp_ID=" & Cmp_ID.ToString & Constraints & " Order by TeamTitle "
     End Function
-    Public Overrides Sub GetData(ByVal Rw As System.Data.OleDb.OleDbDataReader)
+    Public Overrides Sub GetData(ByVal Rw As OleDbDataReader)
 
         ' Fields are reset first so that a NULL column leaves a default value instead of the
         ' previous row's value.

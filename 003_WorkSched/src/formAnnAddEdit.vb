@@ -9,7 +9,7 @@ Public Class formAnnAddEdit
     Dim LastCount As Integer
     Dim J As Integer
     Dim MenuType As String = "Assignment"
-    Public DRead As OleDb.OleDbDataReader
+    Public DRead As OleDbDataReader
     Public strCnn As String
     Public bMessageSent As Boolean = False
 
@@ -20,7 +20,7 @@ Public Class formAnnAddEdit
     Public Ann_Message As String
     Public SortField As String = ""
     Public SortDirection As String = ""
-    Public Dr As OleDb.OleDbDataReader
+    Public Dr As OleDbDataReader
     Public IRefAssignerID As Integer
 
     Public Sub New()
