@@ -133,7 +133,7 @@ Public Class clsDbo
         ' WS_Version is tried first because databases at version 8 or later have the renamed
         ' tables. The older Version name is only a fallback.
         Dim Qry As String = "Select top 1 VersionNumber from WS_Version Order by VersionNumber Desc"
-        cmd = New System.Data.OleDb.OleDbCommand(Qry, cnn)
+        cmd = New OleDbCommand(Qry, cnn)
 
         Try
             Dr = cmd.ExecuteReader
@@ -144,7 +144,7 @@ Public Class clsDbo
         ' overwrites it.
         If DBVersion = 1 Then ' 'No Version Table named "WS_Version", Now check for "Version" table on old database.
             Qry = "Select top 1 VersionNumber from Version Order by VersionNumber Desc"
-            cmd = New System.Data.OleDb.OleDbCommand(Qry, cnn)
+            cmd = New OleDbCommand(Qry, cnn)
 
             Try
                 Dr = cmd.ExecuteReader
@@ -673,7 +673,7 @@ Public Class clsDbo
     Public Function GetCatFlds(ByVal EECat As String, ByRef Flds() As String) As Boolean
         Dim i As Integer = 0
         Dim Qry As String = "Select Valu From WS_Preferences where KeyName=? "
-        cmd = New System.Data.OleDb.OleDbCommand(Qry, cnn)
+        cmd = New OleDbCommand(Qry, cnn)
         ' If(x, "") turns Nothing into an empty string, so the parameter always carries a string
         ' value.
         cmd.Parameters.AddWithValue("?", If(EECat, ""))
@@ -713,7 +713,7 @@ Public Class clsDbo
 
         Dim i As Integer
         Dim Qry As String = "Delete from WS_Preferences where KeyName=? and Cmp_ID=" & Cmp_ID.ToString
-        cmd = New System.Data.OleDb.OleDbCommand(Qry, cnn)
+        cmd = New OleDbCommand(Qry, cnn)
         cmd.CommandText = Qry
         cmd.Parameters.AddWithValue("?", If(EECat, ""))
         Try
@@ -728,7 +728,7 @@ Public Class clsDbo
         For i = 1 To Flds.GetUpperBound(0) + 1
             'Insert a new record into the database
             Qry = "Insert into WS_Preferences (Cmp_ID,KeyName,Valu) values (" & Cmp_ID.ToString & ",?,?)"
-            cmd = New System.Data.OleDb.OleDbCommand(Qry, cnn)
+            cmd = New OleDbCommand(Qry, cnn)
             cmd.Parameters.AddWithValue("?", If(EECat, ""))
             cmd.Parameters.AddWithValue("?", If(Flds(i - 1), ""))
             Try
@@ -756,7 +756,7 @@ Public Class clsDbo
     Public Function ReadDb(ByVal KeyName As String, ByVal Deflt As String) As String
         ReadDb = ""
         Dim Qry As String = "Select Valu From WS_Preferences where KeyName=? and Cmp_ID=" & Cmp_ID.ToString
-        cmd = New System.Data.OleDb.OleDbCommand(Qry, cnn)
+        cmd = New OleDbCommand(Qry, cnn)
         cmd.Parameters.AddWithValue("?", If(KeyName, ""))
 
         Try
@@ -789,7 +789,7 @@ Public Class clsDbo
     Public Function WriteDb(ByVal KeyName As String, ByVal Valu As String) As Boolean
 
         Dim Qry As String = "Update WS_Preferences Set Valu=? Where KeyName=? and Cmp_ID=" + Cmp_ID.ToString
-        cmd = New System.Data.OleDb.OleDbCommand(Qry, cnn)
+        cmd = New OleDbCommand(Qry, cnn)
         cmd.CommandText = Qry
         ' OLE DB binds ? markers by position. Here the order is Valu then KeyName, and the insert
         ' below uses KeyName then Valu. Swapping either pair would store the key as the value.
@@ -798,7 +798,7 @@ Public Class clsDbo
         If cmd.ExecuteNonQuery = 0 Then 'If this Employee does not have this PreferencesID, create one.
             'Insert a new record into the database
             Qry = "Insert into WS_Preferences (Cmp_ID,KeyName,Valu) values (" + Cmp_ID.ToString + ",?,?)"
-            cmd = New System.Data.OleDb.OleDbCommand(Qry, cnn)
+            cmd = New OleDbCommand(Qry, cnn)
             cmd.CommandText = Qry
             cmd.Parameters.AddWithValue("?", If(KeyName, ""))
             cmd.Parameters.AddWithValue("?", If(Valu, ""))
@@ -865,7 +865,7 @@ Public Class clsDbo
     ''' result as a statement that changed no rows.
     ''' </summary>
     Public Function GenNonQuerySql(ByVal Sql As String) As Integer
-        cmd = New System.Data.OleDb.OleDbCommand(Sql, cnn)
+        cmd = New OleDbCommand(Sql, cnn)
         cmd.CommandText = Sql
         Try
             GenNonQuerySql = cmd.ExecuteNonQuery()
@@ -881,7 +881,7 @@ Public Class clsDbo
     ''' </summary>
     Public Function GenGetReader(ByVal Sql As String) As OleDbDataReader
         GenGetReader = Nothing
-        cmd = New System.Data.OleDb.OleDbCommand(Sql, cnn)
+        cmd = New OleDbCommand(Sql, cnn)
         Try
             GenGetReader = cmd.ExecuteReader
             cmd.Dispose()
@@ -929,7 +929,7 @@ Public Class clsDbo
         ' Ids of zero or below skip the query and return Nothing.
         If Employee_ID > 0 Then
             Qry = "Select Image_Content from WS_Employees where Employee_ID =" & Employee_ID.ToString
-            cmd = New System.Data.OleDb.OleDbCommand(Qry, cnn)
+            cmd = New OleDbCommand(Qry, cnn)
             cmd.CommandType = CommandType.Text
             Dr = GenGetReader(Qry)
             Dr.Read()
@@ -1734,7 +1734,7 @@ Public Class clsDbo
             SaveImageToSSDatabase(Image_Bytes, Emp_ID)
         Else
             Qry = "Update WS_Employees Set Image_Content=@Image_Content, Image_Size=@Image_Size Where Employee_ID=" & Emp_ID.ToString
-            cmd = New System.Data.OleDb.OleDbCommand(Qry, cnn)
+            cmd = New OleDbCommand(Qry, cnn)
             cmd.CommandType = CommandType.Text
             param = New OleDbParameter("@Image_Content", OleDbType.Binary, Image_Bytes.Length)
             ' A length of 0 or 1 is stored as Null. SaveImageFileToDatabase passes a one-byte
