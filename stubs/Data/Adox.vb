@@ -67,7 +67,7 @@ Namespace ADOX
             Dim Defs = t.Columns.Select(Function(c) "[" & c.Name & "] " & If(c Is Key, "INTEGER PRIMARY KEY AUTOINCREMENT",
                 SqlType(c.Type) &
                 If(True.Equals(c.Properties("Nullable").Value), "", " NOT NULL"))).ToList
-            For Each i In t.Indexes.Where(Function(x) x.Unique AndAlso Not (x.Columns.Count = 1 AndAlso Key IsNot Nothing AndAlso x.Columns(0).Name = Key.Name))
+            For Each i In t.Indexes.Where(Function(x) x.Unique AndAlso Not (x.Columns.Count = 1 AndAlso Key IsNot Nothing AndAlso x.Columns.First.Name = Key.Name))
                 Defs.Add("UNIQUE (" & String.Join(",", i.Columns.Select(Function(c) "[" & c.Name & "]")) & ")")
             Next
             Cat.Exec("CREATE TABLE [" & t.Name & "] (" & String.Join(", ", Defs) & ")")

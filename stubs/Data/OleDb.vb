@@ -142,7 +142,7 @@ Public Class OleDbDataReader
         ' Jet names a column that appears twice alias.column (A.*, J.* gives A.Job_ID and J.Job_ID).
         Dim Schema As DataTable = Nothing
         For i = 0 To n - 1
-            If Array.FindAll(Names, Function(s) String.Equals(s, r.GetName(i), StringComparison.OrdinalIgnoreCase)).Length > 1 Then
+            If Enumerable.Range(0, n).Count(Function(k) String.Equals(r.GetName(k), r.GetName(i), StringComparison.OrdinalIgnoreCase)) > 1 Then
                 If Schema Is Nothing Then Schema = r.GetSchemaTable()
                 Dim T = Schema.Rows(i)("BaseTableName").ToString
                 Dim A As String = Nothing
