@@ -18,7 +18,7 @@ Public Class DboTests
     Private Function Q(Of T)(ByVal f As Func(Of T)) As T
         Using Tm As New System.Windows.Forms.Timer With {.Interval = 20}
             AddHandler Tm.Tick, Sub()
-                                    For Each Fm In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList
+                                    For Each Fm In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).Where(Function(x) x.GetType.Name = "MessageBoxForm").ToList
                                         Shown.Add(Fm.Text)
                                         Fm.Close()
                                     Next

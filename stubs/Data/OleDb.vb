@@ -142,11 +142,12 @@ Public Class OleDbDataReader
         ' Jet names a column that appears twice alias.column (A.*, J.* gives A.Job_ID and J.Job_ID).
         Dim Schema As DataTable = Nothing
         For i = 0 To n - 1
-            If Enumerable.Range(0, n).Count(Function(k) String.Equals(r.GetName(k), r.GetName(i), StringComparison.OrdinalIgnoreCase)) > 1 Then
+            Dim Nm = r.GetName(i)
+            If Enumerable.Range(0, n).Count(Function(k) String.Equals(r.GetName(k), Nm, StringComparison.OrdinalIgnoreCase)) > 1 Then
                 If Schema Is Nothing Then Schema = r.GetSchemaTable()
                 Dim T = Schema.Rows(i)("BaseTableName").ToString
                 Dim A As String = Nothing
-                Names(i) = If(T = "", "Expr" & i, If(Aliases.TryGetValue(T, A), A, T) & "." & r.GetName(i))
+                Names(i) = If(T = "", "Expr" & i, If(Aliases.TryGetValue(T, A), A, T) & "." & Nm)
             End If
         Next
         While r.Read()

@@ -29,7 +29,6 @@ Friend Module SqlText
 
     ' Jet and SQL Server read dates as text in US order; two-digit years 30-99 are 19xx, 00-29 20xx.
     Friend Function ToDate(ByVal v As Object, ByRef d As DateTime) As Boolean
-        If TypeOf v Is Double Then d = DateTime.FromOADate(v) : Return True
         If Not TypeOf v Is String Then Return False
         If Not DateTime.TryParse(v, US, DateTimeStyles.NoCurrentDateDefault Or DateTimeStyles.AllowWhiteSpaces, d) Then Return False
         If d.Date = DateTime.MinValue.Date Then d = New DateTime(1899, 12, 30) + d.TimeOfDay
@@ -239,7 +238,7 @@ Friend Module SqlText
         Return L(a).Ws & L(a).T & " " & SqlType(L(a + 1).T) & Raw(L, k2, b)
     End Function
 
-    Friend Function SqlType(ByVal t As String) As String
+    Private Function SqlType(ByVal t As String) As String
         Select Case t.Trim("["c, "]"c).ToLowerInvariant
             Case "int", "integer", "long" : Return "INT"
             Case "double", "float", "real" : Return "DOUBLE"
