@@ -162,7 +162,8 @@ Public Class DboTests
     <Theory, InlineData(False), InlineData(True)>
     Public Sub ProgramSql_RunsOnBothDialects(ByVal ss As Boolean)
         Dim Db = NewDb(ss)
-        For Each Stmt In {"Insert into WS_Employees (Cmp_ID,DID,FirstName,LastName,HourlyRate,PrimaryTeam_ID) values (1,1,'Ann','Lee',12.5,0)",
+        For Each Stmt In {"Insert into WS_Employees (Cmp_ID,DID,FirstName,LastName,HourlyRate,PrimaryTeam_ID,StartDate) values (1,1,'Ann','Lee',12.5,0," & Db.SqlDate(D) & ")",
+                "Insert into WS_Employees (Cmp_ID,DID,FirstName,LastName,HourlyRate,PrimaryTeam_ID,StartDate) values (1,2,'Bob','Ray',9,0," & Db.SqlDate(#12/1/2023#) & ")",
                 "Insert into WS_Teams (Cmp_ID,DID,TeamLead_ID,TeamTitle,TeamType) values (1,1,1,'Red','A')",
                 "Insert into WS_Teams (Cmp_ID,DID,TeamLead_ID,TeamTitle,TeamType) values (1,2,0,'blue','A')",
                 "Insert into WS_Jobs (Cmp_ID,DID,Site_ID,Team_ID,JobTitle,JobStartDate,JobEndDate,Status,FlatRateFee,Comments) values (1,7,0,0,'Clean'," &
@@ -187,6 +188,10 @@ Public Class DboTests
                           "Where (Assign_ID>0) And J.Cmp_ID = 1 Order by " & Db.SqlFormatDate("J.JobStartDate", 1) & "," & Db.SqlFormatDate("J.JobStartDate", 3), "A").Rows(0)
         Assert.Equal({"03/05/24", If(ss, " 2:05PM", "02:05 pm"), "Lee, Ann", "2.50", If(ss, "0.50", ".50")},
                      {A("Job_StartDate"), A("Job_StartTime"), A("Employee"), A("HoursWorked"), A("FlatRateFee")})
+
+        ' formAllList.4.vb:29-32, 170: a header sort on an alias of a formatted column sorts by the column, as in Jet
+        Assert.Equal("Ray", Db.GetTab("Select E.Employee_ID,Lastname," & Db.SqlFormatDate("StartDate", 2) & " as StartDate," & Db.SqlFormatDbl("HourlyRate", 1) &
+                                      " as HourlyRate from (WS_Employees E Left Join WS_Teams on E.PrimaryTeam_ID=WS_Teams.Team_ID) Where E.Employee_ID <> 0 Order by StartDate", "E").Rows(0)("Lastname"))
 
         ' clsGlobals.vb:1564: "A.*, J.*" names the shared columns A.Job_ID and J.Job_ID, as formJobAddEdit.vb:1090 reads them
         Dim Dr = Db.GenGetReader("Select A.*, J.* from WS_Assignments A Left Join WS_Jobs J on A.Job_ID=J.Job_ID where A.Employee_ID=1 and J.Job_ID <> 0" &

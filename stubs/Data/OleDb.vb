@@ -12,7 +12,7 @@ Public Class OleDbConnection
     Public Property ConnectionString As String = ""
     Friend Db As SqliteConnection
     Friend Server As String = ""
-    Friend TextCols As HashSet(Of String)
+    Friend Schema As List(Of String())
 
     Public Sub New()
     End Sub
@@ -30,17 +30,17 @@ Public Class OleDbConnection
         Db.Close()
         Db.Dispose()
         Db = Nothing
-        TextCols = Nothing
+        Schema = Nothing
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Close()
     End Sub
 
-    ' Names of the text columns of every table, for telling string + from arithmetic +.
-    Friend Function TextColumns() As HashSet(Of String)
-        If TextCols IsNot Nothing Then Return TextCols
-        TextCols = New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+    ' Table, name and declared type of every column, for telling string + from arithmetic + and for ORDER BY.
+    Friend Function Columns() As List(Of String())
+        If Schema IsNot Nothing Then Return Schema
+        Schema = New List(Of String())
         Dim Tabs As New List(Of String)
         Using c As New SqliteCommand("SELECT name FROM sqlite_master WHERE type='table'", Db), r = c.ExecuteReader()
             While r.Read() : Tabs.Add(r.GetString(0)) : End While
@@ -48,11 +48,11 @@ Public Class OleDbConnection
         For Each T In Tabs
             Using c As New SqliteCommand("PRAGMA table_info(""" & T.Replace("""", """""") & """)", Db), r = c.ExecuteReader()
                 While r.Read()
-                    If r("type").ToString.ToUpper.Contains("TEXT") Then TextCols.Add(r("name").ToString)
+                    Schema.Add({T, r("name").ToString, r("type").ToString.ToUpper})
                 End While
             End Using
         Next
-        Return TextCols
+        Return Schema
     End Function
 End Class
 
@@ -102,7 +102,7 @@ Public Class OleDbCommand
             For Each p In Parameters
                 c.Parameters.Add(New SqliteParameter With {.Value = If(p.Value, DBNull.Value)})
             Next
-            If x.Ddl Then Connection.TextCols = Nothing
+            If x.Ddl Then Connection.Schema = Nothing
             If query Then Return New OleDbDataReader(c.ExecuteReader(), x.Aliases)
             Return c.ExecuteNonQuery()
         End Using

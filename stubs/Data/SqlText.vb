@@ -139,7 +139,7 @@ Friend Module SqlText
 
     Private Function IsText(ByVal cn As OleDbConnection, ByVal name As String) As Boolean
         Dim Col = name.Substring(name.LastIndexOf("."c) + 1).Trim("["c, "]"c)
-        Return cn.TextColumns().Contains(Col)
+        Return cn.Columns().Any(Function(c) c(2).Contains("TEXT") AndAlso String.Equals(c(1), Col, StringComparison.OrdinalIgnoreCase))
     End Function
 
     ' Translates the expression tokens [a, b); Str tells whether the result is text (for + and &).
@@ -274,11 +274,30 @@ Friend Module SqlText
             Case Else
                 Dim Top = If(L(0).U = "SELECT" AndAlso W1 = "TOP", L(2).T, Nothing)
                 If Top IsNot Nothing Then L.RemoveRange(1, 2) : n -= 2
-                X.Sql = Expr(L, 0, n, cn, S) & If(Top Is Nothing, "", " LIMIT " & Top)
                 Aliases(L, 0, n, X.Aliases)
+                If L(0).U = "SELECT" Then OrderBy(L, X.Aliases, cn)
+                X.Sql = Expr(L, 0, n, cn, S) & If(Top Is Nothing, "", " LIMIT " & Top)
         End Select
         Return X
     End Function
+
+    ' Jet sorts by the base column where SQLite takes an output alias of the same name, as in
+    ' "Format$(StartDate,'MM/dd/yy') as StartDate ... Order by StartDate": name the column with its table.
+    Private Sub OrderBy(ByVal L As List(Of Tok), ByVal Al As Dictionary(Of String, String), ByVal cn As OleDbConnection)
+        Dim n = L.Count, iFrom = Find(L, "FROM", 1, n), iOrd = Find(L, "ORDER", iFrom, n)
+        If iOrd >= n - 2 Then Return
+        Dim Src As New Dictionary(Of String, Integer())(StringComparer.OrdinalIgnoreCase)
+        For Each r In Split(L, 1, iFrom)
+            If r(1) - r(0) > 3 AndAlso L(r(1) - 2).U = "AS" AndAlso L(r(0) + 1).T = "(" Then Src(L(r(1) - 1).T) = r
+        Next
+        For Each r In Split(L, iOrd + 2, n)
+            Dim C = L(r(0)).T, E As Integer() = Nothing
+            If r(1) - r(0) > 2 OrElse Not Src.TryGetValue(C, E) Then Continue For
+            Dim Q = L.Skip(E(0)).Take(E(1) - E(0)).FirstOrDefault(Function(k) k.T.EndsWith("." & C, StringComparison.OrdinalIgnoreCase))
+            Dim T = Al.FirstOrDefault(Function(p) cn.Columns().Any(Function(x) String.Equals(x(0), p.Key, StringComparison.OrdinalIgnoreCase) AndAlso String.Equals(x(1), C, StringComparison.OrdinalIgnoreCase)))
+            If Q IsNot Nothing Then L(r(0)).T = Q.T Else If T.Value IsNot Nothing Then L(r(0)).T = T.Value & "." & C
+        Next
+    End Sub
 
     ' Jet "UPDATE T A join ... SET ..." and T-SQL "UPDATE A SET ... FROM T A join ...": SQLite updates one
     ' table, so each value becomes a subquery over the same joins, for the rows the joins and WHERE select.
