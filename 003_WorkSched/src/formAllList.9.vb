@@ -580,7 +580,7 @@ Partial Public Class formAllList
         ElseIf FileType.ToLower = "calendar" Then
             ' The calendar name adds the month from Cal.strMonths(Cal.IMonth), giving
             ' First_Last_<month>_Sched_Cal.
-            retStr = FileDirectory & "\" & E.Firstname & "_" & E.Lastname & "_" & Cal.strMonths(Cal.IMonth) & "_Sched_Cal."
+            retStr = FileDirectory & "\" & E.Firstname & "_" & E.Lastname & "_" & Cal.strMonths(Cal.IMonth - 1) & "_Sched_Cal."
 
             If Pref.bCalFilesAsHtml Then retStr &= "html" Else retStr &= "jpg"
 
@@ -615,7 +615,7 @@ Partial Public Class formAllList
         If FileType.ToLower = "excel" Then
             retStr &= Pref.ExcelExt
         ElseIf FileType.ToLower = "calendar" Then
-            retStr = FileDirectory & "\" & S.Text & "_" & Cal.strMonths(Cal.IMonth) & "_Sched_Cal."
+            retStr = FileDirectory & "\" & S.Text & "_" & Cal.strMonths(Cal.IMonth - 1) & "_Sched_Cal."
 
             If Pref.bCalFilesAsHtml Then retStr &= "html" Else retStr &= "jpg"
 
