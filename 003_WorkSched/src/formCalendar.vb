@@ -582,7 +582,7 @@ Public Class formCalendar
                         WebBrowser.Navigate(clsGlobals.Cal.strCalFile)
                     End If
                 Else
-                    clsGlobals.Cal.myBitmap.Save(clsGlobals.Cal.strCalFile, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    clsGlobals.Cal.myBitmap.Save(clsGlobals.Cal.strCalFile.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
                 End If
                 Return True
             Else
@@ -616,7 +616,7 @@ Public Class formCalendar
                 If bCalFilesAsHtml Then
                     clsGlobals.Cal.WriteCalendarHtml(clsGlobals.Cal.strCalFile)
                 Else
-                    clsGlobals.Cal.myBitmap.Save(clsGlobals.Cal.strCalFile, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    clsGlobals.Cal.myBitmap.Save(clsGlobals.Cal.strCalFile.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
                 End If
             End If
             Return True
