@@ -8,6 +8,7 @@ Public Class CalendarTests
     Implements IClassFixture(Of CalendarTests.CalDb)
 
     Public Class CalDb
+        Implements IDisposable
         Public Dir As String = Path.Combine(Path.GetTempPath(), "caltests_" & Guid.NewGuid.ToString("N"))
 
         Public Sub New()
@@ -37,6 +38,14 @@ Public Class CalendarTests
             clsGlobals.XJobs.GetItemsFromDB()
             clsGlobals.XAsss.GetItemsFromDB()
             clsGlobals.Cal.Showform()
+        End Sub
+
+        ' The calendar form is disposed, so no open form is left for other tests.
+        Public Sub Dispose() Implements IDisposable.Dispose
+            clsGlobals.Cal.fCal.Dispose()
+            clsGlobals.Cal.fCal = Nothing
+            clsGlobals.Dbo.CloseDB()
+            Directory.Delete(Dir, True)
         End Sub
 
         Private Sub Exec(ByVal Sql As String, ByVal ParamArray Vals() As Object)
