@@ -1,6 +1,4 @@
 ' Stands in for ADOX (Microsoft ADO Ext. for DDL and Security) on the Jet provider: tables in the SQLite file.
-Imports System.IO
-Imports Mono.Data.Sqlite
 
 Namespace ADOX
     Public Enum DataTypeEnum

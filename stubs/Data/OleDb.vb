@@ -1,6 +1,4 @@
 ' Stands in for System.Data.OleDb (Jet 4.0 and SQLOLEDB providers): the data lives in SQLite files (see README).
-Imports System.IO
-Imports Mono.Data.Sqlite
 
 Public Enum OleDbType
     [Integer] = 3

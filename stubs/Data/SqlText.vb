@@ -1,7 +1,4 @@
 ' Stands in for the Jet and SQL Server SQL dialects: rewrites the statements the program sends into SQLite.
-Imports System.Globalization
-Imports System.Text.RegularExpressions
-Imports Mono.Data.Sqlite
 
 Friend Class Tok
     Public Ws As String   ' the white space before the token

@@ -1,6 +1,4 @@
 ' Stands in for the Jet and SQL Server storage: where each database's SQLite file lives (see README).
-Imports System.IO
-Imports Mono.Data.Sqlite
 
 Friend Module Store
     Friend Const RootVariable As String = "WORKSCHED_SQLSERVER_ROOT"
