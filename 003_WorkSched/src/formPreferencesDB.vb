@@ -39,7 +39,7 @@ Public Class formPreferencesDB
         lblDatabase.Text = Path
         HP.HelpNamespace = HelpFile
 
-        dtpDefJobTime.Text = CDate(DBPrefs.strJobTime).ToShortTimeString           'Set the default Job  Time
+        dtpDefJobTime.Text = CDate(DBPrefs.strJobTime).ToLongTimeString           'Set the default Job  Time
         ' Stored privileges start at 1 and the list starts at 0, so a stored 2 selects "View Own
         ' Schedule and All Site Schedules". A stored 0 gives -1, which means no selection.
         cmbRefIDP.SelectedIndex = DBPrefs.IDefRefIDPriv - 1                        'Set the default Internet Display Privilege - use one less here for the Drop Down

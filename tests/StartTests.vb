@@ -1,0 +1,55 @@
+Imports WorkSched
+
+''' <summary>Start-up as formMain.Main runs it, with a preferences file that names the default database.</summary>
+Public Class StartTests
+
+    <Fact>
+    Public Sub MainOpensTheDefaultDatabaseAndShowsItsLists()
+        Dim Dir As String = Path.Combine(Path.GetTempPath(), "start_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Dir)
+        Dim Db As New WSCode.clsDbo With {.DbName = Path.Combine(Dir, "Start.mdb"), .Cmp_ID = 1}
+        Db.CreateDatabase(False)
+        Db.Open()
+        For Each Stmt As String In {"Insert into WS_Employees (DID,Firstname,Lastname,Cmp_ID) values (1,'Ann','Lee',1)",
+                         "Insert into WS_Employees (DID,Firstname,Lastname,Cmp_ID) values (2,'Bob','Ray',1)",
+                         "Insert into WS_Customers (DID,CustomerName,Cmp_ID) values (1,'Acme',1)"}
+            Db.GenNonQuerySql(Stmt)
+        Next
+        Db.CloseDB()
+
+        ' The preferences file lives where the program keeps it; the one there is put back afterwards.
+        Dim Pref As clsPrefClass = clsGlobals.Pref
+        Dim Saved As String = If(File.Exists(Pref.PreferencesFile), File.ReadAllText(Pref.PreferencesFile), Nothing)
+        Pref.InitKeyWords()
+        Pref.DBDir = Dir & "\"
+        Pref.DefDB = Db.DbName
+        Pref.Write()
+
+        Dim Emps As Integer = -1, Custs As Integer = -1, Rows As Integer = -1, Title As String = ""
+        Using Boxes As New Ui("Yes"), Tm As New System.Windows.Forms.Timer With {.Interval = 200}
+            Dim Quiet As Integer = 0
+            AddHandler Tm.Tick, Sub()
+                                    ' Timer1's tick closes the splash, shows the All List form and ends with the stats box.
+                                    If Not Boxes.Shown.Any(Function(b) b.Contains("Number of Employees")) OrElse
+                                        Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "MessageBoxForm") Then Exit Sub
+                                    Quiet += 1
+                                    If Quiet < 3 Then Exit Sub
+                                    Tm.Stop()
+                                    Emps = clsGlobals.XEmployees.oItems.Count - 1
+                                    Custs = clsGlobals.XCustomers.oItems.Count - 1
+                                    Rows = clsGlobals.frmAll2.DGRefs.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+                                    Title = clsGlobals.frmMain.Text
+                                    clsGlobals.frmMain.Close()
+                                End Sub
+            Tm.Start()
+            formMain.Main()
+        End Using
+        If Saved Is Nothing Then File.Delete(Pref.PreferencesFile) Else File.WriteAllText(Pref.PreferencesFile, Saved)
+
+        Assert.Equal(2, Emps)
+        Assert.Equal(1, Custs)
+        Assert.Equal(2, Rows)
+        Assert.Contains("Start.mdb", Title)
+        Directory.Delete(Dir, True)
+    End Sub
+End Class
