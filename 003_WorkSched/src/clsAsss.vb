@@ -66,7 +66,7 @@ Public Class clsAsss
             ' The item is removed only when it is found and IsOkToRemoveFromDB(False) agrees.
             If (oItem.IsOkToRemoveFromDB(False) = True) Then  ' check if job is used in other
                 ' tables and if so put up confirmation msg. remove from DB and pCalendar jobs too.
-                Remove(ID)
+                Return Remove(ID)
             End If
         End If
     End Function

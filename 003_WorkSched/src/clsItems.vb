@@ -183,7 +183,7 @@ Public MustInherit Class clsItems
         ' GetItem rejects ID 0, so the placeholder cannot be removed this way.
         If GetItem(ID, oItem) Then
             If oItem.IsOkToRemoveFromDB(False) Then
-                Me.Remove(oItem)
+                Return Me.Remove(oItem)
             End If
         End If
     End Function

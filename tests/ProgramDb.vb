@@ -1,0 +1,36 @@
+Imports WorkSched
+
+''' <summary>
+''' A new Access database made by CreateDatabase and opened the way the program opens one
+''' (clsGlobals.OpenDatabase), with its message boxes answered by Ui. OpenDatabase rewrites the
+''' preferences file, so the one there is put back afterwards.
+''' </summary>
+Public Class ProgramDb
+    Implements IDisposable
+    Public ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "ws_" & Guid.NewGuid.ToString("N"))
+    Public ReadOnly Boxes As New Ui("Yes")
+    Private ReadOnly SavedPref As String
+
+    Public Sub New()
+        Directory.CreateDirectory(Dir)
+        With clsGlobals.Pref
+            SavedPref = If(File.Exists(.PreferencesFile), File.ReadAllText(.PreferencesFile), Nothing)
+            .InitKeyWords()
+        End With
+        ' Main makes the main window before any database is opened.
+        If clsGlobals.frmMain Is Nothing OrElse clsGlobals.frmMain.IsDisposed Then clsGlobals.frmMain = New formMain()
+        clsGlobals.Dbo.bIsDbSqlServer = False
+        clsGlobals.Dbo.DbName = Path.Combine(Dir, "Test.mdb")
+        clsGlobals.Dbo.CreateDatabase(False)
+        Assert.True(clsGlobals.OpenDatabase(False))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        clsGlobals.Dbo.CloseDB()
+        Boxes.Dispose()
+        With clsGlobals.Pref
+            If SavedPref Is Nothing Then File.Delete(.PreferencesFile) Else File.WriteAllText(.PreferencesFile, SavedPref)
+        End With
+        Directory.Delete(Dir, True)
+    End Sub
+End Class
