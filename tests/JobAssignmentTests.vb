@@ -153,6 +153,12 @@ Public Class JobAssignmentTests
                 .cmbFunctionsJobs.SelectedIndex = 1
                 Assert.Equal({"Job C"}, Shown())
                 .cmbFunctionsJobs.SelectedIndex = 0
+                ' Each click on the start date header sorts by the date in SQL, the other way round.
+                Dim Header = Sub() .GetType.GetMethod("DGJobs_ColumnHeaderMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(clsGlobals.frmAll2, {.DGJobs, New DataGridViewCellMouseEventArgs(5, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                Header()
+                Dim Once = Shown()
+                Header()
+                Assert.Equal(Once.AsEnumerable.Reverse, Shown())
 
                 ' Delete one: the job's assignments go with it.
                 .DGJobs.ClearSelection() : .DGJobs.Rows(0).Selected = True
@@ -207,6 +213,34 @@ Public Class JobAssignmentTests
                 Assert.Equal("0", Scalar("Select count(*) from WS_Assignments"))
                 Assert.Equal("2", Scalar("Select count(*) from WS_Jobs"))
             End With
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithAssignmentMailsOnAndNoGmailSetSavesAndDeletesStillComplete()
+        Using Db As New ProgramDb
+            Seed(Db)
+            clsGlobals.Dbo.GenNonQuerySql("Update WS_Employees set Email='ann@example.com' where DID=1")
+            Reload()
+            clsGlobals.DBPrefs.bSendAssignmentEmails = True : clsGlobals.DBPrefs.bSendDeletedAssignmentEmails = True
+            Try
+                Dim F = JobForm(0)
+                F.cmbCustomerSite.Text = "Acme Field1"
+                F.lbEmpAssigned.Items.Add("Ames, Ann")
+                F.cmdSave.PerformClick()
+                F.Close()
+                Assert.Equal("1", Scalar("Select count(*) from WS_Assignments"))
+                Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Gmail Address or Password not Entered"))
+                With clsGlobals.frmAll2
+                    .TC.SelectedTab = .JobsTab
+                    .btnDeleteJobsAll.PerformClick()
+                End With
+                Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Send Emails Confirm."))
+                Assert.Equal("0", Scalar("Select count(*) from WS_Jobs"))
+                Assert.Equal("0", Scalar("Select count(*) from WS_Assignments"))
+            Finally
+                clsGlobals.DBPrefs.bSendAssignmentEmails = False : clsGlobals.DBPrefs.bSendDeletedAssignmentEmails = False
+            End Try
         End Using
     End Sub
 End Class
