@@ -111,7 +111,7 @@ Public Class JobAssignmentTests
     End Sub
 
     <Fact>
-    Public Sub AssignmentDialogAddsEditsAndDeletesAndRefusesMissingFields()
+    Public Sub AssignmentDialogAddsEditsDeletesAndRefusesMissingFieldsOrABusyEmployee()
         Using Db As New ProgramDb
             Seed(Db)
             Dim J = AddJob("Job A", "ToDo", Date.Today.AddDays(2).AddHours(9))
@@ -119,7 +119,14 @@ Public Class JobAssignmentTests
             F.cmdSave.PerformClick()
             Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Assignment Not Saved.") And b.Contains("Job Title has not been selected.") And b.Contains("Employee has not been selected."))
 
+            ' Ann already works Job B at the same time.
+            AddJob("Job B", "ToDo", Date.Today.AddDays(2).AddHours(9), 1)
             F.cmbJobTitle.Text = "Job A (JID:1)"
+            F.cmbEmp.Text = "Ames, Ann"
+            F.cmdSave.PerformClick()
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Assignment Not Saved.") And b.Contains("Employee is not available."))
+            Assert.Equal("0", Scalar("Select count(*) from WS_Assignments where Job_ID=" & J))
+
             F.cmbEmp.Text = "Brown, Bob"
             F.cmdSave.PerformClick()
             Dim ID = CInt(Scalar("Select Assign_ID from WS_Assignments where Job_ID=" & J & " and Employee_ID=2"))
@@ -132,7 +139,7 @@ Public Class JobAssignmentTests
 
             F.ShowItem = ID
             F.cmdDelete.PerformClick()
-            Assert.Equal("0", Scalar("Select count(*) from WS_Assignments"))
+            Assert.Equal("0", Scalar("Select count(*) from WS_Assignments where Job_ID=" & J))
             Assert.False(clsGlobals.XAsss.oItems.Contains(ID))
             F.Close()
         End Using
