@@ -242,4 +242,21 @@ Public Class EmployeeTests
             End With
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ClosingTheDialogEnablesTheOtherWindowsAgain()
+        Using Db As ProgramDb = Opened(), Other As New Form, Closer As New System.Windows.Forms.Timer With {.Interval = 50}
+            Other.Show()
+            AddHandler Closer.Tick, Sub()
+                                        For Each Fm As formEmpAddEdit In Application.OpenForms.OfType(Of formEmpAddEdit).Where(Function(x) x.Visible).ToList
+                                            Assert.False(Other.Enabled)
+                                            Fm.cmdClose.PerformClick()
+                                        Next
+                                    End Sub
+            Closer.Start()
+            Dim E As New clsEmployee
+            E.Show(0)
+            Assert.True(Other.Enabled)
+        End Using
+    End Sub
 End Class

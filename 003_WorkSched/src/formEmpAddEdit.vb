@@ -43,11 +43,12 @@ Public Class formEmpAddEdit
         ChkDelete()
     End Sub
     ''' <summary>
-    ''' The form is hidden and kept for reuse. Only when gClosing is set does the close go through.
+    ''' The form is hidden and kept for reuse. Only when gClosing is set, or when it is shown modally
+    ''' (Mono enables the windows a dialog disabled only once it closes), does the close go through.
     ''' </summary>
     Private Sub RefAddEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Me.Hide()
-        If Not gClosing Then e.Cancel = True
+        If Not gClosing And Not Modal Then e.Cancel = True
     End Sub
     Private Sub RefAddEdit_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         ' Runs on each activation because the hidden form is shown again, so a team preference
