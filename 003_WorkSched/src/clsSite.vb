@@ -117,6 +117,7 @@ Public Class clsSite
 
             sSQL = "Delete from WS_Jobs where WS_Jobs.Site_ID=" & ItemID
             Dbo.GenNonQuerySql(sSQL)
+            SetReloadFlags("D")
 
             RemoveFromDB = True
         Catch ex As Exception

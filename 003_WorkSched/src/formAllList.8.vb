@@ -48,12 +48,6 @@ Partial Public Class formAllList
             Ord = " Order by " & strSortKeySites & strSortDirSites
             Sql = Sel & Frm & Whr & Ord
 
-            ' The ORDER BY text depends on strSortKeySites, which the header click sets to a
-            ' qualified column or a compound expression.
-            If Sel.Contains(strSortKeySites) Then
-                Sql = Sql & Ord
-            End If
-
             DGSites.DataBindings.Clear() 'kludgie work around for a probable ms bug
             TblSites = Dbo.GetTab(Sql, "CustomerL1")
 
