@@ -57,6 +57,12 @@ Public Class CustomerSiteTests
     Public Sub AddingACustomerStoresItsRowAndShowsItInTheCustomersGrid()
         Using Db As New ProgramDb
             ShowAllList()
+            ' The "(new)" entry itself is refused.
+            Dim F As New formCustomerAddEdit
+            F.Setup() : F.ShowItem = 0
+            Assert.False(F.AskSave(False))
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Customer Not Saved.: Customer cannot be Saved: "))
+            Assert.Equal(0, Count("WS_Customers"))
             Dim C = AddCustomer("Joe's Diner", "HS", "Reading")
             Dim Row = clsGlobals.Dbo.GetTab("Select * from WS_Customers where Customer_ID=" & C.ItemID, "C").Rows(0)
             Assert.Equal("Joe's Diner", Row("CustomerName"))
