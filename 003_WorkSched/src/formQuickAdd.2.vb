@@ -287,16 +287,16 @@ Partial Public Class formQuickAdd
         Next
 
         'standardize times
-        dtpGameTime1.Text = DBPrefs.strJobTime
-        dtpGameTime2.Text = DBPrefs.strJobTime
-        dtpGameTime3.Text = DBPrefs.strJobTime
-        dtpGameTime4.Text = DBPrefs.strJobTime
-        dtpGameTime5.Text = DBPrefs.strJobTime
-        dtpGameTime6.Text = DBPrefs.strJobTime
-        dtpGameTime7.Text = DBPrefs.strJobTime
-        dtpGameTime8.Text = DBPrefs.strJobTime
-        dtpGameTime9.Text = DBPrefs.strJobTime
-        dtpGameTime10.Text = DBPrefs.strJobTime
+        dtpGameTime1.Text = CDate(DBPrefs.strJobTime).ToString(dtpGameTime1.CustomFormat)
+        dtpGameTime2.Text = CDate(DBPrefs.strJobTime).ToString(dtpGameTime2.CustomFormat)
+        dtpGameTime3.Text = CDate(DBPrefs.strJobTime).ToString(dtpGameTime3.CustomFormat)
+        dtpGameTime4.Text = CDate(DBPrefs.strJobTime).ToString(dtpGameTime4.CustomFormat)
+        dtpGameTime5.Text = CDate(DBPrefs.strJobTime).ToString(dtpGameTime5.CustomFormat)
+        dtpGameTime6.Text = CDate(DBPrefs.strJobTime).ToString(dtpGameTime6.CustomFormat)
+        dtpGameTime7.Text = CDate(DBPrefs.strJobTime).ToString(dtpGameTime7.CustomFormat)
+        dtpGameTime8.Text = CDate(DBPrefs.strJobTime).ToString(dtpGameTime8.CustomFormat)
+        dtpGameTime9.Text = CDate(DBPrefs.strJobTime).ToString(dtpGameTime9.CustomFormat)
+        dtpGameTime10.Text = CDate(DBPrefs.strJobTime).ToString(dtpGameTime10.CustomFormat)
 
         'instantiate
         For J = 1 To NSlots
