@@ -130,7 +130,7 @@ Partial Public Class formQuickAdd
     ''' </summary>
     Private Sub AllList_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Hide()
-        If Not gClosing Then e.Cancel = True
+        If Not gClosing And Not Modal Then e.Cancel = True
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs)
         Dim BS As Integer = 0
