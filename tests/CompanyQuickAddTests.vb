@@ -3,13 +3,22 @@ Imports WorkSched.clsGlobals
 
 ''' <summary>Quick Add (every tab), Companies (switch, add, rename, delete, clear) and Database Stats.</summary>
 Public Class CompanyQuickAddTests
+    Implements IDisposable
 
     ' A new database with the All List tables loaded from it, as after the program opens one.
     Private Shared Function Opened() As ProgramDb
         Dim Db As New ProgramDb
+        ' Main's window, closed by an earlier test, takes the All List form with it.
+        If frmAll2.IsDisposed Then frmAll2 = New formAllList
         frmAll2.InitAllTables()
         Return Db
     End Function
+
+    ' Quick Add shows the All List form; later tests get a fresh one, as at start-up.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        frmAll2.Dispose()
+        frmAll2 = New formAllList
+    End Sub
 
     ' Quick Add as Database > Quick Add opens it, shown without a modal loop so the test can fill it.
     Private Shared Function QuickAdd() As formQuickAdd
@@ -114,6 +123,7 @@ Public Class CompanyQuickAddTests
             DBPrefs.strJobTime = "19:00:00"
             F.TC.SelectedTab = F.JobsTab
             Assert.Equal(New TimeSpan(19, 0, 0), F.dtpGameTime1.Value.TimeOfDay)
+            DBPrefs.strJobTime = "07:00 PM"
             F.cmbCust1.SelectedItem = "Acme"
             F.cmbCustSite1.SelectedItem = "Depot"
             F.dtpGameDate1.Value = #3/4/2027#
