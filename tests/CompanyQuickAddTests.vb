@@ -14,10 +14,12 @@ Public Class CompanyQuickAddTests
         Return Db
     End Function
 
-    ' Quick Add shows the All List form; later tests get a fresh one, as at start-up.
+    ' Quick Add shows the All List form; later tests get a fresh one that loads its lists, as at start-up.
     Public Sub Dispose() Implements IDisposable.Dispose
         frmAll2.Dispose()
         frmAll2 = New formAllList
+        blnEmpsChanged = True : blnTeamsChanged = True : blnTmemsChanged = True : blnCustomersChanged = True
+        blnSitesChanged = True : blnJobsChanged = True : blnAsssChanged = True
     End Sub
 
     ' Quick Add as Database > Quick Add opens it, shown without a modal loop so the test can fill it.
