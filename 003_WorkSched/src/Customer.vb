@@ -270,7 +270,5 @@ End Class
         frmSch.BringToFront()
         ' ShowDialog blocks until the add/edit form is closed.
         frmSch.ShowDialog()
-        ' Mono gives back the windows a dialog disabled only when it closes; this one is only hidden.
-        For Each F As Form In Application.OpenForms : F.Enabled = True : Next
     End Sub
 End Class

@@ -326,8 +326,6 @@ Public Class clsAss
         frmAss.bLoaded = True
         frmAss.ShowItem = AssNum
         frmAss.ShowDialog()
-        ' Mono gives back the windows a dialog disabled only when it closes; this one is only hidden.
-        For Each F As Form In Application.OpenForms : F.Enabled = True : Next
     End Sub
 
 

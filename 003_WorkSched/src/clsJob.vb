@@ -351,8 +351,6 @@ Public Class clsJob
         gb.frmJob.ShowItem = JobNum
         ' The form is modal, so this call returns only when the form closes.
         gb.frmJob.ShowDialog()
-        ' Mono gives back the windows a dialog disabled only when it closes; this one is only hidden.
-        For Each F As Form In Application.OpenForms : F.Enabled = True : Next
     End Sub
     '........................................................................
     Public Sub ResetJobTitle()

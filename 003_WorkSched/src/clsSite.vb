@@ -238,8 +238,6 @@ Public Class clsSite
         frmSite.BringToFront()
         ' Opens as a modal dialog, so this call returns only after the form is closed.
         frmSite.ShowDialog()
-        ' Mono gives back the windows a dialog disabled only when it closes; this one is only hidden.
-        For Each F As Form In Application.OpenForms : F.Enabled = True : Next
     End Sub
     Public Function SiteAddress() As String
         Return StreetAddr & ", " & City & ", " & State & ", " & Zip

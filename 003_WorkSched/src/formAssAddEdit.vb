@@ -89,7 +89,7 @@ Public Class formAssAddEdit
         ' The form is hidden and reused. It only really closes when the whole program is shutting
         ' down (gClosing).
         Me.Hide()
-        If Not (gClosing) Then          'If the program is not closing,
+        If Not (gClosing) And Not Modal Then         'If the program is not closing,
             e.Cancel = True             'cancel this close event
         End If
     End Sub

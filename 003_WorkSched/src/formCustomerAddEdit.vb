@@ -60,7 +60,7 @@ Public Class formCustomerAddEdit
     ''' </summary>
     Private Sub CustomerAddEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Me.Hide()
-        If Not clsGlobals.gClosing Then
+        If Not clsGlobals.gClosing And Not Modal Then
             e.Cancel = True
 
         End If

@@ -128,7 +128,7 @@ Public Class formJobAddEdit
 
         Me.Hide()
         ' The form is hidden and reused unless the whole program is closing.
-        If Not gClosing Then e.Cancel = True
+        If Not gClosing And Not Modal Then e.Cancel = True
 
 
     End Sub

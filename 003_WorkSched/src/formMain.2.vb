@@ -541,14 +541,12 @@ Partial Public Class formMain
     Private Sub mnuCustomersForm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiViewCustomers.Click
         frmSch.Setup()
         frmSch.ShowDialog()
-        For Each F As Form In Application.OpenForms : F.Enabled = True : Next
         frmAll2.InitTables()
     End Sub
 
     Private Sub mnuSitesForm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiViewSites.Click
         frmSite.Setup()
         frmSite.ShowDialog()
-        For Each F As Form In Application.OpenForms : F.Enabled = True : Next
         frmAll2.InitTables()
     End Sub
 

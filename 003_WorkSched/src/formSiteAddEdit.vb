@@ -45,7 +45,7 @@ Public Class formSiteAddEdit : Implements BaseItemAddEditForm
     ''' </summary>
     Private Sub SiteAddEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Hide()
-        If Not gClosing Then e.Cancel = True
+        If Not gClosing And Not Modal Then e.Cancel = True
     End Sub
     Private Sub SiteAddEdit_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
     End Sub
