@@ -177,6 +177,8 @@ Imports SW = System.Windows
         End If
         frmTeam = New formTeamAddEdit
         frmTmem.bLoaded = False : frmTmem.WindowState = FormWindowState.Normal : frmTmem.Setup() : frmTmem.bLoaded = True
+        ' The All List grid passes the membership's ID: its team is the one to show.
+        If ItemID > 0 AndAlso XTmems.oItems.Contains(ItemID) Then TeamID = CType(XTmems.oItems(ItemID), clsTmem).Team.ItemID
         frmTmem.ShowItem = TeamID
         frmTmem.ShowDialog()
     End Sub
