@@ -156,6 +156,8 @@ Public Class TeamTests
     <Fact>
     Public Sub MembershipEditorOpensTheMembershipsTeam()
         Using Db = NewDb()
+            Call New clsTmem().Show(0)
+            Assert.Contains("No Teams Exist: No possible Team Memberships exist because no Teams are currently defined.", Db.Boxes.Shown)
             AddTeam("Alpha", "Day", "Adams, Ann")
             AddTeam("Bravo", "Night", "Cole, Cy", "Baker, Bob")
             Dim M = Num("Select TeamMem_ID from WS_TeamMems where Employee_ID=2")

@@ -275,6 +275,7 @@ Partial Class formMain
         ' closes, so edits made in it appear on return.
         frmTeam.Setup()
         frmTeam.ShowDialog()
+        frmMain.Enabled = True : frmAll2.Enabled = True
         frmAll2.InitTables()
     End Sub
 
@@ -337,6 +338,7 @@ Partial Class formMain
         ' membership changes show up.
         frmTmem.Setup()
         frmTmem.ShowDialog()
+        frmMain.Enabled = True : frmAll2.Enabled = True
         frmAll2.InitTables()
     End Sub
 
