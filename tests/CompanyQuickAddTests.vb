@@ -3,24 +3,13 @@ Imports WorkSched.clsGlobals
 
 ''' <summary>Quick Add (every tab), Companies (switch, add, rename, delete, clear) and Database Stats.</summary>
 Public Class CompanyQuickAddTests
-    Implements IDisposable
 
     ' A new database with the All List tables loaded from it, as after the program opens one.
     Private Shared Function Opened() As ProgramDb
         Dim Db As New ProgramDb
-        ' Main's window, closed by an earlier test, takes the All List form with it.
-        If frmAll2.IsDisposed Then frmAll2 = New formAllList
         frmAll2.InitAllTables()
         Return Db
     End Function
-
-    ' Quick Add shows the All List form; later tests get a fresh one that loads its lists, as at start-up.
-    Public Sub Dispose() Implements IDisposable.Dispose
-        frmAll2.Dispose()
-        frmAll2 = New formAllList
-        blnEmpsChanged = True : blnTeamsChanged = True : blnTmemsChanged = True : blnCustomersChanged = True
-        blnSitesChanged = True : blnJobsChanged = True : blnAsssChanged = True
-    End Sub
 
     ' Quick Add as Database > Quick Add opens it, shown without a modal loop so the test can fill it.
     Private Shared Function QuickAdd() As formQuickAdd

@@ -17,8 +17,9 @@ Public Class ProgramDb
             SavedPref = If(File.Exists(.PreferencesFile), File.ReadAllText(.PreferencesFile), Nothing)
             .InitKeyWords()
         End With
-        ' Main makes the main window before any database is opened.
+        ' Main makes the main window before any database is opened; closing it took the All List form along.
         If clsGlobals.frmMain Is Nothing OrElse clsGlobals.frmMain.IsDisposed Then clsGlobals.frmMain = New formMain()
+        If clsGlobals.frmAll2.IsDisposed Then clsGlobals.frmAll2 = New formAllList
         clsGlobals.Dbo.bIsDbSqlServer = False
         clsGlobals.Dbo.DbName = Path.Combine(Dir, "Test.mdb")
         clsGlobals.Dbo.CreateDatabase(False)
@@ -28,6 +29,11 @@ Public Class ProgramDb
     Public Sub Dispose() Implements IDisposable.Dispose
         clsGlobals.Dbo.CloseDB()
         Boxes.Dispose()
+        ' The next test gets an All List form that loads its lists, as at start-up.
+        clsGlobals.frmAll2.Dispose()
+        clsGlobals.frmAll2 = New formAllList
+        clsGlobals.blnEmpsChanged = True : clsGlobals.blnTeamsChanged = True : clsGlobals.blnTmemsChanged = True : clsGlobals.blnCustomersChanged = True
+        clsGlobals.blnSitesChanged = True : clsGlobals.blnJobsChanged = True : clsGlobals.blnAsssChanged = True
         With clsGlobals.Pref
             If SavedPref Is Nothing Then File.Delete(.PreferencesFile) Else File.WriteAllText(.PreferencesFile, SavedPref)
         End With

@@ -2,13 +2,6 @@ Imports WorkSched
 
 ''' <summary>Employee teams and team memberships: the team editor (also the membership editor) and the All List tabs.</summary>
 Public Class TeamTests
-    Implements IDisposable
-
-    ' The All List grids keep this test's rows; later tests see them reloaded, as after the program starts.
-    Public Sub Dispose() Implements IDisposable.Dispose
-        clsGlobals.blnEmpsChanged = True : clsGlobals.blnTeamsChanged = True : clsGlobals.blnTmemsChanged = True : clsGlobals.blnCustomersChanged = True
-        clsGlobals.blnSitesChanged = True : clsGlobals.blnJobsChanged = True : clsGlobals.blnAsssChanged = True
-    End Sub
 
     ' Ann, Bob and Cy, with the All List tables loaded as after start-up.
     Private Shared Function NewDb() As ProgramDb

@@ -181,8 +181,6 @@ Imports SW = System.Windows
         If ItemID > 0 AndAlso XTmems.oItems.Contains(ItemID) Then TeamID = CType(XTmems.oItems(ItemID), clsTmem).Team.ItemID
         frmTmem.ShowItem = TeamID
         frmTmem.ShowDialog()
-        ' Mono leaves the forms it disabled for a dialog disabled when the dialog only hides.
-        clsGlobals.frmMain.Enabled = True : clsGlobals.frmAll2.Enabled = True
     End Sub
 End Class
 

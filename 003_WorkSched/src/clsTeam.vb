@@ -223,7 +223,5 @@ Public Class clsTeam : Inherits clsItem
 
         clsGlobals.frmTeam.ShowItem = TeamID
         clsGlobals.frmTeam.ShowDialog()
-        ' Mono leaves the forms it disabled for a dialog disabled when the dialog only hides.
-        clsGlobals.frmMain.Enabled = True : clsGlobals.frmAll2.Enabled = True
     End Sub
 End Class

@@ -275,7 +275,6 @@ Partial Class formMain
         ' closes, so edits made in it appear on return.
         frmTeam.Setup()
         frmTeam.ShowDialog()
-        frmMain.Enabled = True : frmAll2.Enabled = True
         frmAll2.InitTables()
     End Sub
 
@@ -338,7 +337,6 @@ Partial Class formMain
         ' membership changes show up.
         frmTmem.Setup()
         frmTmem.ShowDialog()
-        frmMain.Enabled = True : frmAll2.Enabled = True
         frmAll2.InitTables()
     End Sub
 

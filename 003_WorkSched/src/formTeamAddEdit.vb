@@ -68,7 +68,7 @@ Public Class formTeamAddEdit
     ''' </summary>
     Private Sub TeamAddEdit_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
         Me.Hide()
-        If Not gClosing Then
+        If Not gClosing And Not Modal Then
             e.Cancel = True
         End If
     End Sub
