@@ -4,13 +4,6 @@ Imports WorkSched.clsGlobals
 ''' <summary>Quick Add (every tab), Companies (switch, add, rename, delete, clear) and Database Stats.</summary>
 Public Class CompanyQuickAddTests
 
-    ' A new database with the All List tables loaded from it, as after the program opens one.
-    Private Shared Function Opened() As ProgramDb
-        Dim Db As New ProgramDb
-        frmAll2.InitAllTables()
-        Return Db
-    End Function
-
     ' Quick Add as Database > Quick Add opens it, shown without a modal loop so the test can fill it.
     Private Shared Function QuickAdd() As formQuickAdd
         Dim F As New formQuickAdd
@@ -38,7 +31,7 @@ Public Class CompanyQuickAddTests
 
     <Fact>
     Public Sub QuickAddEmployeesAddsNamedRowsOnceAndClears()
-        Using Db As ProgramDb = Opened(), F As formQuickAdd = QuickAdd()
+        Using Db As ProgramDb = ProgramDb.Opened(), F As formQuickAdd = QuickAdd()
             F.txtFirstName1.Text = "Ann" : F.txtLastName1.Text = "Lee" : F.txtEmail1.Text = "ann@x.org"
             F.txtFirstName2.Text = "Cy"
             F.txtEmail3.Text = "only@x.org"
@@ -60,7 +53,7 @@ Public Class CompanyQuickAddTests
 
     <Fact>
     Public Sub QuickAddTeamsAndMembershipsGiveAPrimaryTeamToEmployeesWithout()
-        Using Db As ProgramDb = Opened(), F As formQuickAdd = QuickAdd()
+        Using Db As ProgramDb = ProgramDb.Opened(), F As formQuickAdd = QuickAdd()
             F.txtFirstName1.Text = "Ann" : F.txtLastName1.Text = "Lee"
             F.txtFirstName2.Text = "Bob" : F.txtLastName2.Text = "Ray"
             F.btnRefsSave.PerformClick()
@@ -83,7 +76,7 @@ Public Class CompanyQuickAddTests
 
     <Fact>
     Public Sub QuickAddSitesAllGoToTheOneCustomerPicked()
-        Using Db As ProgramDb = Opened(), F As formQuickAdd = QuickAdd()
+        Using Db As ProgramDb = ProgramDb.Opened(), F As formQuickAdd = QuickAdd()
             F.TC.SelectedTab = F.CustsTab
             F.txtOrgName1.Text = "Zeta" : F.txtOrgName2.Text = "Acme"
             F.btnOrgsAdd.PerformClick()
@@ -101,7 +94,7 @@ Public Class CompanyQuickAddTests
 
     <Fact>
     Public Sub QuickAddJobsAtTheDefaultTimeThenAssignsThem()
-        Using Db As ProgramDb = Opened(), F As formQuickAdd = QuickAdd()
+        Using Db As ProgramDb = ProgramDb.Opened(), F As formQuickAdd = QuickAdd()
             F.txtFirstName1.Text = "Ann" : F.txtLastName1.Text = "Lee"
             F.btnRefsSave.PerformClick()
             F.TC.SelectedTab = F.CustsTab
@@ -139,7 +132,7 @@ Public Class CompanyQuickAddTests
 
     <Fact>
     Public Sub ClosingQuickAddShownAsADialogGivesBackTheWindowsBehind()
-        Using Db As ProgramDb = Opened(), Behind As New Form, F As New formQuickAdd, Tm As New Timer With {.Interval = 300}
+        Using Db As ProgramDb = ProgramDb.Opened(), Behind As New Form, F As New formQuickAdd, Tm As New Timer With {.Interval = 300}
             Behind.Show()
             AddHandler Tm.Tick, Sub()
                                     Tm.Stop()
@@ -153,7 +146,7 @@ Public Class CompanyQuickAddTests
 
     <Fact>
     Public Sub AddRenameAndSwitchCompanies()
-        Using Db As ProgramDb = Opened(), F As formCompanys = Companys()
+        Using Db As ProgramDb = ProgramDb.Opened(), F As formCompanys = Companys()
             F.txtCompanyCode.Text = "West"
             F.btnAdd.PerformClick()
             Dim West As Integer = CInt(Scalar("Select Cmp_ID from WS_Companys where Company_Code='West'"))
@@ -185,7 +178,7 @@ Public Class CompanyQuickAddTests
 
     <Fact>
     Public Sub DeleteTakesTheCompanysRowsAndKeepsOneCompany()
-        Using Db As ProgramDb = Opened(), F As formCompanys = Companys()
+        Using Db As ProgramDb = ProgramDb.Opened(), F As formCompanys = Companys()
             F.txtCompanyCode.Text = "West"
             F.btnAdd.PerformClick()
             Dim West As Integer = Cmp_ID
@@ -207,7 +200,7 @@ Public Class CompanyQuickAddTests
 
     <Fact>
     Public Sub ClearEmptiesOnlyTheCurrentCompany()
-        Using Db As ProgramDb = Opened(), F As formCompanys = Companys()
+        Using Db As ProgramDb = ProgramDb.Opened(), F As formCompanys = Companys()
             For Each Stmt As String In {"Insert into WS_Companys (Company_Code) values ('East')",
                 "Insert into WS_Employees (DID,Firstname,Lastname,Cmp_ID) values (1,'Ann','Lee',1)",
                 "Insert into WS_Customers (DID,CustomerName,Cmp_ID) values (1,'Acme',1)",
@@ -226,7 +219,7 @@ Public Class CompanyQuickAddTests
 
     <Fact>
     Public Sub StatsCountTheCurrentCompanyAndLeaveOutTeamsWhenOff()
-        Using Db As ProgramDb = Opened()
+        Using Db As ProgramDb = ProgramDb.Opened()
             Dbo.GenNonQuerySql("Insert into WS_Employees (DID,Firstname,Lastname,Cmp_ID) values (1,'Ann','Lee',1)")
             Dbo.GenNonQuerySql("Insert into WS_Teams (DID,TeamTitle,Cmp_ID) values (1,'Red',1)")
             frmAll2.InitAllItemsTables()

@@ -4,13 +4,6 @@ Imports WorkSched.clsGlobals
 ''' <summary>Employee jobs: the add/edit form's save paths, the All List Employees tab and its buttons.</summary>
 Public Class EmployeeTests
 
-    ' A new database with the All List tables loaded from it, as after the program opens one.
-    Private Shared Function Opened() As ProgramDb
-        Dim Db As New ProgramDb
-        frmAll2.InitAllTables()
-        Return Db
-    End Function
-
     ' Opens the dialog on an employee (0 = "(new)") as clsEmployee.Show does, without showing it.
     Private Shared Function Dlg(ByVal ID As Integer) As formEmpAddEdit
         Dim F As New formEmpAddEdit
@@ -60,7 +53,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub AddFromTheDialogWritesTheRowAndListsIt()
-        Using Db As ProgramDb = Opened()
+        Using Db As ProgramDb = ProgramDb.Opened()
             Dim ID As Integer = AddEmp("Ann", "Lee", "Erie", "A")
             Assert.Equal("Erie", Scalar("Select City from WS_Employees where Employee_ID=" & ID))
             Assert.Contains("Employee Added: Lee, Ann added.", Db.Boxes.Shown)
@@ -70,7 +63,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub NewNameAndDuplicateAreRefusedWithTheCodesMessage()
-        Using Db As ProgramDb = Opened()
+        Using Db As ProgramDb = ProgramDb.Opened()
             AddEmp("Ann", "Lee", "Erie", "A")
             Using F As formEmpAddEdit = Dlg(0)
                 F.txtLastname.Text = "Fox"
@@ -86,7 +79,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub EditSavesTheRowAndTheNewRateOfCurrentAssignmentsOnly()
-        Using Db As ProgramDb = Opened()
+        Using Db As ProgramDb = ProgramDb.Opened()
             Dim ID As Integer = AddEmp("Ann", "Lee", "Erie", "A")
             Dim Past As Integer = AddAss(ID, Today.AddDays(-10)), Coming As Integer = AddAss(ID, Today.AddDays(3))
             Using F As formEmpAddEdit = Dlg(ID)
@@ -103,7 +96,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub DeleteAsksThenDeletesOrUnassignsTheAssignments()
-        Using Db As ProgramDb = Opened()
+        Using Db As ProgramDb = ProgramDb.Opened()
             Dim Ann As Integer = AddEmp("Ann", "Lee", "Erie", "A"), Bob As Integer = AddEmp("Bob", "Ray", "Erie", "B")
             Dim AnnAss As Integer = AddAss(Ann, Today), BobAss As Integer = AddAss(Bob, Today)
             Exec("Insert into WS_Teams (DID,TeamLead_ID,TeamTitle,Cmp_ID) values (1,?,'Red',1)", Ann)
@@ -135,7 +128,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub DeleteAllDisplayedRemovesTheShownRowsAndDeleteAllTheRest()
-        Using Db As ProgramDb = Opened()
+        Using Db As ProgramDb = ProgramDb.Opened()
             AddEmp("Ann", "Lee", "Erie", "A") : AddEmp("Bob", "Ray", "Erie", "B")
             Dim Cy As Integer = AddEmp("Cy", "Fox", "Reno", "A")
             AddAss(Cy, Today)
@@ -154,7 +147,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub PhotoIsStoredScaledToTheBoxAndClearStoresTheDefault()
-        Using Db As ProgramDb = Opened()
+        Using Db As ProgramDb = ProgramDb.Opened()
             Dim ID As Integer = AddEmp("Ann", "Lee", "Erie", "A")
             Using Bmp As New Bitmap(800, 600)
                 Bmp.Save(Path.Combine(Db.Dir, "ann.jpg"), Imaging.ImageFormat.Jpeg)
@@ -173,7 +166,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub UnavailableDaysAreSavedWithTheEmployeeAndFreeClashingJobs()
-        Using Db As ProgramDb = Opened()
+        Using Db As ProgramDb = ProgramDb.Opened()
             Dim ID As Integer = AddEmp("Ann", "Lee", "Erie", "A")
             Dim D As Date = Today.AddDays(7)
             Dim Clash As Integer = AddAss(ID, D.AddHours(9))
@@ -194,7 +187,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub FeesDueDateListsAssignmentsNotPaidUpToIt()
-        Using Db As ProgramDb = Opened()
+        Using Db As ProgramDb = ProgramDb.Opened()
             Dim Ann As Integer = AddEmp("Ann", "Lee", "Erie", "A"), Bob As Integer = AddEmp("Bob", "Ray", "Erie", "B")
             AddAss(Ann, Today.AddDays(-3)) : AddAss(Bob, Today.AddDays(20))
             Using Pick As New System.Windows.Forms.Timer With {.Interval = 50}
@@ -216,7 +209,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub SelectorsAndHeaderSortShowTheRowsTheySelect()
-        Using Db As ProgramDb = Opened()
+        Using Db As ProgramDb = ProgramDb.Opened()
             AddEmp("Ann", "Lee", "Erie", "A") : AddEmp("Bob", "Ray", "Erie", "B") : AddEmp("Cy", "Fox", "Reno", "A")
             Exec("Update WS_Employees set ActiveFlag='N' where Lastname='Fox'")
             Exec("Insert into WS_Teams (DID,TeamLead_ID,TeamTitle,Cmp_ID) values (1,0,'Red',1)")
@@ -245,7 +238,7 @@ Public Class EmployeeTests
 
     <Fact>
     Public Sub ClosingTheDialogEnablesTheOtherWindowsAgain()
-        Using Db As ProgramDb = Opened(), Other As New Form, Closer As New System.Windows.Forms.Timer With {.Interval = 50}
+        Using Db As ProgramDb = ProgramDb.Opened(), Other As New Form, Closer As New System.Windows.Forms.Timer With {.Interval = 50}
             Other.Show()
             AddHandler Closer.Tick, Sub()
                                         For Each Fm As formEmpAddEdit In Application.OpenForms.OfType(Of formEmpAddEdit).Where(Function(x) x.Visible).ToList

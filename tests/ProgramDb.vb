@@ -26,6 +26,13 @@ Public Class ProgramDb
         Assert.True(clsGlobals.OpenDatabase(False))
     End Sub
 
+    ' A new database with the All List tables loaded from it, as after the program opens one.
+    Public Shared Function Opened() As ProgramDb
+        Dim Db As New ProgramDb
+        clsGlobals.frmAll2.InitAllTables()
+        Return Db
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         clsGlobals.Dbo.CloseDB()
         Boxes.Dispose()

@@ -27,10 +27,12 @@ Public Class StartTests
 
         Dim Emps As Integer = -1, Custs As Integer = -1, Rows As Integer = -1, Title As String = ""
         Using Boxes As New Ui("Yes"), Tm As New System.Windows.Forms.Timer With {.Interval = 200}
-            Dim Quiet As Integer = 0
+            Dim Quiet As Integer = 0, Ticks As Integer = 0
             AddHandler Tm.Tick, Sub()
-                                    ' Timer1's tick closes the splash, shows the All List form and ends with the stats box.
-                                    If Not Boxes.Shown.Any(Function(b) b.Contains("Number of Employees")) OrElse
+                                    ' Timer1's tick closes the splash, shows the All List form and ends with the stats box
+                                    ' (after 30 s the window is closed anyway, so a start that stalls fails instead of hanging).
+                                    Ticks += 1
+                                    If Ticks < 150 AndAlso Not Boxes.Shown.Any(Function(b) b.Contains("Number of Employees")) OrElse
                                         Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "MessageBoxForm") Then Exit Sub
                                     Quiet += 1
                                     If Quiet < 3 Then Exit Sub
