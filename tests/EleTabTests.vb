@@ -12,9 +12,10 @@ Public Class EleTabTests
     Private Shared Sub Answer(ByVal ok As Boolean)
         Dim t As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
-                               If Windows.Forms.Application.OpenForms.Count = 0 Then Return
+                               ' Other tests leave the main window open: find the picker itself.
+                               Dim f = Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).FirstOrDefault(Function(x) x.GetType.Name = "frmPick")
+                               If f Is Nothing Then Return
                                t.Stop()
-                               Dim f = Windows.Forms.Application.OpenForms(0)
                                CType(If(ok, f.AcceptButton, f.CancelButton), Windows.Forms.Button).PerformClick()
                            End Sub
         t.Start()
