@@ -239,16 +239,18 @@ Public Class EmployeeTests
     <Fact>
     Public Sub ClosingTheDialogEnablesTheOtherWindowsAgain()
         Using Db As ProgramDb = ProgramDb.Opened(), Other As New Form, Closer As New System.Windows.Forms.Timer With {.Interval = 50}
+            Dim EnabledBehindDialog As Boolean = True
             Other.Show()
             AddHandler Closer.Tick, Sub()
                                         For Each Fm As formEmpAddEdit In Application.OpenForms.OfType(Of formEmpAddEdit).Where(Function(x) x.Visible).ToList
-                                            Assert.False(Other.Enabled)
+                                            EnabledBehindDialog = Other.Enabled
                                             Fm.cmdClose.PerformClick()
                                         Next
                                     End Sub
             Closer.Start()
             Dim E As New clsEmployee
             E.Show(0)
+            Assert.False(EnabledBehindDialog)
             Assert.True(Other.Enabled)
         End Using
     End Sub

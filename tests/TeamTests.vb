@@ -136,19 +136,20 @@ Public Class TeamTests
         Using Db = NewDb()
             Dim F = Editor(0)
             F.lbEmpMembers.Items.Add("Adams, Ann")
-            Dim Tm As New Windows.Forms.Timer With {.Interval = 100}
+            Dim Tm As New Windows.Forms.Timer With {.Interval = 100}, MemberTicked As Boolean
             AddHandler Tm.Tick, Sub()
                                     Dim P = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType.Name = "frmPick")
                                     If P Is Nothing Then Exit Sub
                                     Tm.Stop()
                                     Dim Lv = P.Controls.OfType(Of ListView).First
-                                    Assert.True(Lv.Items(0).Checked)
+                                    MemberTicked = Lv.Items(0).Checked
                                     Lv.Items(1).Checked = True
                                     CType(P.AcceptButton, Button).PerformClick()
                                 End Sub
             Tm.Start()
             F.GetType.GetMethod("btnSelectEmptoAssign_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {Nothing, EventArgs.Empty})
             Tm.Dispose()
+            Assert.True(MemberTicked)
             Assert.Equal({"Adams, Ann", "Baker, Bob"}, F.lbEmpMembers.Items.Cast(Of String))
         End Using
     End Sub
