@@ -16,21 +16,21 @@ Public Class CalendarTests
             clsGlobals.Dbo.DbName = Path.Combine(Dir, "Cal.mdb")
             clsGlobals.Dbo.CreateDatabase(True)
             clsGlobals.Dbo.Open()
-            Exec("Insert into WS_Employees (DID,Firstname,Lastname,Cmp_ID) values (?,?,?,1)", 1, "Ann", "Lee")
-            Exec("Insert into WS_Employees (DID,Firstname,Lastname,Cmp_ID) values (?,?,?,1)", 2, "Bob", "Ray")
-            Exec("Insert into WS_Customers (DID,CustomerName,Cmp_ID) values (?,?,1)", 1, "Acme")
-            Exec("Insert into WS_Sites (DID,Customer_ID,SiteName,Cmp_ID) values (?,?,?,1)", 1, 1, "North")
-            Exec("Insert into WS_Sites (DID,Customer_ID,SiteName,Cmp_ID) values (?,?,?,1)", 2, 1, "South")
+            ProgramDb.Exec("Insert into WS_Employees (DID,Firstname,Lastname,Cmp_ID) values (?,?,?,1)", 1, "Ann", "Lee")
+            ProgramDb.Exec("Insert into WS_Employees (DID,Firstname,Lastname,Cmp_ID) values (?,?,?,1)", 2, "Bob", "Ray")
+            ProgramDb.Exec("Insert into WS_Customers (DID,CustomerName,Cmp_ID) values (?,?,1)", 1, "Acme")
+            ProgramDb.Exec("Insert into WS_Sites (DID,Customer_ID,SiteName,Cmp_ID) values (?,?,?,1)", 1, 1, "North")
+            ProgramDb.Exec("Insert into WS_Sites (DID,Customer_ID,SiteName,Cmp_ID) values (?,?,?,1)", 2, 1, "South")
             Dim Jobs(,) As Object = {{11, 1, #3/3/2026 9:00:00 AM#, #3/3/2026 5:00:00 PM#}, {12, 2, #3/10/2026 9:00:00 AM#, #3/11/2026 5:00:00 PM#},
                                      {13, 1, #3/5/2026 9:00:00 AM#, #3/5/2026 5:00:00 PM#}, {14, 2, #4/20/2026 9:00:00 AM#, #4/20/2026 5:00:00 PM#}}
             For j As Integer = 0 To 3
-                Exec("Insert into WS_Jobs (DID,JobTitle,Site_ID,JobStartDate,JobEndDate,Cmp_ID) values (?,?,?,?,?,1)",
+                ProgramDb.Exec("Insert into WS_Jobs (DID,JobTitle,Site_ID,JobStartDate,JobEndDate,Cmp_ID) values (?,?,?,?,?,1)",
                      Jobs(j, 0), "Job" & Jobs(j, 0).ToString, Jobs(j, 1), Jobs(j, 2), Jobs(j, 3))
             Next
             ' AID 101: Ann on job 11, 102: Bob on 11, 103: Ann on 12, 104: Bob on 13, 105: Ann on 14.
             Dim Asss(,) As Integer = {{101, 1, 1}, {102, 1, 2}, {103, 2, 1}, {104, 3, 2}, {105, 4, 1}}
             For a As Integer = 0 To 4
-                Exec("Insert into WS_Assignments (DID,Job_ID,Employee_ID,Pos,Cmp_ID) values (?,?,?,?,1)", Asss(a, 0), Asss(a, 1), Asss(a, 2), a)
+                ProgramDb.Exec("Insert into WS_Assignments (DID,Job_ID,Employee_ID,Pos,Cmp_ID) values (?,?,?,?,1)", Asss(a, 0), Asss(a, 1), Asss(a, 2), a)
             Next
             clsGlobals.XEmployees.GetItemsFromDB()
             clsGlobals.XCustomers.GetItemsFromDB()
@@ -46,14 +46,6 @@ Public Class CalendarTests
             clsGlobals.Cal.fCal = Nothing
             clsGlobals.Dbo.CloseDB()
             Directory.Delete(Dir, True)
-        End Sub
-
-        Private Sub Exec(ByVal Sql As String, ByVal ParamArray Vals() As Object)
-            Dim Cmd As New OleDbCommand(Sql, clsGlobals.Dbo.cnn)
-            For Each V As Object In Vals
-                Cmd.Parameters.AddWithValue("?", V)
-            Next
-            Cmd.ExecuteNonQuery()
         End Sub
     End Class
 

@@ -11,10 +11,6 @@ Public Class CompanyQuickAddTests
         Return F
     End Function
 
-    Private Shared Function Scalar(ByVal Sql As String) As Object
-        Return New OleDbCommand(Sql, Dbo.cnn).ExecuteScalar()
-    End Function
-
     Private Shared Function Col(ByVal Sql As String) As List(Of String)
         Dim L As New List(Of String)
         Using R As OleDbDataReader = New OleDbCommand(Sql, Dbo.cnn).ExecuteReader()
@@ -37,14 +33,14 @@ Public Class CompanyQuickAddTests
             F.txtEmail3.Text = "only@x.org"
             F.btnRefsSave.PerformClick()
             Assert.Equal({"Lee", ""}, Col("Select Lastname from WS_Employees order by Employee_ID"))
-            Assert.Equal("ann@x.org", Scalar("Select Email from WS_Employees where Firstname='Ann'"))
+            Assert.Equal("ann@x.org", ProgramDb.Scalar("Select Email from WS_Employees where Firstname='Ann'"))
             Assert.Equal(2, frmAll2.DGRefs.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
             Assert.Contains(": 2 Employees added to database.", Db.Boxes.Shown)
 
             F.btnRefsSave.PerformClick()
             Assert.Contains(": Lee, Ann is already in the database.", Db.Boxes.Shown)
             Assert.Contains(": 0 Employees added to database.", Db.Boxes.Shown)
-            Assert.Equal(2, CInt(Scalar("Select count(*) from WS_Employees")))
+            Assert.Equal(2, CInt(ProgramDb.Scalar("Select count(*) from WS_Employees")))
 
             F.btnRefsClear.PerformClick()
             Assert.Equal("", F.txtFirstName1.Text & F.txtLastName1.Text & F.txtEmail1.Text & F.txtFirstName2.Text)
@@ -66,7 +62,7 @@ Public Class CompanyQuickAddTests
             F.cmbTMEmp1.Text = "Lee, Ann" : F.cmbTMTeam1.Text = "Blue"
             F.cmbTMEmp2.Text = "Ray, Bob" ' no team: skipped
             F.btnTmemAdd.PerformClick()
-            Dim Blue As Integer = CInt(Scalar("Select Team_ID from WS_Teams where TeamTitle='Blue'"))
+            Dim Blue As Integer = CInt(ProgramDb.Scalar("Select Team_ID from WS_Teams where TeamTitle='Blue'"))
             Assert.Equal({Blue.ToString}, Col("Select Team_ID from WS_TeamMems"))
             Assert.Equal({Blue.ToString, "0"}, Col("Select PrimaryTeam_ID from WS_Employees order by Lastname"))
             Assert.Contains(": 1 Employee Team Memberships added to database.", Db.Boxes.Shown)
@@ -113,8 +109,8 @@ Public Class CompanyQuickAddTests
             F.dtpGameDate1.Value = #3/4/2027#
             F.cmbCust2.SelectedItem = "Acme" ' no site: refused
             F.btnGamesAdd.PerformClick()
-            Assert.Equal(#3/4/2027 7:00:00 PM#, CDate(Scalar("Select JobStartDate from WS_Jobs")))
-            Assert.Equal(1, CInt(Scalar("Select count(*) from WS_Jobs")))
+            Assert.Equal(#3/4/2027 7:00:00 PM#, CDate(ProgramDb.Scalar("Select JobStartDate from WS_Jobs")))
+            Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_Jobs")))
             Assert.Contains(Db.Boxes.Shown, Function(s) s.EndsWith(" has no Customer Site selected."))
             Assert.Contains(": 1 Jobs added to database.", Db.Boxes.Shown)
 
@@ -124,7 +120,7 @@ Public Class CompanyQuickAddTests
             F.cmbAsssEmp1.Text = "Lee, Ann" : F.cmbAssJob1.Text = Job
             F.btnAsssAdd.PerformClick()
             F.btnAsssAdd.PerformClick()
-            Assert.Equal(1, CInt(Scalar("Select count(*) from WS_Assignments")))
+            Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_Assignments")))
             Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith(": Job Assignment ") AndAlso s.EndsWith(" is already in the database."))
             Assert.Equal(1, XAsss.oItems.Count - 1)
         End Using
@@ -149,10 +145,10 @@ Public Class CompanyQuickAddTests
         Using Db As ProgramDb = ProgramDb.Opened(), F As formCompanys = Companys()
             F.txtCompanyCode.Text = "West"
             F.btnAdd.PerformClick()
-            Dim West As Integer = CInt(Scalar("Select Cmp_ID from WS_Companys where Company_Code='West'"))
+            Dim West As Integer = CInt(ProgramDb.Scalar("Select Cmp_ID from WS_Companys where Company_Code='West'"))
             Assert.Equal(West, Cmp_ID)
             Assert.Equal("West", Company_Code)
-            Assert.Equal(West.ToString, Scalar("Select Valu from WS_Preferences where KeyName='Current_Cmp_ID' and Cmp_ID=0"))
+            Assert.Equal(West.ToString, ProgramDb.Scalar("Select Valu from WS_Preferences where KeyName='Current_Cmp_ID' and Cmp_ID=0"))
 
             F.btnAdd.PerformClick() ' taken: the code becomes the highest Cmp_ID + 1
             Assert.Equal({"1", "3", "West"}, Col("Select Company_Code from WS_Companys order by Company_Code"))
@@ -166,7 +162,7 @@ Public Class CompanyQuickAddTests
             Assert.Contains(": Company Code cannot be Blank ('')", Db.Boxes.Shown)
             F.txtCompanyCode.Text = "WestCo"
             F.btnSave.PerformClick()
-            Assert.Equal("WestCo", Scalar("Select Company_Code from WS_Companys where Cmp_ID=" & West))
+            Assert.Equal("WestCo", ProgramDb.Scalar("Select Company_Code from WS_Companys where Cmp_ID=" & West))
             Assert.Equal("WestCo", Company_Code)
 
             Dbo.GenNonQuerySql("Insert into WS_Employees (DID,Firstname,Lastname,Cmp_ID) values (1,'Ann','Lee',1)")
@@ -194,7 +190,7 @@ Public Class CompanyQuickAddTests
             F.btnDelete.PerformClick()
             Assert.Contains(Db.Boxes.Shown, Function(s) s.EndsWith("Must have at least one Company.  New Company: '1' added."))
             Assert.Equal({"1"}, Col("Select Company_Code from WS_Companys"))
-            Assert.Equal(0, CInt(Scalar("Select count(*) from WS_Employees")))
+            Assert.Equal(0, CInt(ProgramDb.Scalar("Select count(*) from WS_Employees")))
         End Using
     End Sub
 
@@ -211,9 +207,9 @@ Public Class CompanyQuickAddTests
             frmAll2.InitAllItemsTables()
             F.btnClear.PerformClick()
             Assert.Equal({"2"}, Col("Select Cmp_ID from WS_Employees"))
-            Assert.Equal(0, CInt(Scalar("Select count(*) from WS_Customers")) + CInt(Scalar("Select count(*) from WS_Announcements")))
+            Assert.Equal(0, CInt(ProgramDb.Scalar("Select count(*) from WS_Customers")) + CInt(ProgramDb.Scalar("Select count(*) from WS_Announcements")))
             Assert.Equal(0, XEmployees.oItems.Count - 1)
-            Assert.Equal(2, CInt(Scalar("Select count(*) from WS_Companys")))
+            Assert.Equal(2, CInt(ProgramDb.Scalar("Select count(*) from WS_Companys")))
         End Using
     End Sub
 

@@ -22,30 +22,13 @@ Public Class EmployeeTests
         Return E.ItemID
     End Function
 
-    Private Shared Function Scalar(ByVal Sql As String) As Object
-        Return New OleDbCommand(Sql, Dbo.cnn).ExecuteScalar()
-    End Function
-
-    Private Shared Sub Exec(ByVal Sql As String, ByVal ParamArray Vals() As Object)
-        Dim Cmd As New OleDbCommand(Sql, Dbo.cnn)
-        For Each V As Object In Vals
-            Cmd.Parameters.AddWithValue("?", V)
-        Next
-        Cmd.ExecuteNonQuery()
-    End Sub
-
     ' A job starting on Start with one assignment of employee Emp at rate 10, not paid.
     Private Shared Function AddAss(ByVal Emp As Integer, ByVal Start As Date) As Integer
-        Exec("Insert into WS_Jobs (DID,JobTitle,Site_ID,JobStartDate,JobEndDate,Status,Cmp_ID) values (0,'J',0,?,?,'Open',1)", Start, Start.AddHours(2))
-        Dim Job As Integer = CInt(Scalar("Select max(Job_ID) from WS_Jobs"))
-        Exec("Insert into WS_Assignments (DID,Job_ID,Employee_ID,Pos,Paid,HoursWorked,EmpHrlyRate,Cmp_ID) values (0,?,?,0,'N',2,10,1)", Job, Emp)
-        Return CInt(Scalar("Select max(Assign_ID) from WS_Assignments"))
+        ProgramDb.Exec("Insert into WS_Jobs (DID,JobTitle,Site_ID,JobStartDate,JobEndDate,Status,Cmp_ID) values (0,'J',0,?,?,'Open',1)", Start, Start.AddHours(2))
+        Dim Job As Integer = CInt(ProgramDb.Scalar("Select max(Job_ID) from WS_Jobs"))
+        ProgramDb.Exec("Insert into WS_Assignments (DID,Job_ID,Employee_ID,Pos,Paid,HoursWorked,EmpHrlyRate,Cmp_ID) values (0,?,?,0,'N',2,10,1)", Job, Emp)
+        Return CInt(ProgramDb.Scalar("Select max(Assign_ID) from WS_Assignments"))
     End Function
-
-    ' Runs a private event handler of a form as its control would.
-    Private Shared Sub Raise(ByVal Target As Object, ByVal Handler As String, Optional ByVal e As EventArgs = Nothing)
-        Target.GetType.GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Nothing, If(e, EventArgs.Empty)})
-    End Sub
 
     Private Shared Function Rows() As List(Of String)
         Return frmAll2.DGRefs.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("Lastname").Value)).ToList
@@ -55,7 +38,7 @@ Public Class EmployeeTests
     Public Sub AddFromTheDialogWritesTheRowAndListsIt()
         Using Db As ProgramDb = ProgramDb.Opened()
             Dim ID As Integer = AddEmp("Ann", "Lee", "Erie", "A")
-            Assert.Equal("Erie", Scalar("Select City from WS_Employees where Employee_ID=" & ID))
+            Assert.Equal("Erie", ProgramDb.Scalar("Select City from WS_Employees where Employee_ID=" & ID))
             Assert.Contains("Employee Added: Lee, Ann added.", Db.Boxes.Shown)
             Assert.Equal({"Lee"}, Rows())
         End Using
@@ -73,7 +56,7 @@ Public Class EmployeeTests
             End Using
             Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Employee Not Saved.: Employee cannot be Saved: " & vbNewLine & "Firstname cannot be '(new)'."))
             Assert.Contains(Db.Boxes.Shown, Function(b) b.Contains("Lee, Ann already Exists."))
-            Assert.Equal(1, CInt(Scalar("Select count(*) from WS_Employees")))
+            Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_Employees")))
         End Using
     End Sub
 
@@ -87,10 +70,10 @@ Public Class EmployeeTests
                 Assert.True(F.AskSave(False))
             End Using
             Assert.Contains("Employee Saved: Lee, Ann saved.", Db.Boxes.Shown)
-            Assert.Equal("Reno", Scalar("Select City from WS_Employees where Employee_ID=" & ID))
-            Assert.Equal(25.0, CDbl(Scalar("Select HourlyRate from WS_Employees where Employee_ID=" & ID)))
-            Assert.Equal(10.0, CDbl(Scalar("Select EmpHrlyRate from WS_Assignments where Assign_ID=" & Past)))
-            Assert.Equal(25.0, CDbl(Scalar("Select EmpHrlyRate from WS_Assignments where Assign_ID=" & Coming)))
+            Assert.Equal("Reno", ProgramDb.Scalar("Select City from WS_Employees where Employee_ID=" & ID))
+            Assert.Equal(25.0, CDbl(ProgramDb.Scalar("Select HourlyRate from WS_Employees where Employee_ID=" & ID)))
+            Assert.Equal(10.0, CDbl(ProgramDb.Scalar("Select EmpHrlyRate from WS_Assignments where Assign_ID=" & Past)))
+            Assert.Equal(25.0, CDbl(ProgramDb.Scalar("Select EmpHrlyRate from WS_Assignments where Assign_ID=" & Coming)))
         End Using
     End Sub
 
@@ -99,19 +82,19 @@ Public Class EmployeeTests
         Using Db As ProgramDb = ProgramDb.Opened()
             Dim Ann As Integer = AddEmp("Ann", "Lee", "Erie", "A"), Bob As Integer = AddEmp("Bob", "Ray", "Erie", "B")
             Dim AnnAss As Integer = AddAss(Ann, Today), BobAss As Integer = AddAss(Bob, Today)
-            Exec("Insert into WS_Teams (DID,TeamLead_ID,TeamTitle,Cmp_ID) values (1,?,'Red',1)", Ann)
-            Exec("Insert into WS_TeamMems (DID,Team_ID,Employee_ID,Cmp_ID) values (1,1,?,1)", Ann)
-            Exec("Insert into WS_UnAvailableDays (Cmp_ID,Employee_ID,UnAvailableDay,PartialDay,StartTime,EndTime) values (1,?,?,0,?,?)", Ann, Today, Today, Today)
+            ProgramDb.Exec("Insert into WS_Teams (DID,TeamLead_ID,TeamTitle,Cmp_ID) values (1,?,'Red',1)", Ann)
+            ProgramDb.Exec("Insert into WS_TeamMems (DID,Team_ID,Employee_ID,Cmp_ID) values (1,1,?,1)", Ann)
+            ProgramDb.Exec("Insert into WS_UnAvailableDays (Cmp_ID,Employee_ID,UnAvailableDay,PartialDay,StartTime,EndTime) values (1,?,?,0,?,?)", Ann, Today, Today, Today)
             ' Ann: "still delete?" Yes, "delete his assignments?" Yes.
             Using F As formEmpAddEdit = Dlg(Ann)
                 F.ChkDelete()
             End Using
             Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Delete Employee: Lee, Ann is currently assigned to 1 Job(s)."))
-            Assert.Equal(0, CInt(Scalar("Select count(*) from WS_Employees where Employee_ID=" & Ann)))
-            Assert.Equal(0, CInt(Scalar("Select count(*) from WS_Assignments where Assign_ID=" & AnnAss)))
-            Assert.Equal(0, CInt(Scalar("Select count(*) from WS_TeamMems")))
-            Assert.Equal(0, CInt(Scalar("Select count(*) from WS_UnAvailableDays")))
-            Assert.Equal(0, CInt(Scalar("Select TeamLead_ID from WS_Teams")))
+            Assert.Equal(0, CInt(ProgramDb.Scalar("Select count(*) from WS_Employees where Employee_ID=" & Ann)))
+            Assert.Equal(0, CInt(ProgramDb.Scalar("Select count(*) from WS_Assignments where Assign_ID=" & AnnAss)))
+            Assert.Equal(0, CInt(ProgramDb.Scalar("Select count(*) from WS_TeamMems")))
+            Assert.Equal(0, CInt(ProgramDb.Scalar("Select count(*) from WS_UnAvailableDays")))
+            Assert.Equal(0, CInt(ProgramDb.Scalar("Select TeamLead_ID from WS_Teams")))
             ' Bob: Yes, then No: the assignment stays with no employee.
             Using Answers As New System.Windows.Forms.Timer With {.Interval = 1}
                 AddHandler Answers.Tick, Sub() Db.Boxes.Answer = If(Db.Boxes.Shown.Any(Function(b) b.Contains("Do you still want to delete him?") And b.Contains("Ray")), "No", "Yes")
@@ -120,8 +103,8 @@ Public Class EmployeeTests
                     F.ChkDelete()
                 End Using
             End Using
-            Assert.Equal(0, CInt(Scalar("Select count(*) from WS_Employees")))
-            Assert.Equal(0, CInt(Scalar("Select Employee_ID from WS_Assignments where Assign_ID=" & BobAss)))
+            Assert.Equal(0, CInt(ProgramDb.Scalar("Select count(*) from WS_Employees")))
+            Assert.Equal(0, CInt(ProgramDb.Scalar("Select Employee_ID from WS_Assignments where Assign_ID=" & BobAss)))
             Assert.Empty(Rows())
         End Using
     End Sub
@@ -134,13 +117,13 @@ Public Class EmployeeTests
             AddAss(Cy, Today)
             frmAll2.cmbCityRefs.SelectedItem = "Erie"
             Assert.Equal({"Lee", "Ray"}, Rows())
-            Raise(frmAll2, "btnDeleteRefsAllDisplayed_Click")
+            ProgramDb.Raise(frmAll2, "btnDeleteRefsAllDisplayed_Click")
             Assert.Contains("Employees Deleted.: 2 Employees Deleted.", Db.Boxes.Shown)
-            Assert.Equal("Fox", Scalar("Select Lastname from WS_Employees"))
-            Raise(frmAll2, "btnDeleteRefsAll_Click")
+            Assert.Equal("Fox", ProgramDb.Scalar("Select Lastname from WS_Employees"))
+            ProgramDb.Raise(frmAll2, "btnDeleteRefsAll_Click")
             Assert.Contains("Employees Deleted.: All Employees Deleted.", Db.Boxes.Shown)
-            Assert.Equal(0, CInt(Scalar("Select count(*) from WS_Employees")))
-            Assert.Equal(0, CInt(Scalar("Select count(*) from WS_Assignments")))
+            Assert.Equal(0, CInt(ProgramDb.Scalar("Select count(*) from WS_Employees")))
+            Assert.Equal(0, CInt(ProgramDb.Scalar("Select count(*) from WS_Assignments")))
             Assert.Equal(0, XEmployees.oItems.Count - 1)
         End Using
     End Sub
@@ -172,16 +155,16 @@ Public Class EmployeeTests
             Dim Clash As Integer = AddAss(ID, D.AddHours(9))
             Using F As formEmpAddEdit = Dlg(ID)
                 F.calUA.SetSelectionRange(D, D.AddDays(1))
-                Raise(F, "btnUnAvailable_Click")
+                ProgramDb.Raise(F, "btnUnAvailable_Click")
                 F.calUA.SetSelectionRange(D.AddDays(3), D.AddDays(3))
                 F.dtUAStartTime.Value = D.AddDays(3).AddHours(8) : F.dtUAEndTime.Value = D.AddDays(3).AddHours(12)
-                Raise(F, "btnPartialDay_Click")
+                ProgramDb.Raise(F, "btnPartialDay_Click")
                 Assert.True(F.AskSave(False))
             End Using
             Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Jobs Scheduled "))
-            Assert.Equal(0, CInt(Scalar("Select Employee_ID from WS_Assignments where Assign_ID=" & Clash)))
-            Assert.Equal(2, CInt(Scalar("Select count(*) from WS_UnAvailableDays where Employee_ID=" & ID & " and PartialDay=0")))
-            Assert.Equal(D.AddDays(3).AddHours(8), CDate(Scalar("Select StartTime from WS_UnAvailableDays where PartialDay=1")))
+            Assert.Equal(0, CInt(ProgramDb.Scalar("Select Employee_ID from WS_Assignments where Assign_ID=" & Clash)))
+            Assert.Equal(2, CInt(ProgramDb.Scalar("Select count(*) from WS_UnAvailableDays where Employee_ID=" & ID & " and PartialDay=0")))
+            Assert.Equal(D.AddDays(3).AddHours(8), CDate(ProgramDb.Scalar("Select StartTime from WS_UnAvailableDays where PartialDay=1")))
         End Using
     End Sub
 
@@ -211,25 +194,25 @@ Public Class EmployeeTests
     Public Sub SelectorsAndHeaderSortShowTheRowsTheySelect()
         Using Db As ProgramDb = ProgramDb.Opened()
             AddEmp("Ann", "Lee", "Erie", "A") : AddEmp("Bob", "Ray", "Erie", "B") : AddEmp("Cy", "Fox", "Reno", "A")
-            Exec("Update WS_Employees set ActiveFlag='N' where Lastname='Fox'")
-            Exec("Insert into WS_Teams (DID,TeamLead_ID,TeamTitle,Cmp_ID) values (1,0,'Red',1)")
-            Exec("Update WS_Employees set PrimaryTeam_ID=1 where Lastname='Ray'")
+            ProgramDb.Exec("Update WS_Employees set ActiveFlag='N' where Lastname='Fox'")
+            ProgramDb.Exec("Insert into WS_Teams (DID,TeamLead_ID,TeamTitle,Cmp_ID) values (1,0,'Red',1)")
+            ProgramDb.Exec("Update WS_Employees set PrimaryTeam_ID=1 where Lastname='Ray'")
             blnEmpsChanged = True : frmAll2.InitItemsTables()
             Assert.Equal({"Fox", "Lee", "Ray"}, Rows())
             With frmAll2
                 .cmbClassRefs.SelectedItem = "A" : Assert.Equal({"Fox", "Lee"}, Rows())
                 .cmbActiveRefs.SelectedItem = "N" : Assert.Equal({"Fox"}, Rows())
-                Raise(frmAll2, "btnShowAllRefs_Click")
+                ProgramDb.Raise(frmAll2, "btnShowAllRefs_Click")
                 .cmbCityRefs.SelectedItem = "Erie" : Assert.Equal({"Lee", "Ray"}, Rows())
                 .cmbRefRefs.SelectedItem = "Ray, Bob" : Assert.Equal({"Ray"}, Rows())
-                Raise(frmAll2, "btnShowAllRefs_Click")
+                ProgramDb.Raise(frmAll2, "btnShowAllRefs_Click")
                 .cmbPrimaryTeamEmps.SelectedItem = "Red" : Assert.Equal({"Ray"}, Rows())
-                Raise(frmAll2, "btnShowAllRefs_Click")
+                ProgramDb.Raise(frmAll2, "btnShowAllRefs_Click")
                 ' A header click keeps the column and the grid's order; the next load sorts in SQL.
                 Dim Col As Integer = .DGRefs.Columns("City").Index
                 .DGRefs.Sort(.DGRefs.Columns(Col), System.ComponentModel.ListSortDirection.Descending)
-                Raise(frmAll2, "DGRefs_ColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(Col, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
-                Raise(frmAll2, "btnShowAllRefs_Click")
+                ProgramDb.Raise(frmAll2, "DGRefs_ColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(Col, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                ProgramDb.Raise(frmAll2, "btnShowAllRefs_Click")
                 Assert.Equal("Reno", CStr(.DGRefs.Rows(0).Cells("City").Value))
                 Assert.Equal(3, Rows.Count)
             End With

@@ -33,6 +33,24 @@ Public Class ProgramDb
         Return Db
     End Function
 
+    ' The first value of a query, and a statement with ? parameters, on the program's connection.
+    Public Shared Function Scalar(ByVal Sql As String) As Object
+        Return New OleDbCommand(Sql, clsGlobals.Dbo.cnn).ExecuteScalar()
+    End Function
+
+    Public Shared Sub Exec(ByVal Sql As String, ByVal ParamArray Vals() As Object)
+        Dim Cmd As New OleDbCommand(Sql, clsGlobals.Dbo.cnn)
+        For Each V As Object In Vals
+            Cmd.Parameters.AddWithValue("?", V)
+        Next
+        Cmd.ExecuteNonQuery()
+    End Sub
+
+    ' Runs a private event handler of a form as its control would.
+    Public Shared Sub Raise(ByVal Target As Object, ByVal Handler As String, Optional ByVal e As EventArgs = Nothing)
+        Target.GetType.GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Nothing, If(e, EventArgs.Empty)})
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         clsGlobals.Dbo.CloseDB()
         Boxes.Dispose()

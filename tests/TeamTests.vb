@@ -42,10 +42,6 @@ Public Class TeamTests
         Return F
     End Function
 
-    Private Shared Sub Click(ByVal Handler As String)
-        clsGlobals.frmAll2.GetType.GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(clsGlobals.frmAll2, {Nothing, EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub AddTeamWritesTeamMembershipsAndPrimaryTeams()
         Using Db = NewDb()
@@ -119,11 +115,11 @@ Public Class TeamTests
             AddTeam("Bravo", "Night", "Cole, Cy")
             clsGlobals.frmAll2.cmbTeamType.Text = "Night"
             Assert.Equal({"Bravo"}, clsGlobals.frmAll2.TblTeams.Rows.Cast(Of DataRow).Select(Function(r) r("TeamTitle").ToString))
-            Click("btnDeleteTeamsAllDisplayed_Click")
+            ProgramDb.Raise(clsGlobals.frmAll2, "btnDeleteTeamsAllDisplayed_Click")
             Assert.Equal(1, Num("Select count(*) from WS_Teams where TeamTitle='Alpha'"))
             Assert.Equal(0, Num("Select count(*) from WS_Teams where TeamTitle='Bravo'"))
             Assert.Equal(0, Num("Select count(*) from WS_TeamMems where Employee_ID=3"))
-            Click("btnDeleteTeamsAll_Click")
+            ProgramDb.Raise(clsGlobals.frmAll2, "btnDeleteTeamsAll_Click")
             Assert.Equal(0, Num("Select count(*) from WS_Teams"))
             Assert.Equal(0, Num("Select count(*) from WS_TeamMems"))
             Assert.Equal(0, Num("Select count(*) from WS_Employees where PrimaryTeam_ID<>0"))
@@ -147,7 +143,7 @@ Public Class TeamTests
                                     CType(P.AcceptButton, Button).PerformClick()
                                 End Sub
             Tm.Start()
-            F.GetType.GetMethod("btnSelectEmptoAssign_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {Nothing, EventArgs.Empty})
+            ProgramDb.Raise(F, "btnSelectEmptoAssign_Click")
             Tm.Dispose()
             Assert.True(MemberTicked)
             Assert.Equal({"Adams, Ann", "Baker, Bob"}, F.lbEmpMembers.Items.Cast(Of String))
@@ -190,7 +186,7 @@ Public Class TeamTests
             All.cmbEmpTmems.Text = "Baker, Bob"
             Assert.Equal(1, All.TblTmems.Rows.Count)
             All.DGTMems.CurrentCell = All.DGTMems.Rows(0).Cells(2)
-            Click("btnDeleteTmems_Click")
+            ProgramDb.Raise(clsGlobals.frmAll2, "btnDeleteTmems_Click")
             Assert.Contains("Delete Team Membership?: Delete Team Membership: Alpha: Baker, Bob?", Db.Boxes.Shown)
             Assert.Equal(0, Num("Select count(*) from WS_TeamMems where Employee_ID=2"))
             Assert.Equal(0, Num("Select PrimaryTeam_ID from WS_Employees where Employee_ID=2"))
@@ -198,10 +194,10 @@ Public Class TeamTests
             All.cmbEmpTmems.Text = "ALL"
             All.cmbTeamTitleTmems.Text = "Bravo"
             Assert.Equal(1, All.TblTmems.Rows.Count)
-            Click("btnDeleteTmemsAllDisplayed_Click")
+            ProgramDb.Raise(clsGlobals.frmAll2, "btnDeleteTmemsAllDisplayed_Click")
             Assert.Equal(0, Num("Select count(*) from WS_TeamMems where Team_ID=" & TeamID("Bravo")))
             Assert.Equal(2, Num("Select count(*) from WS_TeamMems"))
-            Click("btnDeleteTmemsAll_Click")
+            ProgramDb.Raise(clsGlobals.frmAll2, "btnDeleteTmemsAll_Click")
             Assert.Equal(0, Num("Select count(*) from WS_TeamMems"))
             Assert.Equal(0, Num("Select count(*) from WS_Employees where PrimaryTeam_ID<>0"))
             Assert.Equal(2, Num("Select count(*) from WS_Teams"))

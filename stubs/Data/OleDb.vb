@@ -80,8 +80,6 @@ Public Class OleDbCommand
     Public Property Connection As OleDbConnection
     Public ReadOnly Property Parameters As New OleDbParameterCollection
 
-    Public Sub New()
-    End Sub
     Public Sub New(ByVal sql As String, ByVal cnn As OleDbConnection)
         CommandText = sql
         Connection = cnn

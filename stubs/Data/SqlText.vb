@@ -204,9 +204,8 @@ Friend Module SqlText
             Case "format$", "format" : Return "vbformat(" & Args(0) & "," & Args(1) & ")"
             Case "cstr" : Return "CAST(" & Args(0) & " AS TEXT)"
             Case "ucase" : Return "upper(" & Args(0) & ")"
-            Case "lcase" : Return "lower(" & Args(0) & ")"
             Case "right" : Return "substr(" & Args(0) & ",-(" & Args(1) & "))"
-            Case "rtrim", "ltrim", "trim", "upper", "lower", "substr" : Return name & "(" & String.Join(",", Args) & ")"
+            Case "rtrim", "upper" : Return name & "(" & String.Join(",", Args) & ")"
             Case "iif" : S = Strs(1) OrElse Strs(2) : Return name & "(" & String.Join(",", Args) & ")"
             Case "cast"
                 Dim k = Find(L, "AS", a, b)
