@@ -1,8 +1,4 @@
 ' Stands in for Excel automation (Microsoft.Office.Interop.Excel): workbooks are real .xlsx files, kept through ClosedXML.
-Imports System.Drawing
-Imports System.Drawing.Printing
-Imports System.IO
-Imports System.Runtime.InteropServices
 Imports ClosedXML.Excel
 Imports XLOrientation = ClosedXML.Excel.XLPageOrientation
 
