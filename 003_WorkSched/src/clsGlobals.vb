@@ -165,7 +165,8 @@ Public Class clsGlobals
     ''' overload does not check that the Gmail details are set.
     ''' </summary>
     Public Shared Sub SetupGmailServer(ByRef smtp As SmtpClient)
-        smtp = New SmtpClient("smtp.gmail.com", "587")
+        Dim Server() As String = If(Environment.GetEnvironmentVariable("WORKSCHED_SMTP"), "smtp.gmail.com:587").Split(":"c)
+        smtp = New SmtpClient(Server(0), Server(1))
         smtp.EnableSsl = True
         Dim net As New NetworkCredential(Pref.AssignersGmailAddr, Pref.GmailPassword)
         smtp.Credentials = net
@@ -1235,7 +1236,8 @@ Public Class clsGlobals
         End If
         Try
             Cursor.Current = Cursors.WaitCursor
-            smtp = New SmtpClient("smtp.gmail.com", "587")
+            Dim Server() As String = If(Environment.GetEnvironmentVariable("WORKSCHED_SMTP"), "smtp.gmail.com:587").Split(":"c)
+            smtp = New SmtpClient(Server(0), Server(1))
             smtp.EnableSsl = True
             Dim net As New NetworkCredential(Pref.AssignersGmailAddr, Pref.GmailPassword)
             smtp.Credentials = net

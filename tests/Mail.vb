@@ -1,0 +1,67 @@
+Imports WorkSched
+
+''' <summary>
+''' The local SMTP server (stubs/Smtp/smtpd.py) on a free port with a new Maildir, WORKSCHED_SMTP pointing
+''' the program at it and a Gmail address and password in Program Preferences; all put back afterwards.
+''' </summary>
+Public Class Mail
+    Implements IDisposable
+    Public Const Sender As String = "assigner@example.com"
+    Public ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "mail_" & Guid.NewGuid.ToString("N"))
+    Private ReadOnly Server As Process
+    Private ReadOnly Saved() As String = {clsGlobals.Pref.AssignersGmailAddr, clsGlobals.Pref.GmailPassword}
+
+    Public Sub New()
+        Dim Script As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(Script, "stubs/Smtp/smtpd.py"))
+            Script = Path.GetDirectoryName(Script.TrimEnd("/"c))
+        Loop
+        Dim Free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Free.Start()
+        Dim Port As Integer = CType(Free.LocalEndpoint, Net.IPEndPoint).Port
+        Free.Stop()
+        Server = Process.Start(New ProcessStartInfo("/usr/bin/python3", String.Join(" ", {Path.Combine(Script, "stubs/Smtp/smtpd.py"), Port, Dir})) With
+                               {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+        Dim Ready = Server.StandardOutput.ReadLineAsync()
+        If Not Ready.Wait(60000) OrElse Ready.Result <> "ready" Then Dispose() : Throw New TimeoutException("The SMTP stand-in did not start")
+        Environment.SetEnvironmentVariable("WORKSCHED_SMTP", "localhost:" & Port)
+        clsGlobals.Pref.AssignersGmailAddr = Sender : clsGlobals.Pref.GmailPassword = "secret"
+    End Sub
+
+    ' The messages received so far, as their files' text; waits up to 20 s for Count of them.
+    Public Function Received(Optional ByVal Count As Integer = 1) As List(Of String)
+        Dim Until As Date = Now.AddSeconds(20)
+        Do While Now < Until AndAlso Files.Length < Count
+            Threading.Thread.Sleep(100)
+        Loop
+        Return Files.OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Select(Function(f) File.ReadAllText(f)).ToList
+    End Function
+
+    Private Function Files() As String()
+        Return If(Directory.Exists(Path.Combine(Dir, "new")), Directory.GetFiles(Path.Combine(Dir, "new")), {})
+    End Function
+
+    ' Runs Act once on the first visible form of type T that opens (a modal dialog the job shows), within 30 s.
+    Public Shared Function OnDialog(Of T As Form)(ByVal Act As Action(Of T)) As Timer
+        Dim Tm As New Timer With {.Interval = 100}, Ticks As Integer = 0
+        AddHandler Tm.Tick, Sub()
+                                Ticks += 1
+                                Dim F = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                                If F Is Nothing AndAlso Ticks < 300 Then Exit Sub
+                                Tm.Stop()
+                                If F IsNot Nothing Then Act(F)
+                            End Sub
+        Tm.Start()
+        Return Tm
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("WORKSCHED_SMTP", Nothing)
+        clsGlobals.Pref.AssignersGmailAddr = Saved(0) : clsGlobals.Pref.GmailPassword = Saved(1)
+        If Not Server.HasExited Then
+            Server.StandardInput.Close()
+            If Not Server.WaitForExit(10000) Then Server.Kill()
+        End If
+        If Directory.Exists(Dir) Then Directory.Delete(Dir, True)
+    End Sub
+End Class
