@@ -6,17 +6,127 @@ Imports WorkSched
 ''' </summary>
 Public Class EmailTests
 
+    ' Ann has an address and a password, Bob and Cal neither; site Field1 has a contact address, Field2 none. Job 1 (tomorrow) has
+    ' both of them, job 2 (in 40 days) Ann only. Schedules go to a folder of the test's own.
+    Private Shared Function Seeded() As ProgramDb
+        Dim Db As ProgramDb = ProgramDb.Opened()
+        ProgramDb.Exec("Insert into WS_Employees (DID,Firstname,Lastname,Email,InternetPassword,ActiveFlag,Cmp_ID) values (1,'Ann','Ames','ann@example.com','pw1','Y',1)")
+        ProgramDb.Exec("Insert into WS_Employees (DID,Firstname,Lastname,Email,ActiveFlag,Cmp_ID) values (2,'Bob','Brown','','Y',1)")
+        ProgramDb.Exec("Insert into WS_Employees (DID,Firstname,Lastname,ActiveFlag,Cmp_ID) values (3,'Cal','Cole','Y',1)")
+        ProgramDb.Exec("Insert into WS_Customers (DID,CustomerName,CustContactFirstName,CustContactLastName,Email,Cmp_ID) values (1,'Acme','Cy','Cole','cy@example.com',1)")
+        ProgramDb.Exec("Insert into WS_Sites (DID,Customer_ID,SiteName,SiteContactFirstname,SiteContactLastname,SiteContactEmail,Cmp_ID) values (1,1,'Field1','Sue','Sims','sue@example.com',1)")
+        ProgramDb.Exec("Insert into WS_Sites (DID,Customer_ID,SiteName,SiteContactEmail,Cmp_ID) values (2,1,'Field2','',1)")
+        ProgramDb.Exec("Insert into WS_Jobs (DID,JobTitle,Site_ID,JobStartDate,JobEndDate,Status,Cmp_ID) values (1,'Match1',1,?,?,'Scheduled',1)", Today.AddDays(1).AddHours(9), Today.AddDays(1).AddHours(11))
+        ProgramDb.Exec("Insert into WS_Jobs (DID,JobTitle,Site_ID,JobStartDate,JobEndDate,Status,Cmp_ID) values (2,'Match2',1,?,?,'Scheduled',1)", Today.AddDays(40).AddHours(9), Today.AddDays(40).AddHours(11))
+        ProgramDb.Exec("Insert into WS_Assignments (DID,Job_ID,Employee_ID,Pos,ReminderSent,Cmp_ID) values (1,1,1,1,'N',1)")
+        ProgramDb.Exec("Insert into WS_Assignments (DID,Job_ID,Employee_ID,Pos,ReminderSent,Cmp_ID) values (2,1,2,2,'N',1)")
+        ProgramDb.Exec("Insert into WS_Assignments (DID,Job_ID,Employee_ID,Pos,ReminderSent,Cmp_ID) values (3,2,1,1,'N',1)")
+        clsGlobals.XEmployees.GetItemsFromDB() : clsGlobals.XCustomers.GetItemsFromDB() : clsGlobals.XSites.GetItemsFromDB()
+        clsGlobals.XJobs.GetItemsFromDB() : clsGlobals.XAsss.GetItemsFromDB()
+        clsGlobals.frmAll2.InitAllTables()
+        clsGlobals.frmAll2.Show()
+        clsGlobals.Pref.RefExDir = Db.Dir : clsGlobals.Pref.SiteExDir = Db.Dir
+        Return Db
+    End Function
+
+    ' The schedule mail options dialog answered with the default folder, all items, no confirmations.
+    Private Shared Function MailOptions(Of T As Form)() As Timer
+        Return Mail.OnDialog(Of T)(Sub(F)
+                                       For Each C In F.Controls.OfType(Of CheckBox)
+                                           C.Checked = C.Name = "chkDefaultDirectory"
+                                       Next
+                                       F.Controls.OfType(Of Button).First(Function(b) b.Name = "btnOK").PerformClick()
+                                   End Sub)
+    End Function
+
+    ' Runs a Files ▸ Email schedule handler of the main window with its options dialog answered; the calendar
+    ' form it may open is closed afterwards.
+    Private Shared Sub MailSchedules(Of T As Form)(ByVal Handler As String)
+        Using Tm = MailOptions(Of T)()
+            ProgramDb.Raise(clsGlobals.frmMain, Handler)
+        End Using
+        If clsGlobals.Cal.fCal IsNot Nothing Then clsGlobals.Cal.fCal.Dispose() : clsGlobals.Cal.fCal = Nothing
+    End Sub
+
     <Fact>
-    Public Sub TestEmailGoesToTheTypedAddress()
-        Using Db As New ProgramDb, M As New Mail, F As New formPreferencesProg
-            F.txtAssignersEmail.Text = "typed@example.com" : F.txtGmailPassword.Text = "pw"
-            ProgramDb.Raise(F, "btnTestEmail_Click")
+    Public Sub EmployeeExcelSchedulesAreAttachedAndOnesWithoutAddressSkipped()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            MailSchedules(Of formEmpSchedMailOptions)("mnuEmailRefs_Click")
             Dim Got = M.Received()
             Assert.Single(Got)
-            Assert.Contains("To: typed@example.com", Got(0))
-            Assert.Contains("Subject: Work Scheduler Test Email", Got(0))
-            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Test Message Sent"))
-            Assert.Equal(Mail.Sender, clsGlobals.Pref.AssignersGmailAddr)
+            Assert.Equal("ann@example.com", Got(0).Header("To"))
+            Assert.Equal(clsGlobals.DBPrefs.TypeofWork & " Schedule for: Ann_Ames", Got(0).Header("Subject"))
+            Assert.Equal(File.ReadAllBytes(Path.Combine(Db.Dir, "Ann_Ames_Sched.xls")), Got(0).Attachments()("Ann_Ames_Sched.xls"))
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Missing Email Address: Brown, Bob"))
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.Contains("1 of 3 Employee Schedules were mailed"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeTextScheduleIsEmbedded()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            MailSchedules(Of formEmpSchedMailOptions)("tsmiEmailRefsText_Click")
+            Dim Got = M.Received()
+            Assert.Single(Got)
+            Assert.Equal("ann@example.com", Got(0).Header("To"))
+            Assert.StartsWith("<h1>" & clsGlobals.DBPrefs.TypeofWork & " Schedule for Ann Ames</h1>", Got(0).Body())
+            Assert.Contains("Match1", Got(0).Body())
+            Assert.Empty(Got(0).Attachments())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeCalendarsAreAttachedWhenNotEmbedded()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            clsGlobals.Pref.bEmailCalEmbed = False
+            MailSchedules(Of formEmpSchedMailOptions)("tsmiEmailRefsCal_Click")
+            clsGlobals.Pref.bEmailCalEmbed = True
+            Dim Got = M.Received()
+            Assert.Single(Got)
+            Assert.Equal("ann@example.com", Got(0).Header("To"))
+            Assert.Equal(clsGlobals.DBPrefs.TypeofWork & " Assignment Schedule Calendar for: Ann Ames", Got(0).Header("Subject"))
+            Dim Cals = Got(0).Attachments()
+            Assert.Equal(2, Cals.Count)
+            Assert.Contains("JID:1,", Text.Encoding.UTF8.GetString(Cals.First(Function(c) c.Key.Contains(Today.AddDays(1).ToString("MMMM"))).Value))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SiteExcelSchedulesGoToTheSiteContacts()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            MailSchedules(Of formSiteSchedMailOptions)("MenuItem1_Click")
+            Dim Got = M.Received()
+            Assert.Single(Got)
+            Assert.Equal("sue@example.com", Got(0).Header("To"))
+            Assert.Equal(clsGlobals.DBPrefs.TypeofWork & " Site Schedule for: Acme Field1", Got(0).Header("Subject"))
+            Assert.Equal(File.ReadAllBytes(Path.Combine(Db.Dir, "Acme Field1_Sched.xls")), Got(0).Attachments()("Acme Field1_Sched.xls"))
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Missing Email Address: Acme Field2"))
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.Contains("1 of 2 Site Schedules were mailed"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SiteTextScheduleIsEmbedded()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            MailSchedules(Of formSiteSchedMailOptions)("tsmiEmailSiteText_Click")
+            Dim Got = M.Received()
+            Assert.Single(Got)
+            Assert.Equal("sue@example.com", Got(0).Header("To"))
+            Assert.StartsWith("<h1>" & clsGlobals.DBPrefs.TypeofWork & " Site Schedule for: Acme Field1</h1>", Got(0).Body())
+            Assert.Contains("Ames, Ann", Got(0).Body())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SiteCalendarIsEmbedded()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            MailSchedules(Of formSiteSchedMailOptions)("tsmiEmailTeamsCal_Click")
+            Dim Got = M.Received()
+            Assert.Single(Got)
+            Assert.Equal("sue@example.com", Got(0).Header("To"))
+            Assert.StartsWith("<html><head><style>", Got(0).Body())
+            Assert.Contains("<h1>" & clsGlobals.DBPrefs.TypeofWork & " Assignment Schedule for: Acme Field1</h1>", Got(0).Body())
+            Assert.Contains("Ames, Ann", Got(0).Body())
         End Using
     End Sub
 End Class

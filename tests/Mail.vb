@@ -28,14 +28,55 @@ Public Class Mail
         clsGlobals.Pref.AssignersGmailAddr = Sender : clsGlobals.Pref.GmailPassword = "secret"
     End Sub
 
-    ' The messages received so far, as their files' text; waits up to 20 s for Count of them.
-    Public Function Received(Optional ByVal Count As Integer = 1) As List(Of String)
+    ' The messages received so far, in the order they came; waits up to 20 s for Count of them.
+    Public Function Received(Optional ByVal Count As Integer = 1) As List(Of Message)
         Dim Until As Date = Now.AddSeconds(20)
         Do While Now < Until AndAlso Files.Length < Count
             Threading.Thread.Sleep(100)
         Loop
-        Return Files.OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Select(Function(f) File.ReadAllText(f)).ToList
+        Return Files.OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).ThenBy(Function(f) f).Select(Function(f) New Message(File.ReadAllText(f))).ToList
     End Function
+
+    ''' <summary>A received message: its headers, and its MIME parts' headers and decoded contents.</summary>
+    Public Class Message
+        Public ReadOnly Head As String
+        Public ReadOnly Parts As New List(Of KeyValuePair(Of String, Byte()))
+
+        Public Sub New(ByVal Raw As String)
+            Raw = Raw.Replace(vbCrLf, vbLf)
+            Head = Raw.Substring(0, Raw.IndexOf(vbLf & vbLf))
+            Dim Boundary = Text.RegularExpressions.Regex.Match(Head, "boundary=""?([^"";\n]+)")
+            Dim Bodies() As String = If(Boundary.Success, Raw.Split({"--" & Boundary.Groups(1).Value}, StringSplitOptions.None), {Raw})
+            For Each B In If(Boundary.Success, Bodies.Skip(1).Take(Bodies.Length - 2), Bodies)
+                Dim h As Integer = B.IndexOf(vbLf & vbLf, 1)
+                Dim PartHead As String = B.Substring(0, h), Content As String = B.Substring(h + 2)
+                Dim Bytes() As Byte = Text.Encoding.UTF8.GetBytes(Content)
+                If PartHead.ToLower.Contains("transfer-encoding: base64") Then
+                    Bytes = Convert.FromBase64String(Content.Replace(vbLf, ""))
+                ElseIf PartHead.ToLower.Contains("quoted-printable") Then
+                    Bytes = Text.Encoding.UTF8.GetBytes(Text.RegularExpressions.Regex.Replace(Content.Replace("=" & vbLf, ""), "=([0-9A-F]{2})",
+                                                        Function(x) ChrW(Convert.ToInt32(x.Groups(1).Value, 16))))
+                End If
+                Parts.Add(New KeyValuePair(Of String, Byte())(PartHead, Bytes))
+            Next
+        End Sub
+
+        Public Function Header(ByVal Name As String) As String
+            Dim Line = Head.Split(CChar(vbLf)).FirstOrDefault(Function(l) l.StartsWith(Name & ": "))
+            Return If(Line Is Nothing, Nothing, Line.Substring(Name.Length + 2))
+        End Function
+
+        ' The text of the parts that are not attachments.
+        Public Function Body() As String
+            Return String.Concat(Parts.Where(Function(p) Not p.Key.ToLower.Contains("attachment")).Select(Function(p) Text.Encoding.UTF8.GetString(p.Value)))
+        End Function
+
+        ' The attachments by file name.
+        Public Function Attachments() As Dictionary(Of String, Byte())
+            Return Parts.Where(Function(p) p.Key.ToLower.Contains("attachment")).ToDictionary(
+                Function(p) Text.RegularExpressions.Regex.Match(p.Key, "filename=""?([^"";\n]+)").Groups(1).Value, Function(p) p.Value)
+        End Function
+    End Class
 
     Private Function Files() As String()
         Return If(Directory.Exists(Path.Combine(Dir, "new")), Directory.GetFiles(Path.Combine(Dir, "new")), {})

@@ -271,7 +271,7 @@ Partial Public Class formAllList
         Else
             frmAll2.InitAllTables()
             frmAll2.Show()
-            T = frmAll2.TblRefs
+            T = frmAll2.TblSites
         End If
 
         If bAlwaysWriteSchedules And Pref.bAlwaysExportFullSchedules Then
