@@ -129,4 +129,61 @@ Public Class EmailTests
             Assert.Contains("Ames, Ann", Got(0).Body())
         End Using
     End Sub
+
+    Private Shared Function ReminderSent() As String
+        Return String.Concat({1, 2, 3}.Select(Function(d) ProgramDb.Scalar("Select ReminderSent from WS_Assignments where DID=" & d).ToString))
+    End Function
+
+    ' Assignments 1 (Ann) and 2 (Bob, no address) start tomorrow, inside the two-day window; 3 in 40 days.
+    <Fact>
+    Public Sub ReminderCheckMailsOnlyAssignmentsInTheWindowAndMarksThoseSent()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            ProgramDb.Raise(clsGlobals.frmMain, "CheckAndSendReminderEmailsToolStripMenuItem_Click")
+            Dim Got = M.Received()
+            Assert.Single(Got)
+            Assert.Equal("ann@example.com", Got(0).Header("To"))
+            Assert.StartsWith(clsGlobals.DBPrefs.TypeofWork & " Work: Assignment Reminder: ", Got(0).Header("Subject"))
+            Assert.Contains("Match1", Got(0).Header("Subject"))
+            Assert.Contains("Match1", Got(0).Body())
+            Assert.Equal("YNN", ReminderSent())
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Employee Email Address Missing: Employee: Brown, Bob"))
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.Contains("1 of 2 Assignment Reminder Emails were sent"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithoutGmailSettingsNothingIsSent()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            clsGlobals.Pref.AssignersGmailAddr = ""
+            ProgramDb.Raise(clsGlobals.frmMain, "CheckAndSendReminderEmailsToolStripMenuItem_Click")
+            Assert.Empty(M.Received(0))
+            Assert.Equal("NNN", ReminderSent())
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Gmail Address or Password not Entered in Program Preferences.: Assigners Gmail Address or Gmail Password is not currently set"))
+        End Using
+    End Sub
+
+    ' Opening a database whose preferences ask for reminders, with the Gmail settings set, arms the timer; its
+    ' first tick (10 s) mails the reminders, then it waits an hour.
+    <Fact>
+    Public Sub ReminderTimerArmedOnOpenSendsAfterTenSeconds()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            Try
+                clsGlobals.Dbo.WriteDb("SendReminderEmail", "True")
+                clsGlobals.Dbo.CloseDB()
+                Assert.True(clsGlobals.OpenDatabase(False))
+                Assert.True(clsGlobals.frmMain.TmrReminderEmail.Enabled)
+                Dim Start As Date = Now
+                Do While Now < Start.AddSeconds(30) AndAlso M.Received(0).Count = 0
+                    Application.DoEvents() : Threading.Thread.Sleep(50)
+                Loop
+                Assert.InRange((Now - Start).TotalSeconds, 9, 30)
+                Assert.Equal("ann@example.com", M.Received().Single.Header("To"))
+                Assert.Equal("YNN", ReminderSent())
+                Assert.Equal(3600000, clsGlobals.frmMain.TmrReminderEmail.Interval)
+            Finally
+                clsGlobals.frmMain.TmrReminderEmail.Enabled = False
+                clsGlobals.frmMain.TmrReminderEmail.Interval = 10000
+            End Try
+        End Using
+    End Sub
 End Class
