@@ -7,7 +7,8 @@ Imports WorkSched
 Public Class EmailTests
 
     ' Ann has an address and a password, Bob and Cal neither; site Field1 has a contact address, Field2 none. Job 1 (tomorrow) has
-    ' both of them, job 2 (in 40 days) Ann only. Schedules go to a folder of the test's own.
+    ' both of them, job 2 (in 40 days) Ann only. The lists load as OpenDatabase loads them; schedules go to the
+    ' test's own folder.
     Private Shared Function Seeded() As ProgramDb
         Dim Db As ProgramDb = ProgramDb.Opened()
         ProgramDb.Exec("Insert into WS_Employees (DID,Firstname,Lastname,Email,InternetPassword,ActiveFlag,Cmp_ID) values (1,'Ann','Ames','ann@example.com','pw1','Y',1)")
@@ -22,7 +23,7 @@ Public Class EmailTests
         ProgramDb.Exec("Insert into WS_Assignments (DID,Job_ID,Employee_ID,Pos,ReminderSent,Cmp_ID) values (2,1,2,2,'N',1)")
         ProgramDb.Exec("Insert into WS_Assignments (DID,Job_ID,Employee_ID,Pos,ReminderSent,Cmp_ID) values (3,2,1,1,'N',1)")
         clsGlobals.XEmployees.GetItemsFromDB() : clsGlobals.XCustomers.GetItemsFromDB() : clsGlobals.XSites.GetItemsFromDB()
-        clsGlobals.XJobs.GetItemsFromDB() : clsGlobals.XAsss.GetItemsFromDB()
+        clsGlobals.XJobs.GetItemsFromDB() : clsGlobals.XAsss.GetItemsFromDB() : clsGlobals.XJobs.GetItemsFromDB()
         clsGlobals.frmAll2.InitAllTables()
         clsGlobals.frmAll2.Show()
         clsGlobals.Pref.RefExDir = Db.Dir : clsGlobals.Pref.SiteExDir = Db.Dir
@@ -30,8 +31,8 @@ Public Class EmailTests
     End Function
 
     ' The schedule mail options dialog answered with the default folder, all items, no confirmations.
-    Private Shared Function MailOptions(Of T As Form)() As Timer
-        Return Mail.OnDialog(Of T)(Sub(F)
+    Private Shared Function MailOptions(ByVal Dialog As String) As Timer
+        Return Mail.OnDialog(Dialog, Sub(F)
                                        For Each C In F.Controls.OfType(Of CheckBox)
                                            C.Checked = C.Name = "chkDefaultDirectory"
                                        Next
@@ -41,8 +42,8 @@ Public Class EmailTests
 
     ' Runs a Files ▸ Email schedule handler of the main window with its options dialog answered; the calendar
     ' form it may open is closed afterwards.
-    Private Shared Sub MailSchedules(Of T As Form)(ByVal Handler As String)
-        Using Tm = MailOptions(Of T)()
+    Private Shared Sub MailSchedules(ByVal Dialog As String, ByVal Handler As String)
+        Using Tm = MailOptions(Dialog)
             ProgramDb.Raise(clsGlobals.frmMain, Handler)
         End Using
         If clsGlobals.Cal.fCal IsNot Nothing Then clsGlobals.Cal.fCal.Dispose() : clsGlobals.Cal.fCal = Nothing
@@ -51,7 +52,7 @@ Public Class EmailTests
     <Fact>
     Public Sub EmployeeExcelSchedulesAreAttachedAndOnesWithoutAddressSkipped()
         Using Db As ProgramDb = Seeded(), M As New Mail
-            MailSchedules(Of formEmpSchedMailOptions)("mnuEmailRefs_Click")
+            MailSchedules("formEmpSchedMailOptions", "mnuEmailRefs_Click")
             Dim Got = M.Received()
             Assert.Single(Got)
             Assert.Equal("ann@example.com", Got(0).Header("To"))
@@ -65,7 +66,7 @@ Public Class EmailTests
     <Fact>
     Public Sub EmployeeTextScheduleIsEmbedded()
         Using Db As ProgramDb = Seeded(), M As New Mail
-            MailSchedules(Of formEmpSchedMailOptions)("tsmiEmailRefsText_Click")
+            MailSchedules("formEmpSchedMailOptions", "tsmiEmailRefsText_Click")
             Dim Got = M.Received()
             Assert.Single(Got)
             Assert.Equal("ann@example.com", Got(0).Header("To"))
@@ -79,7 +80,7 @@ Public Class EmailTests
     Public Sub EmployeeCalendarsAreAttachedWhenNotEmbedded()
         Using Db As ProgramDb = Seeded(), M As New Mail
             clsGlobals.Pref.bEmailCalEmbed = False
-            MailSchedules(Of formEmpSchedMailOptions)("tsmiEmailRefsCal_Click")
+            MailSchedules("formEmpSchedMailOptions", "tsmiEmailRefsCal_Click")
             clsGlobals.Pref.bEmailCalEmbed = True
             Dim Got = M.Received()
             Assert.Single(Got)
@@ -94,7 +95,7 @@ Public Class EmailTests
     <Fact>
     Public Sub SiteExcelSchedulesGoToTheSiteContacts()
         Using Db As ProgramDb = Seeded(), M As New Mail
-            MailSchedules(Of formSiteSchedMailOptions)("MenuItem1_Click")
+            MailSchedules("formSiteSchedMailOptions", "MenuItem1_Click")
             Dim Got = M.Received()
             Assert.Single(Got)
             Assert.Equal("sue@example.com", Got(0).Header("To"))
@@ -108,7 +109,7 @@ Public Class EmailTests
     <Fact>
     Public Sub SiteTextScheduleIsEmbedded()
         Using Db As ProgramDb = Seeded(), M As New Mail
-            MailSchedules(Of formSiteSchedMailOptions)("tsmiEmailSiteText_Click")
+            MailSchedules("formSiteSchedMailOptions", "tsmiEmailSiteText_Click")
             Dim Got = M.Received()
             Assert.Single(Got)
             Assert.Equal("sue@example.com", Got(0).Header("To"))
@@ -120,13 +121,95 @@ Public Class EmailTests
     <Fact>
     Public Sub SiteCalendarIsEmbedded()
         Using Db As ProgramDb = Seeded(), M As New Mail
-            MailSchedules(Of formSiteSchedMailOptions)("tsmiEmailTeamsCal_Click")
+            MailSchedules("formSiteSchedMailOptions", "tsmiEmailTeamsCal_Click")
             Dim Got = M.Received()
             Assert.Single(Got)
             Assert.Equal("sue@example.com", Got(0).Header("To"))
             Assert.StartsWith("<html><head><style>", Got(0).Body())
             Assert.Contains("<h1>" & clsGlobals.DBPrefs.TypeofWork & " Assignment Schedule for: Acme Field1</h1>", Got(0).Body())
             Assert.Contains("Ames, Ann", Got(0).Body())
+        End Using
+    End Sub
+
+    ' The list picker answered with nothing ticked: all its rows.
+    Private Shared Function PickAll() As Timer
+        Return Mail.OnDialog("frmPick", Sub(F) CType(F.AcceptButton, Button).PerformClick())
+    End Function
+
+    <Fact>
+    Public Sub InternetPasswordsGoToTheEmployeesWithAddressAndPassword()
+        Using Db As ProgramDb = Seeded(), M As New Mail, Pick = PickAll()
+            ProgramDb.Raise(clsGlobals.frmMain, "tsmiEmailRefsInternetPasswords_Click")
+            Dim Got = M.Received()
+            Assert.Single(Got)
+            Assert.Equal("ann@example.com", Got(0).Header("To"))
+            Assert.Equal(clsGlobals.DBPrefs.TypeofWork & " Schedule Internet Access for: Ames, Ann", Got(0).Header("Subject"))
+            Assert.Contains("Company Code: " & clsGlobals.Company_Code & "<br />Username: Ames, Ann<br />Password: pw1", Got(0).Body())
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.Contains("1 of 3 Employee Internet Passwords were mailed"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CurrentDatabaseCopyIsAttached()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            clsGlobals.Pref.DBDir = Db.Dir
+            ProgramDb.Raise(clsGlobals.frmMain, "tsmiCurrentDatabase_Click")
+            Dim Got = M.Received()
+            Assert.Single(Got)
+            Assert.Equal("support@brightmoor.example", Got(0).Header("To"))
+            Assert.Equal("Work Scheduler Database for " & clsGlobals.DBPrefs.TypeofWork & " Company_Code: " & clsGlobals.Company_Code, Got(0).Header("Subject"))
+            Assert.Equal(File.ReadAllBytes(Path.Combine(Db.Dir, "UploadDB.mdb")), Got(0).Attachments()("UploadDB.mdb"))
+            Assert.Equal(File.ReadAllBytes(clsGlobals.Dbo.DbName).Length, Got(0).Attachments()("UploadDB.mdb").Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GroupEmailGoesToTheSelectedEmployeesSiteAndCustomerContacts()
+        Using Db As ProgramDb = Seeded(), M As New Mail, Pick = PickAll(), F As New formEmail
+            F.Show()
+            F.txtEmailSubject.Text = "Season start" : F.txtAddMessage.Text = "See you on Monday."
+            ProgramDb.Raise(F, "btnSelectRefs_Click") : ProgramDb.Raise(F, "btnSelectCoaches_Click") : ProgramDb.Raise(F, "btnSelectADs_Click")
+            ProgramDb.Raise(F, "btnPreview_Click")
+            ProgramDb.Raise(F, "btnSend_Click")
+            Dim Got = M.Received()
+            Assert.Single(Got)
+            Assert.Equal("ann@example.com, sue@example.com, cy@example.com", Got(0).Header("To"))
+            Assert.Equal("Season start", Got(0).Header("Subject"))
+            Assert.Equal("See you on Monday.", Got(0).Body().Trim)
+            Assert.Contains("Season start: See you on Monday.", Db.Boxes.Shown)
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Employees with no Email Address") AndAlso b.Contains("Bob Brown"))
+        End Using
+    End Sub
+
+    ' The job and assignment mail dialog sends as it opens: one mail, the job offered.
+    Private Shared Function SendJobMail() As Timer
+        Return Mail.OnDialog("formEmpJobEmail", Sub(F) CType(F.Controls.Find("btnSend", True)(0), Button).PerformClick())
+    End Function
+
+    <Fact>
+    Public Sub JobDialogMailsTheAssignedEmployeesWithAnAddress()
+        Using Db As ProgramDb = Seeded(), M As New Mail, Send = SendJobMail(), F = JobForm(1)
+            ProgramDb.Raise(F, "btnEMR_Click")
+            Dim Got = M.Received()
+            Assert.Single(Got)
+            Assert.Equal("ann@example.com", Got(0).Header("To"))
+            Assert.Equal(clsGlobals.DBPrefs.TypeofWork & " Job: " & clsGlobals.XJobs.oItems(1).Text, Got(0).Header("Subject"))
+            Assert.Contains("Attention: Ames, Ann<br />", Got(0).Body())
+            Assert.Contains("has been Assigned to you.", Got(0).Body())
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Missing Email Address: Brown, Bob"))
+            Assert.True(F.chkNAll.Checked)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AssignmentDialogMailsItsEmployee()
+        Using Db As ProgramDb = Seeded(), M As New Mail, Send = SendJobMail(), F = AssForm(3)
+            ProgramDb.Raise(F, "btnEMR_Click")
+            Dim Got = M.Received()
+            Assert.Single(Got)
+            Assert.Equal("ann@example.com", Got(0).Header("To"))
+            Assert.Contains("Match2", Got(0).Header("Subject"))
+            Assert.True(F.chkNRef1.Checked)
         End Using
     End Sub
 

@@ -36,25 +36,6 @@ Public Class JobAssignmentTests
         Return J.ItemID
     End Function
 
-    ' The dialog as clsJob.Show sets it up; shown modeless so the test can fill it.
-    Private Shared Function JobForm(ByVal ID As Integer) As formJobAddEdit
-        Dim F As New formJobAddEdit With {.fMain = clsGlobals.frmMain}
-        clsGlobals.frmJob = F
-        F.bLoaded = False : F.Setup() : F.bLoaded = True
-        F.ShowItem = ID
-        F.Show()
-        Return F
-    End Function
-
-    Private Shared Function AssForm(ByVal ID As Integer) As formAssAddEdit
-        Dim F As New formAssAddEdit With {.fMain = clsGlobals.frmMain}
-        clsGlobals.frmAss = F
-        F.bLoaded = False : F.Setup() : F.bLoaded = True
-        F.ShowItem = ID
-        F.Show()
-        Return F
-    End Function
-
     Private Shared Function Scalar(ByVal Sql As String) As String
         Return clsGlobals.Dbo.GetTab(Sql, "T").Rows(0)(0).ToString
     End Function

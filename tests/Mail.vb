@@ -82,15 +82,14 @@ Public Class Mail
         Return If(Directory.Exists(Path.Combine(Dir, "new")), Directory.GetFiles(Path.Combine(Dir, "new")), {})
     End Function
 
-    ' Runs Act once on the first visible form of type T that opens (a modal dialog the job shows), within 30 s.
-    Public Shared Function OnDialog(Of T As Form)(ByVal Act As Action(Of T)) As Timer
-        Dim Tm As New Timer With {.Interval = 100}, Ticks As Integer = 0
+    ' While the returned timer lives, Act runs once on each visible form of the named type that opens (a modal
+    ' dialog the job shows), so the test's own code closes it.
+    Public Shared Function OnDialog(ByVal TypeName As String, ByVal Act As Action(Of Form)) As Timer
+        Dim Tm As New Timer With {.Interval = 100}, Done As New HashSet(Of Form)
         AddHandler Tm.Tick, Sub()
-                                Ticks += 1
-                                Dim F = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
-                                If F Is Nothing AndAlso Ticks < 300 Then Exit Sub
-                                Tm.Stop()
-                                If F IsNot Nothing Then Act(F)
+                                For Each F In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.GetType.Name = TypeName AndAlso Done.Add(x)).ToList
+                                    Act(F)
+                                Next
                             End Sub
         Tm.Start()
         Return Tm

@@ -65,3 +65,25 @@ Public Class ProgramDb
         Directory.Delete(Dir, True)
     End Sub
 End Class
+
+''' <summary>The job and assignment dialogs, set up as the program opens them, for the tests of either.</summary>
+Public Module Dialogs
+    ' The dialog as clsJob.Show sets it up; shown modeless so the test can fill it.
+    Public Function JobForm(ByVal ID As Integer) As formJobAddEdit
+        Dim F As New formJobAddEdit With {.fMain = clsGlobals.frmMain}
+        clsGlobals.frmJob = F
+        F.bLoaded = False : F.Setup() : F.bLoaded = True
+        F.ShowItem = ID
+        F.Show()
+        Return F
+    End Function
+
+    Public Function AssForm(ByVal ID As Integer) As formAssAddEdit
+        Dim F As New formAssAddEdit With {.fMain = clsGlobals.frmMain}
+        clsGlobals.frmAss = F
+        F.bLoaded = False : F.Setup() : F.bLoaded = True
+        F.ShowItem = ID
+        F.Show()
+        Return F
+    End Function
+End Module
