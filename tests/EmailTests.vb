@@ -213,6 +213,48 @@ Public Class EmailTests
         End Using
     End Sub
 
+    ' With the Database Preferences asking for them, saving a new job mails its employees, deleting it tells them.
+    <Fact>
+    Public Sub JobSavedOrDeletedInItsDialogMailsItsEmployees()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            clsGlobals.DBPrefs.bSendAssignmentEmails = True : clsGlobals.DBPrefs.bSendDeletedAssignmentEmails = True
+            Using F = JobForm(0)
+                F.cmbCustomerSite.Text = "Acme Field1"
+                F.txtJobTitle.Text = "Match3"
+                F.lbEmpAssigned.Items.Add("Ames, Ann")
+                F.cmdSave.PerformClick()
+                F.ShowItem = CInt(ProgramDb.Scalar("Select Job_ID from WS_Jobs where JobTitle='Match3'"))
+                F.cmdDelete.PerformClick()
+            End Using
+            Dim Got = M.Received(2)
+            Assert.Equal({"ann@example.com", "ann@example.com"}, Got.Select(Function(g) g.Header("To")))
+            Dim Work As String = clsGlobals.DBPrefs.TypeofWork & " Work: "
+            Assert.StartsWith(Work & "New Assignment: Match3", Got(0).Header("Subject"))
+            Assert.StartsWith(Work & "Job Canceled: Match3", Got(1).Header("Subject"))
+            Assert.Equal(0, CInt(ProgramDb.Scalar("Select count(*) from WS_Jobs where JobTitle='Match3'")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AssignmentDeletedOrAddedInItsDialogMailsItsEmployee()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            clsGlobals.DBPrefs.bSendAssignmentEmails = True : clsGlobals.DBPrefs.bSendDeletedAssignmentEmails = True
+            Using F = AssForm(3)
+                F.cmdDelete.PerformClick()
+                F.ShowItem = 0
+                F.cmbJobTitle.Text = clsGlobals.XJobs.oItems(2).Text
+                F.cmbEmp.Text = "Ames, Ann"
+                F.cmdSave.PerformClick()
+            End Using
+            Dim Got = M.Received(2)
+            Assert.Equal({"ann@example.com", "ann@example.com"}, Got.Select(Function(g) g.Header("To")))
+            Dim Work As String = clsGlobals.DBPrefs.TypeofWork & " Work: "
+            Assert.StartsWith(Work & "Unassigned from Job: Match2", Got(0).Header("Subject"))
+            Assert.StartsWith(Work & "New Assignment: Match2", Got(1).Header("Subject"))
+            Assert.Equal("Y", ProgramDb.Scalar("Select Notified from WS_Assignments where Job_ID=2 and Employee_ID=1"))
+        End Using
+    End Sub
+
     Private Shared Function ReminderSent() As String
         Return String.Concat({1, 2, 3}.Select(Function(d) ProgramDb.Scalar("Select ReminderSent from WS_Assignments where DID=" & d).ToString))
     End Function
