@@ -255,6 +255,27 @@ Public Class EmailTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CalendarFormMailsTheMonthShownThenAllMonths()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            clsGlobals.Cal.Showform()
+            With clsGlobals.Cal.fCal
+                .cmbRefAsss.SelectedIndex = 0 : .cmbSiteAsss.SelectedIndex = 0 : .rbAssignments.Checked = True
+                .cmbRefAsss.Text = "Ames, Ann"
+                ProgramDb.Raise(clsGlobals.Cal.fCal, "tsbEmail_Click")
+                ProgramDb.Raise(clsGlobals.Cal.fCal, "tsmiEmail_Click")
+                .Dispose()
+            End With
+            clsGlobals.Cal.fCal = Nothing
+            Dim Got = M.Received(2)
+            Assert.Equal({"ann@example.com", "ann@example.com"}, Got.Select(Function(g) g.Header("To")))
+            Assert.Equal(clsGlobals.DBPrefs.TypeofWork & " Assignment Schedule Calendar for: Ann Ames", Got(0).Header("Subject"))
+            Assert.Equal({1, 2}, Got.Select(Function(g) g.Body().Split({"<h2>"}, StringSplitOptions.None).Length - 1))
+            Assert.Contains("JID:1,", Got(1).Body())
+            Assert.Contains("JID:2,", Got(1).Body())
+        End Using
+    End Sub
+
     Private Shared Function ReminderSent() As String
         Return String.Concat({1, 2, 3}.Select(Function(d) ProgramDb.Scalar("Select ReminderSent from WS_Assignments where DID=" & d).ToString))
     End Function
