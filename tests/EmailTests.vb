@@ -276,6 +276,31 @@ Public Class EmailTests
         End Using
     End Sub
 
+    ' The All List deletes: assignment 3 (Ann on Match2) from the Assignments tab, then job 1 from the Jobs tab.
+    <Fact>
+    Public Sub AllListDeletesMailTheEmployeesOfTheDeletedAssignmentAndJob()
+        Using Db As ProgramDb = Seeded(), M As New Mail
+            clsGlobals.DBPrefs.bSendDeletedAssignmentEmails = True
+            With clsGlobals.frmAll2
+                .TC.SelectedTab = .AsssTab
+                .DGAsss.ClearSelection()
+                .DGAsss.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = 3).Selected = True
+                .btnDeleteAsss.PerformClick()
+                .TC.SelectedTab = .JobsTab
+                .DGJobs.ClearSelection()
+                .DGJobs.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = 1).Selected = True
+                .btnDeleteJobs.PerformClick()
+            End With
+            Dim Got = M.Received(2)
+            Assert.Equal(2, Got.Count)
+            Dim Work As String = clsGlobals.DBPrefs.TypeofWork & " Work: "
+            Assert.Equal("ann@example.com", Got(0).Header("To"))
+            Assert.StartsWith(Work & "Unassigned from Job: Match2", Got(0).Header("Subject"))
+            Assert.Equal("ann@example.com", Got(1).Header("To"))
+            Assert.StartsWith(Work & "Job Canceled: Match1", Got(1).Header("Subject"))
+        End Using
+    End Sub
+
     Private Shared Function ReminderSent() As String
         Return String.Concat({1, 2, 3}.Select(Function(d) ProgramDb.Scalar("Select ReminderSent from WS_Assignments where DID=" & d).ToString))
     End Function
