@@ -20,7 +20,7 @@ Public Class Mail
         Free.Start()
         Dim Port As Integer = CType(Free.LocalEndpoint, Net.IPEndPoint).Port
         Free.Stop()
-        Server = Process.Start(New ProcessStartInfo("/usr/bin/python3", String.Join(" ", {Path.Combine(Script, "stubs/Smtp/smtpd.py"), Port, Dir})) With
+        Server = Process.Start(New ProcessStartInfo("/usr/bin/python3", String.Format("""{0}"" {1} ""{2}""", Path.Combine(Script, "stubs/Smtp/smtpd.py"), Port, Dir)) With
                                {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
         Dim Ready = Server.StandardOutput.ReadLineAsync()
         If Not Ready.Wait(60000) OrElse Ready.Result <> "ready" Then Dispose() : Throw New TimeoutException("The SMTP stand-in did not start")
