@@ -9,6 +9,9 @@ Public Class Ui
     Implements IDisposable
     Public ReadOnly Shown As New List(Of String)
     Public Answer As String
+    ' A file dialog shown while FileName is set gets that name and is closed with its Open button.
+    Public FileName As String
+    Private Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
     Private WithEvents Tm As New System.Windows.Forms.Timer With {.Interval = 25}
 
     Public Sub New(Optional ByVal Answer As String = "OK")
@@ -23,6 +26,13 @@ Public Class Ui
             Dim B = Btns.FirstOrDefault(Function(x) x.Text.Replace("&", "") = Answer)
             If B Is Nothing Then B = Btns.FirstOrDefault
             If B Is Nothing Then Fm.Close() Else B.PerformClick()
+        Next
+        For Each Fm As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name = "DialogForm" And FileName IsNot Nothing).ToList
+            Dim Dlg = TryCast(Fm.GetType.GetField("owner", Flags).GetValue(Fm), FileDialog)
+            If Dlg Is Nothing Then Continue For
+            Shown.Add(Fm.Text & ": " & FileName)
+            CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Dlg), ComboBox).Text = FileName
+            CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dlg), Button).PerformClick()
         Next
     End Sub
 

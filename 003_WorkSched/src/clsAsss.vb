@@ -219,7 +219,7 @@ Public Class clsAsss
                         ' Only the first 15 skipped rows are listed. The 16th adds "plus more..."
                         ' and later ones are only counted.
                         If (NNotAdded <= 15) Then
-                            MessItemsNotAdded += InputRow(0).ToString + " " + InputRow(1).ToString + " " + InputRow(2).ToString + vbCrLf
+                            MessItemsNotAdded += GetFirst3Columns()
                         ElseIf (NNotAdded = 16) Then
                             MessItemsNotAdded += "plus more..." & vbCrLf
                         End If
@@ -258,7 +258,9 @@ Public Class clsAsss
                         G.ItemID = 0
                         G.JobTitle = tmp
                         ' A job that is not found by its title is added at once, so later columns
-                        ' write onto a job that is already in the list.
+                        ' write onto a job that is already in the list. It takes its DID as the
+                        ' assignments do.
+                        XJobs.bCreateNextDIDs = bCreateNextDIDs
                         XJobs.AddItem(G, NJobsAlreadyExist, JobAddMess, NJobsAdded, MessJobsAdded)
                     End If
                     ANew.Job_ID = G.ItemID

@@ -189,11 +189,11 @@ Public Class clsEmployees : Inherits clsItems
                         End If
                     Next
                     If INew.TextARaw.Length > 0 Then
-                        ' AddItem runs first so the employee exists before its unavailable days
-                        ' are attached through ENew.
-                        AddItem(INew, NAlreadyExist, MessItemsAlreadyExist, NAdded, MessItemsAdded) ' Set item and 'Add' it to list in memory
+                        ' The unavailable days are attached to ENew first, so AddItem's AddtoDB
+                        ' writes them with the new employee.
                         'Read UnAvailableDays table; Add UnAvailableDays of employee in db
                         If ImpDataSrc = DSrc.AccessSS Then AddUnAvailableDays(IDinDb2, ENew)
+                        AddItem(INew, NAlreadyExist, MessItemsAlreadyExist, NAdded, MessItemsAdded) ' Set item and 'Add' it to list in memory
                     Else
                         NNotAdded += 1
                         ' Only the first 15 rejected rows are listed. For example, 20 rejected

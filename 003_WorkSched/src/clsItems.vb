@@ -598,7 +598,9 @@ Public MustInherit Class clsItems
         Dim Item1 As clsItem = Nothing
         If NoWrite Then
 
-        ElseIf Not Me.FindItemWithText(IAdd.TextA, Item1) Then
+            ' A job's text carries its DID, which an earlier import may have renumbered, so a job is
+            ' also found by its title, the key GetItemIDFromDB reads the new row back by.
+        ElseIf Not Me.FindItemWithText(IAdd.TextA, Item1) And (Not TypeOf IAdd Is clsJob OrElse XJobs.IsJobTitleUnique(CType(IAdd, clsJob).JobTitle, New clsJob)) Then
             ' Count includes the placeholder, so with LimMax 20 adding stops once 20 real records
             ' are held.
             If (bLimitedVersion = False) Or LimMax = 0 Or Me.oItems.Count <= LimMax Then

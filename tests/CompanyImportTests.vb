@@ -1,0 +1,112 @@
+Imports WorkSched
+Imports WorkSched.clsGlobals
+
+''' <summary>Database > Import > Company from an Access and a SQL Server database; Import > Assignments from a text file.</summary>
+Public Class CompanyImportTests
+
+    ' A company of every list in Db, with an unavailable day, a photo, a preference and an announcement; the DID counters as the program keeps them.
+    Private Shared Sub Seed(ByVal Db As WSCode.clsDbo)
+        Dim D As Date = #3/5/2027 9:00:00 AM#
+        For Each Stmt As String In {"Insert into WS_Teams (Cmp_ID,DID,TeamLead_ID,TeamTitle,TeamType) values (1,1,1,'Red','A')",
+                "Insert into WS_Employees (Cmp_ID,DID,Firstname,Lastname,PrimaryTeam_ID) values (1,1,'Ann','Lee',1)",
+                "Insert into WS_Employees (Cmp_ID,DID,Firstname,Lastname,PrimaryTeam_ID) values (1,2,'Bob','Ray',0)",
+                "Insert into WS_TeamMems (Cmp_ID,DID,Team_ID,Employee_ID) values (1,1,1,1)",
+                "Insert into WS_Customers (Cmp_ID,DID,CustomerName) values (1,1,'Acme')",
+                "Insert into WS_Sites (Cmp_ID,DID,Customer_ID,SiteName) values (1,1,1,'Depot')",
+                "Insert into WS_Jobs (Cmp_ID,DID,Site_ID,Team_ID,JobTitle,JobStartDate,JobEndDate,Status,FlatRateFee,Comments) values (1,1,1,0,'Clean'," &
+                    Db.SqlDateTime(D) & "," & Db.SqlDateTime(D.AddHours(2)) & ",'Open',0,'')",
+                "Insert into WS_Assignments (Cmp_ID,DID,Job_ID,Employee_ID,Pos,Paid,HoursWorked,EmpHrlyRate,FlatRateFee) values (1,1,1,1,1,'N',2,10,0)",
+                "Insert into WS_Assignments (Cmp_ID,DID,Job_ID,Employee_ID,Pos,Paid,HoursWorked,EmpHrlyRate,FlatRateFee) values (1,2,1,2,2,'N',2,10,0)",
+                "Insert into WS_UnAvailableDays (Cmp_ID,Employee_ID,UnAvailableDay,PartialDay,StartTime,EndTime) values (1,1," &
+                    Db.SqlDate(D.AddDays(1)) & ",0," & Db.SqlDateTime(D.AddDays(1)) & "," & Db.SqlDateTime(D.AddDays(1)) & ")",
+                "Insert into WS_Announcements (Cmp_ID,EmpAuthor_ID,Ann_Date,Message,Ann_Hide) values (1,1," & Db.SqlDateTime(D) & ",'Hello','N')"}
+            Db.GenNonQuerySql(Stmt)
+        Next
+        Db.SaveImageToDatabase(New Bitmap(7, 5), 1)
+        Db.Cmp_ID = 1
+        Db.WriteDb("State", "NY")
+        Db.SetMaxDIDs()
+    End Sub
+
+    ' The row count of each table, in the order Seed fills them.
+    Private Shared Function Counts() As Integer()
+        Return {"Teams", "Employees", "TeamMems", "Customers", "Sites", "Jobs", "Assignments", "UnAvailableDays", "Announcements"}.Select(
+            Function(T) CInt(ProgramDb.Scalar("Select count(*) from WS_" & T))).ToArray
+    End Function
+
+    <Fact>
+    Public Sub CompanyFromSqlServerCopiesEveryListDayPhotoPreferenceAndAnnouncement()
+        Using Db As ProgramDb = ProgramDb.Opened(), Tm As New Timer With {.Interval = 50}
+            Environment.SetEnvironmentVariable("WORKSCHED_SQLSERVER_ROOT", Path.Combine(Db.Dir, "ss"))
+            Dim Src As New WSCode.clsDbo With {.bIsDbSqlServer = True, .SSServer = "srv", .DbName = "Sched", .Display_mmddyy = Pref.Display_mmddyy,
+                .strCnn = "Provider=SQLOLEDB;Data Source=srv;Initial Catalog=Sched;Integrated Security=SSPI;", .strSSCnn = "Data Source=srv;Initial Catalog=Sched;Integrated Security=SSPI;"}
+            Src.CreateDatabase(True)
+            Src.Open()
+            Seed(Src)
+            Src.CloseDB()
+            ' The login dialog the import opens is filled and closed with OK.
+            AddHandler Tm.Tick, Sub()
+                                    Dim F = Application.OpenForms.OfType(Of formSSLogin).FirstOrDefault
+                                    If F Is Nothing Then Return
+                                    Tm.Stop()
+                                    F.txtServer.Text = "srv" : F.txtDatabase.Text = "Sched" : F.chkIntegratedSecurity.Checked = True
+                                    F.btnOK.PerformClick()
+                                End Sub
+            Tm.Start()
+            ProgramDb.Raise(frmMain, "tsmiImportCompanySS_Click")
+            Assert.Equal({1, 2, 1, 1, 1, 1, 2, 1, 1}, Counts())
+            Assert.Equal(New Size(7, 5), Dbo.GetImageFromDatabase(CInt(ProgramDb.Scalar("Select Employee_ID from WS_Employees where Lastname='Lee'"))).Size)
+            Assert.Equal("NY", Dbo.ReadDb("State", ""))
+            Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("Imported Completed: Database: srv Sched"))
+            Assert.DoesNotContain(Db.Boxes.Shown, Function(s) s.StartsWith("Unexpected exception"))
+        End Using
+    End Sub
+
+    ' The company already holds a job of its own, so the imported job is renumbered; a second import finds every row already there.
+    <Fact>
+    Public Sub CompanyFromAccessIntoACompanyHoldingRowsCountsThemAsExisting()
+        Using Db As ProgramDb = ProgramDb.Opened()
+            Seed(Dbo)
+            Dim Src As String = Path.Combine(Db.Dir, "Src.mdb")
+            File.Copy(Dbo.DbName, Src)
+            frmAll2.InitAllItemsTables()
+            ClearCompany()
+            Dbo.GenNonQuerySql("Insert into WS_Jobs (Cmp_ID,DID,Site_ID,Team_ID,JobTitle,JobStartDate,JobEndDate,Status,FlatRateFee,Comments) values (1,1,0,0,'Mop'," &
+                               Dbo.SqlDateTime(#3/5/2027#) & "," & Dbo.SqlDateTime(#3/5/2027#) & ",'Open',0,'')")
+            frmAll2.InitAllItemsTables()
+            Db.Boxes.Answer = "No" ' keep the company's rows
+            Db.Boxes.FileName = Src
+            ProgramDb.Raise(frmMain, "tsmiImportCompanyAccess_Click")
+            Assert.Equal({1, 2, 1, 1, 1, 2, 2, 1, 1}, Counts())
+            Assert.Equal(2, CInt(ProgramDb.Scalar("Select DID from WS_Jobs where JobTitle='Clean'")))
+
+            Db.Boxes.Shown.Clear()
+            ProgramDb.Raise(frmMain, "tsmiImportCompanyAccess_Click")
+            Assert.Equal({1, 2, 1, 1, 1, 2, 2, 1}, Counts().Take(8))
+            Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("2 Employees already Exist in the Database."))
+            Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("1 Jobs already Exist in the Database."))
+            Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("2 Assignments already Exist in the Database."))
+            Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("Imported Completed: "))
+        End Using
+    End Sub
+
+    ' A row with no employee is skipped and listed by its own first columns.
+    <Fact>
+    Public Sub AssignmentsFromTextCreateTheMissingJobCustomerSiteAndEmployee()
+        Using Db As ProgramDb = ProgramDb.Opened()
+            Db.Boxes.FileName = Path.Combine(Db.Dir, "asss.txt")
+            File.WriteAllLines(Db.Boxes.FileName, {"JobTitle,CustomerName,SiteName,JobStartDate,JobStartTime,JobEndDate,JobEndTime,Employee",
+                                                   "Paint,Zeta,Yard,03/08/27,9:00 AM,03/08/27,11:00 AM,Dunn Cy",
+                                                   "Sweep,Zeta,Yard,03/09/27,9:00 AM,03/09/27,11:00 AM,"})
+            ProgramDb.Raise(frmMain, "tsmiImportAssignmentsText_Click")
+            Dim Job As Integer = CInt(ProgramDb.Scalar("Select J.Job_ID from (WS_Jobs J inner join WS_Sites S on J.Site_ID=S.Site_ID) inner join WS_Customers C on S.Customer_ID=C.Customer_ID " &
+                                                       "where J.JobTitle='Paint' and S.SiteName='Yard' and C.CustomerName='Zeta'"))
+            Assert.Equal(#3/8/2027 9:00:00 AM#, CDate(ProgramDb.Scalar("Select JobStartDate from WS_Jobs where Job_ID=" & Job)))
+            Assert.NotEqual(0, CInt(ProgramDb.Scalar("Select DID from WS_Jobs where Job_ID=" & Job)))
+            Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_Assignments A inner join WS_Employees E on A.Employee_ID=E.Employee_ID " &
+                                                  "where A.Job_ID=" & Job & " and E.Lastname='Dunn' and E.Firstname='Cy'")))
+            Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_Assignments")))
+            Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("1 Assignments Not Added because they did not have Title/Name.: ") AndAlso s.Contains("Sweep Zeta"))
+        End Using
+    End Sub
+End Class
