@@ -81,6 +81,7 @@ Public Class CompanyImportTests
             Assert.Equal(2, CInt(ProgramDb.Scalar("Select DID from WS_Jobs where JobTitle='Clean'")))
 
             Db.Boxes.Shown.Clear()
+            Db.Boxes.FileName = Src
             ProgramDb.Raise(frmMain, "tsmiImportCompanyAccess_Click")
             Assert.Equal({1, 2, 1, 1, 1, 2, 2, 1}, Counts().Take(8))
             Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("2 Employees already Exist in the Database."))

@@ -9,7 +9,7 @@ Public Class Ui
     Implements IDisposable
     Public ReadOnly Shown As New List(Of String)
     Public Answer As String
-    ' A file dialog shown while FileName is set gets that name and is closed with its Open button.
+    ' The next file dialog gets this name and its Open button (then it is cleared); a dialog that refuses the name is closed.
     Public FileName As String
     Private Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
     Private WithEvents Tm As New System.Windows.Forms.Timer With {.Interval = 25}
@@ -32,7 +32,13 @@ Public Class Ui
             If Dlg Is Nothing Then Continue For
             Shown.Add(Fm.Text & ": " & FileName)
             CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Dlg), ComboBox).Text = FileName
-            CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dlg), Button).PerformClick()
+            FileName = Nothing
+            ' Pressed after this tick, so a box the dialog shows is answered by the next one.
+            Dim Open = CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dlg), Button)
+            Fm.BeginInvoke(Sub()
+                               Open.PerformClick()
+                               If Fm.Visible Then Fm.Close()
+                           End Sub)
         Next
     End Sub
 
