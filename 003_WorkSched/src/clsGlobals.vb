@@ -1421,6 +1421,14 @@ Public Class clsGlobals
                 ProcessToPrint.Verb = "PrintTo"
                 ProcessToPrint.Arguments = printer
             End If
+            ' Mono on Unix has no shell verbs: the file goes to the same printer through CUPS, and a
+            ' job that lp refuses fails here as a file without the verb does on Windows.
+            If Environment.OSVersion.Platform = PlatformID.Unix And ProcessToPrint.FileName <> "" Then
+                Dim Lp As Process = Process.Start(New ProcessStartInfo("lp", "-d """ & printer & """ """ & Filename & """") With {.UseShellExecute = False})
+                Lp.WaitForExit()
+                If Lp.ExitCode <> 0 Then Throw New Exception("lp exit code " & Lp.ExitCode)
+                Exit Sub
+            End If
             System.Diagnostics.Process.Start(ProcessToPrint)
         Catch ex As Exception
             MessageBox.Show("Problem printing in PrintFile")
