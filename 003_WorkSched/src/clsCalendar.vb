@@ -150,7 +150,9 @@ Public Class clsCalendar
             MText((d + 1).ToString, Bx, 0, DayFont)
             MText(String.Join(vbCrLf, DayTexts(D0.AddDays(d), False)), Bx, DayFont.font.Height, TextFont)
         Next
-        If Not bPrint Then fCal.DisplayForm()
+        ' The bitmap's Graphics is released once the month is drawn: left to the finalizer, it can
+        ' outlive the bitmap after the bitmap was printed, and the program crashes as it ends.
+        If Not bPrint Then PlotObj.Dispose() : fCal.DisplayForm()
     End Sub
 
     Private Sub MText(ByVal s As String, ByVal Bx As clsBox, ByVal IDown As Integer, ByVal F As clsFont)

@@ -1421,10 +1421,11 @@ Public Class clsGlobals
                 ProcessToPrint.Verb = "PrintTo"
                 ProcessToPrint.Arguments = printer
             End If
-            ' Mono on Unix has no shell verbs: the file goes to the same printer through CUPS, and a
-            ' job that lp refuses fails here as a file without the verb does on Windows.
+            ' Mono on Unix has no shell verbs: the file goes to the same printer through CUPS (lp takes
+            ' the path with / for the \ the code builds it with), and a job that lp refuses fails here
+            ' as a file without the verb does on Windows.
             If Environment.OSVersion.Platform = PlatformID.Unix And ProcessToPrint.FileName <> "" Then
-                Dim Lp As Process = Process.Start(New ProcessStartInfo("lp", "-d """ & printer & """ """ & Filename & """") With {.UseShellExecute = False})
+                Dim Lp As Process = Process.Start(New ProcessStartInfo("lp", "-d """ & printer & """ """ & Filename.Replace("\", "/") & """") With {.UseShellExecute = False})
                 Lp.WaitForExit()
                 If Lp.ExitCode <> 0 Then Throw New Exception("lp exit code " & Lp.ExitCode)
                 Exit Sub
