@@ -8,15 +8,14 @@ Imports System.Text.RegularExpressions
 ''' and 20 Apr 2026, Bob Ray job Paint at Acme South on 5 Mar.
 ''' </summary>
 Public Class PrintTests
+    Implements IDisposable
 
     Private Shared Sub Seed(ByVal Db As ProgramDb)
-        For Each Stmt As String In {"Insert into WS_Employees (DID,Firstname,Lastname,ActiveFlag,Cmp_ID) values (1,'Ann','Lee','Y',1)",
-                                    "Insert into WS_Employees (DID,Firstname,Lastname,ActiveFlag,Cmp_ID) values (2,'Bob','Ray','Y',1)",
-                                    "Insert into WS_Customers (DID,CustomerName,Cmp_ID) values (1,'Acme',1)",
-                                    "Insert into WS_Sites (DID,Customer_ID,SiteName,Cmp_ID) values (1,1,'North',1)",
-                                    "Insert into WS_Sites (DID,Customer_ID,SiteName,Cmp_ID) values (2,1,'South',1)"}
-            Dbo.GenNonQuerySql(Stmt)
-        Next
+        ProgramDb.Exec("Insert into WS_Employees (DID,Firstname,Lastname,ActiveFlag,Cmp_ID) values (1,'Ann','Lee','Y',1)")
+        ProgramDb.Exec("Insert into WS_Employees (DID,Firstname,Lastname,ActiveFlag,Cmp_ID) values (2,'Bob','Ray','Y',1)")
+        ProgramDb.Exec("Insert into WS_Customers (DID,CustomerName,Cmp_ID) values (1,'Acme',1)")
+        ProgramDb.Exec("Insert into WS_Sites (DID,Customer_ID,SiteName,Cmp_ID) values (1,1,'North',1)")
+        ProgramDb.Exec("Insert into WS_Sites (DID,Customer_ID,SiteName,Cmp_ID) values (2,1,'South',1)")
         Dim Jobs(,) As Object = {{"Roof", 1, #3/3/2026 9:00:00 AM#}, {"Roof", 1, #4/20/2026 9:00:00 AM#}, {"Paint", 2, #3/5/2026 9:00:00 AM#}}
         For j As Integer = 0 To 2
             ProgramDb.Exec("Insert into WS_Jobs (DID,JobTitle,Site_ID,JobStartDate,JobEndDate,Status,Cmp_ID) values (?,?,?,?,?,'Open',1)", j + 1, Jobs(j, 0), Jobs(j, 1), Jobs(j, 2), CDate(Jobs(j, 2)).AddHours(2))
@@ -116,7 +115,7 @@ Public Class PrintTests
             For Each W As String In Want
                 Assert.Single(Texts, Function(t) W.Split("|"c).All(Function(x) t.Contains(x)))
             Next
-            Assert.Contains(Db.Boxes.Shown, Function(b) b.Contains("Completed: ") AndAlso b.Contains(Want.Length - If(Handler.Contains("Cal"), 1, 0) & " "))
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.Contains(" Files Print Completed.: Completed: ") AndAlso b.Contains(vbCrLf & "2 "))
         End Using
     End Sub
 
@@ -149,7 +148,7 @@ Public Class PrintTests
                 Assert.True(CDbl(Size.Groups(1).Value) > CDbl(Size.Groups(2).Value), Size.Value)
             Finally
                 PSDPageSettings.Landscape = Landscape
-                Cal.fCal.Dispose() : Cal.fCal = Nothing
+                Cal.fCal?.Dispose() : Cal.fCal = Nothing
             End Try
         End Using
     End Sub
@@ -185,5 +184,10 @@ Public Class PrintTests
             Assert.Equal(2, Db.Boxes.Shown.Where(Function(b) b = ": Problem printing in PrintFile").Count)
             Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Text Files Print Completed."))
         End Using
+    End Sub
+
+    ' The next test class finds the preferences as at start-up.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Pref = New clsPrefClass
     End Sub
 End Class
