@@ -28,7 +28,6 @@ Public Class ExcelTests
             Exit For
         Next
         OSheetList.name = "Assignments"
-        OExcelList.Visible = True
         OBookList.Saveas(FileName)
         OBookList.Close()
         OExcelList.displayalerts = False

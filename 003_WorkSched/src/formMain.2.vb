@@ -657,13 +657,13 @@ Partial Public Class formMain
 
     End Sub
     ''' <summary>
-    ''' The export is chosen by the exact caption of the selected tab. A caption not listed here
+    ''' The export is chosen by the caption of the selected tab, without its count. A caption not listed here
     ''' exports nothing and shows no message.
     ''' </summary>
     Private Sub tsbExcelCurrentTab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbExcelCurrentTab.Click
         Dim strTab As String
 
-        strTab = frmAll2.TC.SelectedTab.Text
+        strTab = Split(frmAll2.TC.SelectedTab.Text, " (")(0).Trim
 
         Select Case strTab
             Case "Employees"

@@ -10,10 +10,10 @@ Partial Class formMain
     'EMAIL Variables:
     '-----------------------------------------
     Private Sub tsbListCurrentTab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbListCurrentTab.Click
-        ' Dispatch uses the visible tab caption, so each Case string must match the tab's Text
-        ' exactly. Renaming a tab without editing its Case makes the button do nothing for that
+        ' Dispatch uses the visible tab caption without its " (N)" count, so each Case string must
+        ' match the rest exactly. Renaming a tab without editing its Case makes the button do nothing for that
         ' tab, because there is no Case Else.
-        Select Case frmAll2.TC.SelectedTab.Text
+        Select Case Split(frmAll2.TC.SelectedTab.Text, " (")(0).Trim
             Case "Employees"
                 ' Handlers are called directly with the toolbar's sender and args, so they must
                 ' not depend on sender being their own menu item.

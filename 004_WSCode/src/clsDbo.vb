@@ -72,9 +72,9 @@ Public Class clsDbo
         Do
             If Not OpenDB() Then Return False
 
-            ' Keeps the text after the last backslash; "folder\ws.mdb" gives "ws.mdb". InStrRev
-            ' returns 0 when there is no backslash, so a bare name is kept whole.
-            FileName = Mid(DbName, InStrRev(DbName, "\") + 1)
+            ' Keeps the text after the last backslash or slash; "folder\ws.mdb" gives "ws.mdb". InStrRev
+            ' returns 0 when there is none, so a bare name is kept whole.
+            FileName = Mid(DbName, InStrRev(Replace(DbName, "/", "\"), "\") + 1)
 
             ' Codes from ChkUpdateDBVersion: 0 current, 1 needs upgrade, 2 no version table, -1
             ' newer than this code or an empty version table.

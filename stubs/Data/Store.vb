@@ -1,4 +1,4 @@
-' Stands in for the Jet and SQL Server storage: where each database's SQLite file lives (see README).
+' Stands in for the Jet and SQL Server storage: where each database's SQLite file lives, and Excel files read as a data source (see README).
 
 Friend Module Store
     Friend Const RootVariable As String = "WORKSCHED_SQLSERVER_ROOT"
@@ -56,7 +56,7 @@ Friend Module Store
     ' Opens the SQLite file a connection string names; a missing file fails as Jet and SQL Server do.
     Friend Function Connect(ByVal cs As String, ByRef server As String) As SqliteConnection
         Dim File As String
-        If cs.IndexOf("Extended Properties", StringComparison.OrdinalIgnoreCase) >= 0 Then Throw New NotSupportedException("Excel files are not a data source here.")
+        If Part(cs, "Extended Properties").TrimStart(""""c).StartsWith("Excel", StringComparison.OrdinalIgnoreCase) Then Return Workbook(JetPath(cs))
         If cs.IndexOf("Jet.OLEDB", StringComparison.OrdinalIgnoreCase) >= 0 Then
             server = ""
             File = JetPath(cs)
@@ -73,6 +73,40 @@ Friend Module Store
         End If
         Dim c As New SqliteConnection("Data Source=" & File & ";FailIfMissing=True")
         c.Open()
+        Return c
+    End Function
+
+    ' An Excel workbook (HDR=YES) as an in-memory database: each sheet a table "Name$" of its used cells, the first
+    ' row giving the column names (F1, F2, ... where blank). A column of numbers only is REAL, of dates only DATETIME.
+    Friend Function Workbook(ByVal file As String) As SqliteConnection
+        If Not IO.File.Exists(file) Then Throw New FileNotFoundException("Could not find file '" & file & "'.")
+        Dim c As New SqliteConnection("Data Source=:memory:")
+        c.Open()
+        Using fs = IO.File.OpenRead(file), wb As New XLWorkbook(fs)
+            For Each ws In wb.Worksheets
+                Dim R = ws.RangeUsed(), T = """" & ws.Name.Replace("""", """""") & "$"""
+                Dim Cols = If(R Is Nothing, 1, R.ColumnCount()), Rows = If(R Is Nothing, 0, R.RowCount() - 1)
+                Dim Defs(Cols - 1) As String
+                For j = 1 To Cols
+                    Dim Nm = If(R Is Nothing, "", R.Cell(1, j).GetString().Trim)
+                    Dim Vs = Enumerable.Range(2, Rows).Select(Function(i) R.Cell(i, j).Value).Where(Function(v) Not v.IsBlank).ToList
+                    Dim Ty = If(Vs.Count > 0 AndAlso Vs.All(Function(v) v.IsNumber), "REAL", If(Vs.Count > 0 AndAlso Vs.All(Function(v) v.IsDateTime), "DATETIME", "TEXT"))
+                    Defs(j - 1) = """" & If(Nm = "", "F" & j, Nm).Replace("""", """""") & """ " & Ty
+                Next
+                Using cmd As New SqliteCommand("CREATE TABLE " & T & "(" & String.Join(",", Defs) & ")", c)
+                    cmd.ExecuteNonQuery()
+                End Using
+                For i = 2 To Rows + 1
+                    Using cmd As New SqliteCommand("INSERT INTO " & T & " VALUES(" & String.Join(",", Enumerable.Repeat("?", Cols)) & ")", c)
+                        For j = 1 To Cols
+                            Dim v = R.Cell(i, j).Value
+                            cmd.Parameters.Add(New SqliteParameter With {.Value = If(v.IsBlank, DBNull.Value, If(v.IsNumber, CObj(v.GetNumber()), If(v.IsDateTime, CObj(v.GetDateTime()), v.ToString)))})
+                        Next
+                        cmd.ExecuteNonQuery()
+                    End Using
+                Next
+            Next
+        End Using
         Return c
     End Function
 

@@ -19,10 +19,35 @@ Namespace Microsoft.Office.Interop.Excel
     ''' <summary>The Excel program. CreateObject("Excel.Application") finds it by its ProgId.</summary>
     <ProgId("Excel.Application")>
     Public Class Application
-        Public Property Visible As Boolean
+        Private Shown As Boolean
         Public Property DisplayAlerts As Boolean = True
         Public Property SheetsInNewWorkbook As Integer = 1
         Public ReadOnly Property Workbooks As New Workbooks(Me)
+
+        ''' <summary>
+        ''' Made visible, Excel shows its workbooks: each one never saved is written as BookN.xlsx into the
+        ''' folder that WORKSCHED_EXCEL_DIR names (default ~/WorkSchedExcel), where the user opens it.
+        ''' </summary>
+        Public Property Visible As Boolean
+            Get
+                Return Shown
+            End Get
+            Set(ByVal value As Boolean)
+                Shown = value
+                If Not value Then Return
+                Dim Dir As String = Environment.GetEnvironmentVariable("WORKSCHED_EXCEL_DIR")
+                If String.IsNullOrEmpty(Dir) Then Dir = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "WorkSchedExcel")
+                Directory.CreateDirectory(Dir)
+                For Each wb As Workbook In Workbooks
+                    If wb.FullName <> "" Then Continue For
+                    Dim N As Integer = 1
+                    Do While File.Exists(Path.Combine(Dir, "Book" & N & ".xlsx"))
+                        N += 1
+                    Loop
+                    wb.SaveAs(Path.Combine(Dir, "Book" & N & ".xlsx"))
+                Next
+            End Set
+        End Property
 
         ''' <summary>Closes every open workbook without saving.</summary>
         Public Sub Quit()
@@ -74,7 +99,7 @@ Namespace Microsoft.Office.Interop.Excel
     Public Class Workbook
         Private ReadOnly Owner As Workbooks
         Friend ReadOnly Book As XLWorkbook
-        Private FullName As String
+        Friend FullName As String
 
         Friend Sub New(ByVal Owner As Workbooks, ByVal Book As XLWorkbook, ByVal FullName As String)
             Me.Owner = Owner
