@@ -16,6 +16,8 @@ Public Class ProgramDb
         With clsGlobals.Pref
             SavedPref = If(File.Exists(.PreferencesFile), File.ReadAllText(.PreferencesFile), Nothing)
             .InitKeyWords()
+            ' The program's file dialogs open in DBDir; Mono's dialog hangs on Open when that folder is gone.
+            .DBDir = Dir
         End With
         ' Main makes the main window before any database is opened; closing it took the All List form along.
         If clsGlobals.frmMain Is Nothing OrElse clsGlobals.frmMain.IsDisposed Then clsGlobals.frmMain = New formMain()

@@ -4,11 +4,16 @@
 ''' <summary>
 ''' Answers the program's message boxes while a test runs: each box is closed with the button named
 ''' Answer (its first button when that is missing) and its caption and text are kept in Shown.
+''' A file dialog gets FileName typed in (its own suggestion kept when FileName is "") and its
+''' Open or Save button pressed; "caption: suggested name" is kept in Shown. A dialog still open
+''' after that (it refused the name) is cancelled.
 ''' </summary>
 Public Class Ui
     Implements IDisposable
     Public ReadOnly Shown As New List(Of String)
     Public Answer As String
+    Public FileName As String = ""
+    Private Busy As Boolean
     Private WithEvents Tm As New System.Windows.Forms.Timer With {.Interval = 25}
 
     Public Sub New(Optional ByVal Answer As String = "OK")
@@ -24,6 +29,17 @@ Public Class Ui
             If B Is Nothing Then B = Btns.FirstOrDefault
             If B Is Nothing Then Fm.Close() Else B.PerformClick()
         Next
+        ' Mono's file dialogs are a form of type DialogForm; the file name box is its editable combo box.
+        ' Busy keeps the ticks inside a press (answering a box the dialog shows) from pressing again.
+        Dim Fd = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType.Name = "DialogForm" AndAlso x.Visible)
+        If Fd Is Nothing Or Busy Then Return
+        Busy = True
+        Dim Name = Fd.Controls.OfType(Of ComboBox).First(Function(x) x.DropDownStyle <> ComboBoxStyle.DropDownList)
+        Shown.Add(Fd.Text & ": " & Name.Text)
+        If FileName <> "" Then Name.Text = FileName
+        Fd.Controls.OfType(Of Button).First(Function(x) x.Text = "Open" OrElse x.Text = "Save").PerformClick()
+        If Fd.DialogResult <> DialogResult.OK Then Fd.Controls.OfType(Of Button).First(Function(x) x.Text = "Cancel").PerformClick()
+        Busy = False
     End Sub
 
     ' Mono's message box keeps its text in a private field.

@@ -1,0 +1,141 @@
+Imports WorkSched
+
+Public Class ImportExportTests
+
+    ' A workbook as the Excel stand-in writes it (.xlsx content under an .xls name): one sheet, a row of column names, then the rows.
+    Private Shared Function Workbook(ByVal FileName As String, ByVal Sheet As String, ByVal ParamArray Rows()() As Object) As String
+        Dim X As Object = CreateObject("Excel.Application")
+        Dim B As Object = X.Workbooks.Add
+        B.Worksheets(1).Name = Sheet
+        For i As Integer = 0 To Rows.Length - 1
+            B.Worksheets(1).Range("A" & (i + 1)).Resize(1, Rows(i).Length).Value = Rows(i)
+        Next
+        B.SaveAs(FileName)
+        X.Quit()
+        Return FileName
+    End Function
+
+    ' A sheet of a workbook read as the program reads one (GetExcelDatatable): the first row gives the column names.
+    Private Shared Function Sheet(ByVal FileName As String, ByVal Name As String) As DataTable
+        Dim T As New DataTable
+        Using Cnn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & FileName & ";Extended Properties=""Excel 12.0;HDR=YES;""")
+            Call New OleDbDataAdapter("Select * From [" & Name & "$]", Cnn).Fill(T)
+        End Using
+        Return T
+    End Function
+
+    Private Shared Sub AddEmps()
+        ProgramDb.Exec("Insert into WS_Employees (DID,Firstname,Lastname,City,Cmp_ID) values (1,'Ann','Lee','Erie',1)")
+        ProgramDb.Exec("Insert into WS_Employees (DID,Firstname,Lastname,City,Cmp_ID) values (2,'Bob','Ray','Reno',1)")
+        ProgramDb.Exec("Insert into WS_Employees (DID,Firstname,Lastname,City,Cmp_ID) values (3,'Cy','Fox','Erie',1)")
+        clsGlobals.blnEmpsChanged = True
+        clsGlobals.frmAll2.InitItemsTables()
+    End Sub
+
+    ' Answers the column chooser an export opens: Columns ticked in that order, comma text, and Ok, or
+    ' Cancel when no columns are given. Its caption goes into Seen.
+    Private Shared Function Chooser(ByVal Seen As List(Of String), ByVal ParamArray Columns() As String) As Timer
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                For Each F As ExcelExport2 In Application.OpenForms.OfType(Of ExcelExport2).Where(Function(x) x.Visible).ToList
+                                    Seen.Add(F.Text)
+                                    F.btnUnSelectAll.PerformClick()
+                                    F.rbComma.Checked = True
+                                    For Each C As String In Columns
+                                        If F.lbColumns.Items.IndexOf(C) >= 0 Then F.lbColumns.SetItemChecked(F.lbColumns.Items.IndexOf(C), True)
+                                    Next
+                                    If Columns.Length = 0 Then F.btnCancel.PerformClick() Else F.btnOK.PerformClick()
+                                Next
+                            End Sub
+        Tm.Start()
+        Return Tm
+    End Function
+
+    <Fact>
+    Public Sub EmployeesImportFromAnExcelWorkbook()
+        Using Db As ProgramDb = ProgramDb.Opened()
+            Db.Boxes.FileName = Workbook(Path.Combine(Db.Dir, "Staff.xls"), "Staff", {"Firstname", "Last Name", "City", "StartDate", "HourlyRate"},
+                                         {"Ann", "Lee", "Erie", #1/2/2020#, 12.5}, {"Bob", "Ray", Nothing, Nothing, 10})
+            ProgramDb.Raise(clsGlobals.frmMain, "mnuFromExcel_Click")
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("2 Employees Added to the Database."))
+            Assert.Equal(#1/2/2020#, CDate(ProgramDb.Scalar("Select StartDate from WS_Employees where Lastname='Lee' and Firstname='Ann' and City='Erie'")))
+            Assert.Equal(10.0, CDbl(ProgramDb.Scalar("Select HourlyRate from WS_Employees where Lastname='Ray'")))
+            Assert.Equal(2, clsGlobals.frmAll2.DGRefs.Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ListExportToExcelWritesTheGridRowsUnderTheChosenColumns()
+        Using Db As ProgramDb = ProgramDb.Opened()
+            Dim Seen As New List(Of String)
+            AddEmps()
+            clsGlobals.frmAll2.cmbCityRefs.SelectedItem = "Erie"
+            Environment.SetEnvironmentVariable("WORKSCHED_EXCEL_DIR", Db.Dir)
+            Using Chooser(Seen, "Lastname", "City")
+                ProgramDb.Raise(clsGlobals.frmMain, "mnuRefsExcel_Click")
+            End Using
+            Environment.SetEnvironmentVariable("WORKSCHED_EXCEL_DIR", Nothing)
+            Assert.Equal({"Employees Excel Export"}, Seen)
+            Dim T As DataTable = Sheet(Path.Combine(Db.Dir, "Book1.xlsx"), "Employees")
+            Assert.Equal({"Lastname", "City"}, T.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
+            Assert.Equal(clsGlobals.frmAll2.DGRefs.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Lastname").Value & " " & r.Cells("City").Value),
+                         T.Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)))
+            Assert.Equal(2, T.Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ListExportToATextFileTakesTheDefaultName()
+        Dim Html As Boolean = clsGlobals.bTextFilesAsHtml
+        Using Db As ProgramDb = ProgramDb.Opened()
+            Dim Seen As New List(Of String)
+            AddEmps()
+            ' The database folder as the program's preferences write it ("/" & "WorkScheduler\Databases"), and the
+            ' database name its file dialog gives in that folder.
+            clsGlobals.Pref.DBDir = "/" & Db.Dir.Substring(1).Replace("/", "\")
+            clsGlobals.Dbo.CloseDB()
+            clsGlobals.Dbo.DbName = clsGlobals.Pref.DBDir & "/Test.mdb"
+            Assert.True(clsGlobals.Dbo.Open())
+            Using Chooser(Seen, "Lastname", "City")
+                clsGlobals.bTextFilesAsHtml = True
+                ProgramDb.Raise(clsGlobals.frmMain, "mnuRefsText_Click")
+                clsGlobals.bTextFilesAsHtml = False
+                ProgramDb.Raise(clsGlobals.frmMain, "mnuRefsText_Click")
+            End Using
+            clsGlobals.bTextFilesAsHtml = Html
+            Assert.Equal({"Employees Text Export", "Employees Text Export"}, Seen)
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.EndsWith(": Test_Employees.html"))
+            Assert.Equal("<table><tr><td><b>Lastname</b></td><td><b>City</b></td></tr>", File.ReadLines(Path.Combine(Db.Dir, "Test_Employees.html")).First)
+            Assert.Contains("<tr><td>Ray</td><td>Reno</td></tr>", File.ReadAllText(Path.Combine(Db.Dir, "Test_Employees.html")))
+            Assert.Equal({"Lastname,City", "Fox,Erie", "Lee,Erie", "Ray,Reno"}, File.ReadAllLines(Path.Combine(Db.Dir, "Test_Employees.txt")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TabListButtonsExportTheListOfTheTabWhoseCaptionCarriesACount()
+        Using Db As ProgramDb = ProgramDb.Opened()
+            Dim Seen As New List(Of String)
+            clsGlobals.frmAll2.TC.SelectedTab = clsGlobals.frmAll2.CustomersTab
+            Assert.Equal("Customers (0)", clsGlobals.frmAll2.TC.SelectedTab.Text)
+            Using Chooser(Seen)
+                ProgramDb.Raise(clsGlobals.frmMain, "tsbExcelCurrentTab_Click")
+                ProgramDb.Raise(clsGlobals.frmMain, "tsbListCurrentTab_Click")
+            End Using
+            Assert.Equal({"Customers Excel Export", "Customers Text Export"}, Seen)
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Enter the Text file to Export the Customers to.: "))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ImportedRowsAlreadyInTheDatabaseAreCountedAsExistingAndNotAddedTwice()
+        Using Db As ProgramDb = ProgramDb.Opened()
+            AddEmps()
+            Db.Boxes.FileName = Workbook(Path.Combine(Db.Dir, "Staff.xlsx"), "Staff", {"Firstname", "Lastname"}, {"Ann", "Lee"}, {"Dee", "Kay"}, {"Cy", "Fox"})
+            ProgramDb.Raise(clsGlobals.frmMain, "mnuFromExcel_Click")
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("1 Employees Added to the Database."))
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("2 Employees already Exist in the Database.") And b.Contains("Lee, Ann") And b.Contains("Fox, Cy"))
+            Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_Employees where Lastname='Lee'")))
+            Assert.Equal(4, CInt(ProgramDb.Scalar("Select count(*) from WS_Employees")))
+        End Using
+    End Sub
+End Class
