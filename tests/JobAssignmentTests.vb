@@ -224,6 +224,23 @@ Public Class JobAssignmentTests
     End Sub
 
     <Fact>
+    Public Sub ClosingTheJobDialogGivesTheOtherWindowsBack()
+        Using Db As New ProgramDb
+            Seed(Db)
+            Dim ID = AddJob("Job A", "ToDo", Date.Today.AddDays(1).AddHours(9))
+            Using Tm As New System.Windows.Forms.Timer With {.Interval = 300}
+                AddHandler Tm.Tick, Sub()
+                                        Tm.Stop()
+                                        clsGlobals.frmJob.cmdClose.PerformClick()
+                                    End Sub
+                Tm.Start()
+                Call New clsJob().Show(ID)
+            End Using
+            Assert.True(clsGlobals.frmAll2.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WithAssignmentMailsOnAndNoGmailSetSavesAndDeletesStillComplete()
         Using Db As New ProgramDb
             Seed(Db)

@@ -187,7 +187,8 @@ Public Class formJobAddEdit
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         bExit = True
         If ChgItem() Then AskSave(True)
-        If bExit Then Me.Hide()
+        ' Closed, not only hidden: Mono gives back the windows a modal dialog disabled when it closes.
+        If bExit Then Me.Close()
     End Sub
 
     Private Sub cmbItems_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbItems.DropDown
