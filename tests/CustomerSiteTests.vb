@@ -155,6 +155,26 @@ Public Class CustomerSiteTests
     End Sub
 
     <Fact>
+    Public Sub ANewSiteFromTheViewMenuIsRefusedWithoutACustomer()
+        Using Db As New ProgramDb
+            ShowAllList()
+            AddCustomer("Acme", "HS", "Reading")
+            Using Tm As New System.Windows.Forms.Timer With {.Interval = 300}
+                AddHandler Tm.Tick, Sub()
+                                        Tm.Stop()
+                                        clsGlobals.frmSite.txtSiteName.Text = "West Wing"
+                                        clsGlobals.frmSite.cmdSave.PerformClick()
+                                        clsGlobals.frmSite.cmdClose.PerformClick()
+                                    End Sub
+                Tm.Start()
+                ProgramDb.Raise(clsGlobals.frmMain, "mnuSitesForm_Click")
+            End Using
+            Assert.Contains("Site Not Saved.: Site cannot be Saved: " & vbCrLf & "Customer is not assigned yet.", Db.Boxes.Shown)
+            Assert.Equal(0, Count("WS_Sites"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CustomerSitesFormIsRefusedWhileNoCustomerExists()
         Using Db As New ProgramDb
             Call New clsSite().Show(0)

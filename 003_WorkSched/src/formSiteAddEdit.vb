@@ -73,8 +73,9 @@ Public Class formSiteAddEdit : Implements BaseItemAddEditForm
     Public Function ChkSave(ByRef Msg As String) As Boolean Implements BaseItemAddEditForm.ChkSave
         Msg = ""
         Dim AllOK As Boolean = True, TItem As clsSite
-        ' "None" is the first customer entry, added by LoadCustomers.
-        If cmbCustomer.Text = "None" Then
+        ' "None" is the first customer entry, added by LoadCustomers. The box is blank when Setup
+        ' loads the new site before the customers: its "(new)" customer is listed as "None".
+        If cmbCustomer.Text = "None" Or cmbCustomer.SelectedIndex < 0 Then
             Msg += "Customer is not assigned yet." : AllOK = False
             cmbCustomer.Focus()
         End If
