@@ -110,6 +110,7 @@ Public Class CompanyQuickAddTests
             F.cmbCust2.SelectedItem = "Acme" ' no site: refused
             F.btnGamesAdd.PerformClick()
             Assert.Equal(#3/4/2027 7:00:00 PM#, CDate(ProgramDb.Scalar("Select JobStartDate from WS_Jobs")))
+            Assert.Equal(#3/4/2027 8:00:00 PM#, CDate(ProgramDb.Scalar("Select JobEndDate from WS_Jobs")))
             Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_Jobs")))
             Assert.Contains(Db.Boxes.Shown, Function(s) s.EndsWith(" has no Customer Site selected."))
             Assert.Contains(": 1 Jobs added to database.", Db.Boxes.Shown)

@@ -420,6 +420,8 @@ Partial Public Class formQuickAdd
         ' 14:30:00. That is added to midnight of GDate's day, so any time part of GDate is
         ' dropped.
         G.JobStartDate = GDate.Value.Date + (GTime.Value - GTime.Value.Date)
+        ' The end follows this start, as clsJob's constructor sets it from its own default start.
+        G.JobEndDate = DBPrefs.GetDefJobEndData(G.JobStartDate)
     End Sub
     'NOTE: Each Asst refers to a Job ID and a Roster ID, for that Job
     'The Job - Asst combo can only occur once in the Whole XAsssList (Ick)
