@@ -241,6 +241,20 @@ Public Class JobAssignmentTests
     End Sub
 
     <Fact>
+    Public Sub SetAssignmentsAutoCreateGivesATwoDayJobItsWholeHours()
+        Using Db As New ProgramDb, F As New formSetAssignments
+            Seed(Db)
+            Dim J As New clsJob With {.Site_ID = 1, .JobTitle = "Camp", .Status = "ToDo", .JobStartDate = Date.Today.AddDays(1).AddHours(9)}
+            J.JobEndDate = J.JobStartDate.AddHours(49)
+            J.AddtoDB(False, True)
+            Reload()
+            F.nudNumAssign.Value = 1
+            ProgramDb.Raise(F, "btnCreateAssign_Click")
+            Assert.Equal("49", Scalar("Select HoursWorked from WS_Assignments"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WithAssignmentMailsOnAndNoGmailSetSavesAndDeletesStillComplete()
         Using Db As New ProgramDb
             Seed(Db)

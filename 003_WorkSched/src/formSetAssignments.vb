@@ -277,8 +277,8 @@ Public Class formSetAssignments
                 ' shared loop counter clsGlobals.i.
                 clsGlobals.A.Pos = clsGlobals.i
                 clsGlobals.A.G = clsGlobals.G
-                'set length:
-                Dim hrs As Integer = (clsGlobals.G.JobEndDate - clsGlobals.G.JobStartDate).Hours
+                'set length: all of it, as the Job dialog sets it (.Hours left out the days)
+                Dim hrs As Double = (clsGlobals.G.JobEndDate - clsGlobals.G.JobStartDate).TotalHours
                 clsGlobals.A.HoursWorked = hrs
                 clsGlobals.A.AddtoDB(True, True)
                 clsGlobals.G.Assignments.Add(clsGlobals.A.ID, clsGlobals.A)
