@@ -255,6 +255,37 @@ Public Class JobAssignmentTests
     End Sub
 
     <Fact>
+    Public Sub ChangingTheDateFormatReloadsTheListsInTheNewFormat()
+        Using Db As New ProgramDb
+            Seed(Db)
+            Dim Day = Date.Today.AddDays(3)
+            AddJob("Job A", "ToDo", Day.AddHours(9), 1)
+            AddJob("Job B", "ToDo", Day.AddDays(1).AddHours(9), 1)
+            clsGlobals.frmAll2.cmbDateJobs.Text = Day.ToString("MM/dd/yy")
+            clsGlobals.frmAll2.ddlJobsOnOrAfter.SelectedIndex = 1
+            ' As once the preferences file exists.
+            Dim HadFile = clsGlobals.Pref.bPreferencesFileExists
+            clsGlobals.Pref.bPreferencesFileExists = True
+            Try
+                Using F As New formPreferencesProg
+                    F.Show()
+                    F.cmbDateFormat.Text = "yyyy/MM/dd"
+                    F.btnOK.PerformClick()
+                End Using
+                Assert.DoesNotContain(Db.Boxes.Shown, Function(b) b.Contains("Exception") Or b.Contains("Problem"))
+                With clsGlobals.frmAll2
+                    Assert.Equal(Day.ToString("yyyy/MM/dd"), .cmbDateJobs.Text)
+                    Assert.Equal(Day.ToString("yyyy/MM/dd"), .cmbDateAsss.Text)
+                    Assert.Equal({"Job A"}, .DGJobs.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("JobTitle").Value.ToString))
+                    Assert.Equal(1, .DGAsss.Rows.Count)
+                End With
+            Finally
+                clsGlobals.Pref.Display_mmddyy = "MM/dd/yy" : clsGlobals.Dbo.Display_mmddyy = "MM/dd/yy" : clsGlobals.Pref.bPreferencesFileExists = HadFile
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WithAssignmentMailsOnAndNoGmailSetSavesAndDeletesStillComplete()
         Using Db As New ProgramDb
             Seed(Db)
