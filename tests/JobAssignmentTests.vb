@@ -255,6 +255,22 @@ Public Class JobAssignmentTests
     End Sub
 
     <Fact>
+    Public Sub SetAssignmentsFromTheToolsMenuIsDisposedWhenItCloses()
+        Using Db As New ProgramDb, Tm As New System.Windows.Forms.Timer With {.Interval = 300}
+            Dim Dialog As formSetAssignments = Nothing
+            AddHandler Tm.Tick, Sub()
+                                    Dialog = Application.OpenForms.OfType(Of formSetAssignments).FirstOrDefault
+                                    If Dialog Is Nothing Then Exit Sub
+                                    Tm.Stop()
+                                    Dialog.btnOK.PerformClick()
+                                End Sub
+            Tm.Start()
+            ProgramDb.Raise(clsGlobals.frmMain, "tsmiSetAssignments_Click")
+            Assert.True(Dialog.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ChangingTheDateFormatReloadsTheListsInTheNewFormat()
         Using Db As New ProgramDb
             Seed(Db)

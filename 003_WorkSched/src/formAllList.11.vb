@@ -132,11 +132,14 @@ Partial Public Class formAllList
     Private Sub btnCreateJobs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreateJobs.Click
         Dim f As New formCreateJobs
         f.ShowDialog()
+        ' Disposed here: left to the finalizer, Mono's date picker Dispose can fail at Exit.
+        f.Dispose()
     End Sub
 
     Private Sub btnSetAssignments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetAssignments.Click
         Dim f As New formSetAssignments
         f.ShowDialog()
+        f.Dispose()
     End Sub
 #End Region
 

@@ -581,6 +581,8 @@ Partial Public Class formMain
 
         Dim fCJ As New formCreateJobs
         fCJ.ShowDialog()
+        ' Disposed here: left to the finalizer, Mono's date picker Dispose can fail at Exit.
+        fCJ.Dispose()
 
     End Sub
 

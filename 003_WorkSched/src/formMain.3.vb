@@ -262,6 +262,8 @@ Partial Class formMain
     Private Sub tsmiSetAssignments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiSetAssignments.Click
         Dim FrmSA As New formSetAssignments
         FrmSA.ShowDialog()
+        ' Disposed here: left to the finalizer, Mono's date picker Dispose can fail at Exit.
+        FrmSA.Dispose()
     End Sub
 
     Private Sub tsmiViewAssignments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiViewAssignments.Click
