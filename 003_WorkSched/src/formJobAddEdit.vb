@@ -1187,7 +1187,7 @@ Public Class formJobAddEdit
             Else
                 Ans = MessageBox.Show("Add the " & Sing(MenuType) & ": " & curItem.Text & "?", "Add the " & Sing(MenuType) & "?", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes
             End If
-            ' Declining returns before bExit is cleared, so cmdClose_Click still hides the form.
+            ' Declining returns before bExit is cleared, so cmdClose_Click still closes the form.
             If Not Ans Then Return False
         End If
 

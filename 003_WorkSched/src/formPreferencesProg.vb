@@ -113,7 +113,7 @@ Public Class formPreferencesProg
         ' Compare before overwriting Pref.Display_mmddyy, or the change can never be seen.
         If Pref.Display_mmddyy <> cmbDateFormat.Text Then
             RefreshFrmAll = True
-            ' The date selectors' choice is rewritten in the new format, which the reload reads it in.
+            ' The date selectors' choice is rewritten in the new format: the reload reads it in that one.
             For Each Cmb As ComboBox In {frmAll2.cmbDateJobs, frmAll2.cmbDateAsss}
                 If Cmb.SelectedIndex > 0 Then Cmb.Items(Cmb.SelectedIndex) = Date.ParseExact(Cmb.Text, Pref.Display_mmddyy, Globalization.DateTimeFormatInfo.InvariantInfo).ToString(cmbDateFormat.Text)
             Next
