@@ -205,6 +205,84 @@ Public Class JobAssignmentTests
     End Sub
 
     <Fact>
+    Public Sub ClosingTheJobDialogGivesTheOtherWindowsBack()
+        Using Db As New ProgramDb
+            Seed(Db)
+            Dim ID = AddJob("Job A", "ToDo", Date.Today.AddDays(1).AddHours(9))
+            Using Tm As New System.Windows.Forms.Timer With {.Interval = 300}
+                AddHandler Tm.Tick, Sub()
+                                        Tm.Stop()
+                                        clsGlobals.frmJob.cmdClose.PerformClick()
+                                    End Sub
+                Tm.Start()
+                Call New clsJob().Show(ID)
+            End Using
+            Assert.True(clsGlobals.frmAll2.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SetAssignmentsAutoCreateGivesATwoDayJobItsWholeHours()
+        Using Db As New ProgramDb, F As New formSetAssignments
+            Seed(Db)
+            Dim J As New clsJob With {.Site_ID = 1, .JobTitle = "Camp", .Status = "ToDo", .JobStartDate = Date.Today.AddDays(1).AddHours(9)}
+            J.JobEndDate = J.JobStartDate.AddHours(49)
+            J.AddtoDB(False, True)
+            Reload()
+            F.nudNumAssign.Value = 1
+            ProgramDb.Raise(F, "btnCreateAssign_Click")
+            Assert.Equal("49", Scalar("Select HoursWorked from WS_Assignments"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SetAssignmentsFromTheToolsMenuIsDisposedWhenItCloses()
+        Using Db As New ProgramDb, Tm As New System.Windows.Forms.Timer With {.Interval = 300}
+            Dim Dialog As formSetAssignments = Nothing
+            AddHandler Tm.Tick, Sub()
+                                    Dialog = Application.OpenForms.OfType(Of formSetAssignments).FirstOrDefault
+                                    If Dialog Is Nothing Then Exit Sub
+                                    Tm.Stop()
+                                    Dialog.btnOK.PerformClick()
+                                End Sub
+            Tm.Start()
+            ProgramDb.Raise(clsGlobals.frmMain, "tsmiSetAssignments_Click")
+            Assert.True(Dialog.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChangingTheDateFormatReloadsTheListsInTheNewFormat()
+        Using Db As New ProgramDb
+            Seed(Db)
+            Dim Day = Date.Today.AddDays(3)
+            AddJob("Job A", "ToDo", Day.AddHours(9), 1)
+            AddJob("Job B", "ToDo", Day.AddDays(1).AddHours(9), 1)
+            clsGlobals.frmAll2.cmbDateJobs.Text = Day.ToString("MM/dd/yy")
+            clsGlobals.frmAll2.ddlJobsOnOrAfter.SelectedIndex = 1
+            ' As once the preferences file exists.
+            Dim HadFile = clsGlobals.Pref.bPreferencesFileExists
+            clsGlobals.Pref.bPreferencesFileExists = True
+            Try
+                Using F As New formPreferencesProg
+                    F.Show()
+                    F.cmbDateFormat.Text = "yyyy/MM/dd"
+                    F.btnOK.PerformClick()
+                End Using
+                Assert.DoesNotContain(Db.Boxes.Shown, Function(b) b.Contains("Exception") Or b.Contains("Problem"))
+                With clsGlobals.frmAll2
+                    Assert.Equal(Day.ToString("yyyy/MM/dd"), .cmbDateJobs.Text)
+                    Assert.Equal(Day.ToString("yyyy/MM/dd"), .cmbDateAsss.Text)
+                    Assert.Equal({"Job A"}, .DGJobs.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("JobTitle").Value.ToString))
+                    Assert.Equal(1, .DGAsss.Rows.Count)
+                End With
+            Finally
+                clsGlobals.Pref.Display_mmddyy = "MM/dd/yy" : clsGlobals.Dbo.Display_mmddyy = "MM/dd/yy" : clsGlobals.Pref.bPreferencesFileExists = HadFile
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WithAssignmentMailsOnAndNoGmailSetSavesAndDeletesStillComplete()
         Using Db As New ProgramDb
             Seed(Db)
