@@ -29,15 +29,17 @@ Public Class Ui
             If B Is Nothing Then B = Btns.FirstOrDefault
             If B Is Nothing Then Fm.Close() Else B.PerformClick()
         Next
-        ' Mono's file dialogs are a form of type DialogForm; the file name box is its editable combo box.
+        ' Mono's file dialogs are a form of type DialogForm with an Open or Save button (its other common
+        ' dialogs, such as Page Setup, are left to the test); the file name box is its editable combo box.
         ' Busy keeps the ticks inside a press (answering a box the dialog shows) from pressing again.
         Dim Fd = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType.Name = "DialogForm" AndAlso x.Visible)
-        If Fd Is Nothing Or Busy Then Return
+        Dim Press = Fd?.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.Text = "Open" OrElse x.Text = "Save")
+        If Press Is Nothing Or Busy Then Return
         Busy = True
         Dim Name = Fd.Controls.OfType(Of ComboBox).First(Function(x) x.DropDownStyle <> ComboBoxStyle.DropDownList)
         Shown.Add(Fd.Text & ": " & Name.Text)
         If FileName <> "" Then Name.Text = FileName
-        Fd.Controls.OfType(Of Button).First(Function(x) x.Text = "Open" OrElse x.Text = "Save").PerformClick()
+        Press.PerformClick()
         If Fd.DialogResult <> DialogResult.OK Then Fd.Controls.OfType(Of Button).First(Function(x) x.Text = "Cancel").PerformClick()
         Busy = False
     End Sub

@@ -116,9 +116,10 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>Without a FileFormat Excel writes its default format (.xlsx content) whatever the extension is.</summary>
         Public Sub SaveAs(ByVal Filename As String)
-            Using fs As FileStream = File.Create(Filename)
-                Book.SaveAs(fs)
-            End Using
+            ' Through a stream left open: ClosedXML reads the stream it last saved to when it saves again.
+            Dim ms As New MemoryStream
+            Book.SaveAs(ms)
+            File.WriteAllBytes(Filename, ms.ToArray())
             FullName = Filename
         End Sub
 
