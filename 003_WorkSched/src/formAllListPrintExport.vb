@@ -240,6 +240,8 @@ Partial Public Class formAllList
                 TRef = frmAll2.TblRefs
             End If
             ' Full schedules are shown only when the files are also rewritten before printing.
+            ' PerformClick does nothing on a hidden tab, so the Assignments tab is shown first, as the exports do.
+            frmAll2.TC.SelectedIndex = 6
             If bAlwaysWriteSchedules And Pref.bAlwaysExportFullSchedules Then frmAll2.btnShowAllAsss.PerformClick()
             For Each RRow0 As DataRow In TRef.Rows
                 IRef = Convert.ToInt32(RRow0.Item(0))
@@ -324,6 +326,7 @@ Partial Public Class formAllList
                 frmAll2.Show()
                 TSite = frmAll2.TblSites
             End If
+            frmAll2.TC.SelectedIndex = 6
             If bAlwaysWriteSchedules And Pref.bAlwaysExportFullSchedules Then frmAll2.btnShowAllAsss.PerformClick()
             For Each SRow0 As DataRow In TSite.Rows
 
