@@ -161,6 +161,8 @@ SkipEmail:
 
         ' Full schedules are shown only when both flags are set; ShowAllCmb after the loop runs
         ' whenever bAlwaysWriteSchedules is set.
+        ' PerformClick does nothing on a hidden tab, so the Assignments tab is shown first, as the exports do.
+        frmAll2.TC.SelectedIndex = 6
         If bAlwaysWriteSchedules And Pref.bAlwaysExportFullSchedules Then
             frmAll2.btnShowAllAsss.PerformClick()
         End If

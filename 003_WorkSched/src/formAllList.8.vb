@@ -274,6 +274,8 @@ Partial Public Class formAllList
             T = frmAll2.TblSites
         End If
 
+        ' PerformClick does nothing on a hidden tab, so the Assignments tab is shown first, as the exports do.
+        frmAll2.TC.SelectedIndex = 6
         If bAlwaysWriteSchedules And Pref.bAlwaysExportFullSchedules Then
             frmAll2.btnShowAllAsss.PerformClick()
         End If
