@@ -70,11 +70,9 @@ Public Class ImportExportTests
             Dim Seen As New List(Of String)
             AddEmps()
             clsGlobals.frmAll2.cmbCityRefs.SelectedItem = "Erie"
-            Environment.SetEnvironmentVariable("WORKSCHED_EXCEL_DIR", Db.Dir)
             Using Chooser(Seen, "Lastname", "City")
                 ProgramDb.Raise(clsGlobals.frmMain, "mnuRefsExcel_Click")
             End Using
-            Environment.SetEnvironmentVariable("WORKSCHED_EXCEL_DIR", Nothing)
             Assert.Equal({"Employees Excel Export"}, Seen)
             Dim T As DataTable = Sheet(Path.Combine(Db.Dir, "Book1.xlsx"), "Employees")
             Assert.Equal({"Lastname", "City"}, T.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))

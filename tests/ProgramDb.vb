@@ -13,6 +13,8 @@ Public Class ProgramDb
 
     Public Sub New()
         Directory.CreateDirectory(Dir)
+        ' Workbooks the program makes visible are written here, not into the user's folder.
+        Environment.SetEnvironmentVariable("WORKSCHED_EXCEL_DIR", Dir)
         With clsGlobals.Pref
             SavedPref = If(File.Exists(.PreferencesFile), File.ReadAllText(.PreferencesFile), Nothing)
             .InitKeyWords()
