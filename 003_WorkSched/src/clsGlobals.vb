@@ -1236,8 +1236,7 @@ Public Class clsGlobals
         End If
         Try
             Cursor.Current = Cursors.WaitCursor
-            Dim Server() As String = If(Environment.GetEnvironmentVariable("WORKSCHED_SMTP"), "smtp.gmail.com:587").Split(":"c)
-            smtp = New SmtpClient(Server(0), Server(1))
+            SetupGmailServer(smtp)   ' the client for the server WORKSCHED_SMTP names, as the other overload makes it
             smtp.EnableSsl = True
             Dim net As New NetworkCredential(Pref.AssignersGmailAddr, Pref.GmailPassword)
             smtp.Credentials = net
