@@ -85,6 +85,7 @@ Public Class CompanyImportTests
             ProgramDb.Raise(frmMain, "tsmiImportCompanyAccess_Click")
             Assert.Equal({1, 2, 1, 1, 1, 2, 2, 1}, Counts().Take(8))
             Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("2 Employees already Exist in the Database."))
+            Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("1 Team Memberships already Exist in the Database."))
             Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("1 Jobs already Exist in the Database."))
             Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("2 Assignments already Exist in the Database."))
             Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("Imported Completed: "))
@@ -107,7 +108,7 @@ Public Class CompanyImportTests
             Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_Assignments A inner join WS_Employees E on A.Employee_ID=E.Employee_ID " &
                                                   "where A.Job_ID=" & Job & " and E.Lastname='Dunn' and E.Firstname='Cy'")))
             Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_Assignments")))
-            Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("1 Assignments Not Added because they did not have Title/Name.: ") AndAlso s.Contains("Sweep Zeta"))
+            Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("1 Assignments Not Added because they did not have Title/Name.: ") AndAlso s.Contains("Sweep Zeta Yard"))
         End Using
     End Sub
 End Class

@@ -55,9 +55,10 @@ Public Class ImportExportTests
     Public Sub EmployeesImportFromAnExcelWorkbook()
         Using Db As ProgramDb = ProgramDb.Opened()
             Db.Boxes.FileName = Workbook(Path.Combine(Db.Dir, "Staff.xls"), "Staff", {"Firstname", "Last Name", "City", "StartDate", "HourlyRate"},
-                                         {"Ann", "Lee", "Erie", #1/2/2020#, 12.5}, {"Bob", "Ray", Nothing, Nothing, 10})
+                                         {"Ann", "Lee", "Erie", #1/2/2020#, 12.5}, {"Bob", "Ray", Nothing, Nothing, 10}, {Nothing, Nothing, "Reno", Nothing, 9})
             ProgramDb.Raise(clsGlobals.frmMain, "mnuFromExcel_Click")
             Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("2 Employees Added to the Database."))
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("1 Employees Not Added because they did not have Title/Name."))
             Assert.Equal(#1/2/2020#, CDate(ProgramDb.Scalar("Select StartDate from WS_Employees where Lastname='Lee' and Firstname='Ann' and City='Erie'")))
             Assert.Equal(10.0, CDbl(ProgramDb.Scalar("Select HourlyRate from WS_Employees where Lastname='Ray'")))
             Assert.Equal(2, clsGlobals.frmAll2.DGRefs.Rows.Count)
@@ -134,6 +135,54 @@ Public Class ImportExportTests
             Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("2 Employees already Exist in the Database.") And b.Contains("Lee, Ann") And b.Contains("Fox, Cy"))
             Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_Employees where Lastname='Lee'")))
             Assert.Equal(4, CInt(ProgramDb.Scalar("Select count(*) from WS_Employees")))
+        End Using
+    End Sub
+
+    ' Rows naming two teams not in the database: each employee goes on the team its row names.
+    <Fact>
+    Public Sub EmployeesImportPutsEachOnTheNewTeamItsRowNames()
+        Using Db As ProgramDb = ProgramDb.Opened()
+            Db.Boxes.FileName = Path.Combine(Db.Dir, "Staff.txt")
+            File.WriteAllLines(Db.Boxes.FileName, {"Firstname,Lastname,PrimaryTeam", "Bo,Ames,Blue Crew", "Clara,Diaz,Red Crew", "Di,Cole,Blue Crew"})
+            ProgramDb.Raise(clsGlobals.frmMain, "mnuFromText_Click")
+            Assert.Equal({"Ames Blue Crew", "Cole Blue Crew", "Diaz Red Crew"}, clsGlobals.Dbo.GetTab("Select E.Lastname, T.TeamTitle from WS_Employees E inner join WS_Teams T on E.PrimaryTeam_ID=T.Team_ID order by E.Lastname", "T").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)))
+            Assert.Equal(2, CInt(ProgramDb.Scalar("Select count(*) from WS_Teams")))
+        End Using
+    End Sub
+
+    ' An Access import into an empty list keeps the source's DIDs; the next import numbers its rows after them.
+    <Fact>
+    Public Sub EmployeesImportedAfterAnAccessImportTakeTheNextDIDs()
+        Using Db As ProgramDb = ProgramDb.Opened()
+            AddEmps()
+            Dim Src As String = Path.Combine(Db.Dir, "Src.mdb")
+            File.Copy(clsGlobals.Dbo.DbName, Src)
+            ProgramDb.Exec("Delete from WS_Employees")
+            clsGlobals.blnEmpsChanged = True
+            clsGlobals.frmAll2.InitItemsTables()
+            Db.Boxes.FileName = Src
+            ProgramDb.Raise(clsGlobals.frmMain, "mnuFromAccess_Click")
+            Db.Boxes.FileName = Path.Combine(Db.Dir, "Staff.txt")
+            File.WriteAllLines(Db.Boxes.FileName, {"Firstname,Lastname", "Dee,Kay"})
+            ProgramDb.Raise(clsGlobals.frmMain, "mnuFromText_Click")
+            Assert.Equal(4, CInt(ProgramDb.Scalar("Select DID from WS_Employees where Lastname='Kay'")))
+        End Using
+    End Sub
+
+    ' Import > Employee Teams of a title already in the company updates that team, keeping its members and DID.
+    <Fact>
+    Public Sub TeamsImportUpdatesAnExistingTeamKeepingItsMembersAndDID()
+        Using Db As ProgramDb = ProgramDb.Opened()
+            AddEmps()
+            ProgramDb.Exec("Insert into WS_Teams (Cmp_ID,DID,TeamLead_ID,TeamTitle,TeamType) values (1,1,0,'Red','A')")
+            ProgramDb.Exec("Insert into WS_TeamMems (Cmp_ID,DID,Team_ID,Employee_ID) values (1,1,1,1)")
+            clsGlobals.blnTeamsChanged = True
+            clsGlobals.frmAll2.InitItemsTables()
+            Db.Boxes.FileName = Workbook(Path.Combine(Db.Dir, "Teams.xlsx"), "Teams", {"TeamTitle", "TeamType"}, {"Red", "B"})
+            ProgramDb.Raise(clsGlobals.frmMain, "tsmiImportTeamsExcel_Click")
+            Assert.Equal("B", ProgramDb.Scalar("Select TeamType from WS_Teams where TeamTitle='Red'"))
+            Assert.Equal(1, CInt(ProgramDb.Scalar("Select DID from WS_Teams")))
+            Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_TeamMems where Team_ID=1")))
         End Using
     End Sub
 End Class

@@ -57,6 +57,11 @@ Public Class clsEmployee : Inherits clsItem
             Return Lastname & ", " & Firstname
         End Get
     End Property
+    Public Overrides ReadOnly Property TextARaw() As String
+        Get
+            Return (Lastname & " " & Firstname).Trim
+        End Get
+    End Property
     Public ReadOnly Property NameFL() As String
         Get
             Return Firstname & " " & Lastname

@@ -150,6 +150,7 @@ Public Class clsEmployees : Inherits clsItems
                         ' team with this title is added. Either way T.ID becomes the primary team.
                         If Not XTeams.FindItemWithText(tmp, T) Then
                             'Add New Team
+                            T = New clsTeam
                             T.TeamTitle = tmp
                             XTeams.AddItem(T, NTeamsAlreadyExist, TeamAddMess, NTeamsAdded, MessTeamsAdded)
                         End If

@@ -410,6 +410,8 @@ Public MustInherit Class clsItems
     Public Sub ShowImportMessages()
         ' Only text imports hold an open reader.
         If ImpDataSrc = DSrc.Text Then SR.Close()
+        ' Rows that kept the source's DIDs move the company's DID counters past them.
+        If Not bCreateNextDIDs Then Dbo.SetMaxDIDs()
         frmAll2.InitItemsTables()
         Cursor.Current = Cursors.Default
         If NAdded > 0 Then
@@ -541,11 +543,11 @@ Public MustInherit Class clsItems
             ' Needs more than three columns; otherwise the record number is given, which is
             ' 1-based because GetNextRecord has already advanced IRec.
             If InputTbl.Columns.Count > 3 Then
-                Return CType(InputRow(0).ToString + " " + InputRow(1).ToString + InputRow(2).ToString + vbCrLf, String)
+                Return CType(InputRow(0).ToString + " " + InputRow(1).ToString + " " + InputRow(2).ToString + vbCrLf, String)
             End If
         Else
             If NameParts.Length > 3 Then
-                Return CType(NameParts(0).ToString + " " + NameParts(1).ToString + NameParts(2).ToString + vbCrLf, String)
+                Return CType(NameParts(0).ToString + " " + NameParts(1).ToString + " " + NameParts(2).ToString + vbCrLf, String)
             End If
         End If
         Return CType("Record " + IRec.ToString + vbCrLf, String)
@@ -624,6 +626,9 @@ Public MustInherit Class clsItems
             ' counted as added. Other lists only report it.
             If ListName = "Teams" Then
                 IAdd.ItemID = Item1.ItemID
+                ' The team keeps its members, and its DID when the file gives none.
+                CType(IAdd, clsTeam).Members = CType(Item1, clsTeam).Members
+                If IAdd.DID = 0 Then IAdd.DID = Item1.DID
                 IAdd.SavetoDB()
                 NAdded += 1
                 If NAdded <= 15 Then
