@@ -76,12 +76,13 @@ Public Class PrintTests
         Return If(Out, "Out /var/spool/cups-pdf/${USER}").Substring(4).Trim.Replace("${HOME}", Home).Replace("${USER}", User)
     End Function
 
-    ' What a poppler tool (pdftotext, pdfinfo) writes about a PDF; "" while the PDF is still being written.
+    ' What a poppler tool (pdftotext, pdfinfo) writes about a PDF, runs of blanks made one; "" while the PDF
+    ' is still being written. pdftotext keeps the layout, so a table row or a week of a month is one line.
     Private Shared Function Poppler(ByVal Tool As String, ByVal Pdf As String) As String
-        Using P As Process = Process.Start(New ProcessStartInfo(Tool, """" & Pdf & """" & If(Tool = "pdftotext", " -", "")) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Using P As Process = Process.Start(New ProcessStartInfo(Tool, """" & Pdf & """" & If(Tool = "pdftotext", " -layout -", "")) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
             Dim Text As String = P.StandardOutput.ReadToEnd()
             P.WaitForExit()
-            Return If(P.ExitCode = 0, Text, "")
+            Return If(P.ExitCode = 0, Regex.Replace(Text, " +", " "), "")
         End Using
     End Function
 
@@ -96,21 +97,21 @@ Public Class PrintTests
     End Function
 
     ' Each Files > Print menu prints one PDF per schedule (per month for calendars), holding its rows;
-    ' Want gives, per PDF, texts of it joined by |. Text and calendar files are HTML, printed as their text.
+    ' Want gives, per PDF, texts of it joined by |. Text and calendar files are HTML, printed rendered:
+    ' a row of the schedule's table, the last week of a month's grid.
     <Theory>
     <InlineData("tsmiPrintRefsExcel_Click", "Ann_Lee_Sched|Roof|03/03/26|04/20/26", "Bob_Ray_Sched|Paint|Acme")>
-    <InlineData("tsmiPrintRefsText_Click", "Lee, Ann|Roof|North", "Ray, Bob|Paint|South")>
-    <InlineData("tsmiPrintRefsCal_Click", "March 2026: Lee, Ann|AID:1,", "April 2026: Lee, Ann|AID:2,", "March 2026: Ray, Bob|AID:3,")>
+    <InlineData("tsmiPrintRefsText_Click", "Roof Acme North 03/03/26 09:00 am 03/03/26 11:00 am Lee, Ann|04/20/26", "Paint Acme South 03/05/26 09:00 am 03/05/26 11:00 am Ray, Bob")>
+    <InlineData("tsmiPrintRefsCal_Click", "March 2026: Lee, Ann|29 30 31|AID:1,", "April 2026: Lee, Ann|26 27 28 29 30|AID:2,", "March 2026: Ray, Bob|29 30 31|AID:3,")>
     <InlineData("tsmiPrintSiteExcel_Click", "Acme North_Sched|Roof|Lee, Ann", "Acme South_Sched|Paint|Ray, Bob")>
-    <InlineData("tsmiPrintSiteText_Click", "North|Roof|Lee, Ann", "South|Paint|Ray, Bob")>
-    <InlineData("tsmiPrintTeamCal_Click", "March 2026: Acme North|Lee, Ann", "April 2026: Acme North|AID:2,", "March 2026: Acme South|Ray, Bob")>
+    <InlineData("tsmiPrintSiteText_Click", "Roof Acme North 03/03/26 09:00 am 03/03/26 11:00 am Lee, Ann|04/20/26", "Paint Acme South 03/05/26 09:00 am 03/05/26 11:00 am Ray, Bob")>
+    <InlineData("tsmiPrintTeamCal_Click", "March 2026: Acme North|29 30 31|Lee, Ann", "April 2026: Acme North|26 27 28 29 30|AID:2,", "March 2026: Acme South|29 30 31|Ray, Bob")>
     Public Sub ScheduleMenusPrintOnePdfPerSchedule(ByVal Handler As String, ByVal ParamArray Want() As String)
         Using Db As ProgramDb = ProgramDb.Opened()
             Seed(Db)
             Dim Since As Date = Date.UtcNow
             PrintMenu(Handler)
-            ' Lines that the printer wrapped are joined again.
-            Dim Texts As List(Of String) = Pdfs(Since, Want.Length).Select(Function(f) Poppler("pdftotext", f).Replace(vbLf, "")).ToList
+            Dim Texts As List(Of String) = Pdfs(Since, Want.Length).Select(Function(f) Poppler("pdftotext", f)).ToList
             Assert.Equal(Want.Length, Texts.Count)
             For Each W As String In Want
                 Assert.Single(Texts, Function(t) W.Split("|"c).All(Function(x) t.Contains(x)))
@@ -165,8 +166,8 @@ Public Class PrintTests
             Cal.fCal.Dispose() : Cal.fCal = Nothing
             Assert.Contains("Print All Months: Print All Months of the Schedule?", Db.Boxes.Shown)
             Assert.Equal(2, Texts.Count)
-            Assert.Single(Texts, Function(t) t.Contains("March 2026: Lee, Ann") AndAlso t.Contains("AID:1,"))
-            Assert.Single(Texts, Function(t) t.Contains("April 2026: Lee, Ann") AndAlso t.Contains("AID:2,"))
+            Assert.Single(Texts, Function(t) t.Contains("March 2026: Lee, Ann") AndAlso t.Contains("29 30 31") AndAlso t.Contains("AID:1,"))
+            Assert.Single(Texts, Function(t) t.Contains("April 2026: Lee, Ann") AndAlso t.Contains("26 27 28 29 30") AndAlso t.Contains("AID:2,"))
         End Using
     End Sub
 
