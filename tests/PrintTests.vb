@@ -32,11 +32,12 @@ Public Class PrintTests
         Pref.bCalFilesAsHtml = True
     End Sub
 
-    ' Runs a Files > Print menu item of the main window, pressing OK in its options dialog.
-    Private Shared Sub PrintMenu(ByVal Handler As String)
+    ' Runs a Files > Print menu item of the main window, pressing OK in its options dialog after Choose has seen or changed it.
+    Private Shared Sub PrintMenu(ByVal Handler As String, Optional ByVal Choose As Action(Of Form) = Nothing)
         Using Opt As New System.Windows.Forms.Timer With {.Interval = 50}
             AddHandler Opt.Tick, Sub()
                                      For Each Fm As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name.EndsWith("SchedPrintOptions") AndAlso x.Visible).ToList
+                                         If Choose IsNot Nothing Then Choose(Fm)
                                          CType(Fm.Controls.Find("btnOK", True)(0), Button).PerformClick()
                                      Next
                                  End Sub
@@ -168,6 +169,26 @@ Public Class PrintTests
             Assert.Equal(2, Texts.Count)
             Assert.Single(Texts, Function(t) t.Contains("March 2026: Lee, Ann") AndAlso t.Contains("29 30 31") AndAlso t.Contains("AID:1,"))
             Assert.Single(Texts, Function(t) t.Contains("April 2026: Lee, Ann") AndAlso t.Contains("26 27 28 29 30") AndAlso t.Contains("AID:2,"))
+        End Using
+    End Sub
+
+    ' The site print options show the Landscape box as the preference has it and keep what it is set to:
+    ' unticked, the site workbooks print on upright paper.
+    <Fact>
+    Public Sub SitePrintOptionsLandscapeBoxTurnsThePaper()
+        Using Db As ProgramDb = ProgramDb.Opened()
+            Seed(Db)
+            Pref.bPrintLandscape = True
+            Dim Shown As Boolean
+            Dim Since As Date = Date.UtcNow
+            PrintMenu("tsmiPrintSiteExcel_Click", Sub(F)
+                                                      Dim Box As CheckBox = CType(F.Controls.Find("chkLandscape", True)(0), CheckBox)
+                                                      Shown = Box.Checked : Box.Checked = False
+                                                  End Sub)
+            Assert.True(Shown)
+            Dim Sizes As List(Of Match) = Pdfs(Since, 2).Select(Function(f) Regex.Match(Poppler("pdfinfo", f), "Page size: +([\d.]+) x ([\d.]+)")).ToList
+            Assert.Equal(2, Sizes.Count)
+            Assert.All(Sizes, Sub(Size) Assert.True(CDbl(Size.Groups(1).Value) < CDbl(Size.Groups(2).Value), Size.Value))
         End Using
     End Sub
 

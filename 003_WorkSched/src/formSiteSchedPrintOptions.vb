@@ -14,6 +14,7 @@ Public Class formSiteSchedPrintOptions
         chkDefaultDirectory.Checked = Pref.bExportUseDefaultDir
         chkSelectRefs.Checked = Pref.bExportSelectItems
         chkNotifyConfirmSent.Checked = Pref.bExportInform
+        chkLandscape.Checked = Pref.bPrintLandscape
 
         ' The match is exact and case-sensitive. Only "Calendar" hides the landscape box.
         If FileType = "Calendar" Then
@@ -28,6 +29,7 @@ Public Class formSiteSchedPrintOptions
         Pref.bExportUseDefaultDir = chkDefaultDirectory.Checked
         Pref.bExportSelectItems = chkSelectRefs.Checked
         Pref.bExportInform = chkNotifyConfirmSent.Checked
+        Pref.bPrintLandscape = chkLandscape.Checked
 
         Pref.Write()
         Me.DialogResult = Windows.Forms.DialogResult.OK
