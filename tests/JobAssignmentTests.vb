@@ -72,6 +72,20 @@ Public Class JobAssignmentTests
     End Sub
 
     <Fact>
+    Public Sub JobDialogClosesAfterYesToSaveTheChanges()
+        Using Db As New ProgramDb
+            Seed(Db)
+            Dim F = JobForm(AddJob("Job A", "ToDo", Date.Today.AddDays(1).AddHours(9)))
+            F.cmbStatus.Text = "Done"
+            F.cmdClose.PerformClick()
+            Dim Closed = Not F.Visible
+            F.Close()
+            Assert.Equal("Done", Scalar("Select Status from WS_Jobs"))
+            Assert.True(Closed)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub JobDialogRefusesAJobWithoutSiteOrWithAConflictingEmployee()
         Using Db As New ProgramDb
             Seed(Db)

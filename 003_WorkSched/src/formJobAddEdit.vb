@@ -1197,6 +1197,7 @@ Public Class formJobAddEdit
                 ' After an add, the selection returns to the key-0 entry, ready for another new
                 ' job.
                 If cmdSave.Text = "Add" Then cmbItems.SelectedIndex = 0
+                bExit = True    'Saved without errors, so cmdClose_Click closes the form.
                 Return True
             Else
                 Return False
