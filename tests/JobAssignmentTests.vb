@@ -236,7 +236,7 @@ Public Class JobAssignmentTests
     End Sub
 
     <Fact>
-    Public Sub SetAssignmentsAutoCreateGivesATwoDayJobItsWholeHours()
+    Public Sub SetAssignmentsAutoCreateCountsATwoDayJobAsTheJobDialogDoes()
         Using Db As New ProgramDb, F As New formSetAssignments
             Seed(Db)
             Dim J As New clsJob With {.Site_ID = 1, .JobTitle = "Camp", .Status = "ToDo", .JobStartDate = Date.Today.AddDays(1).AddHours(9)}
@@ -245,7 +245,7 @@ Public Class JobAssignmentTests
             Reload()
             F.nudNumAssign.Value = 1
             ProgramDb.Raise(F, "btnCreateAssign_Click")
-            Assert.Equal("49", Scalar("Select HoursWorked from WS_Assignments"))
+            Assert.Equal("17", Scalar("Select HoursWorked from WS_Assignments"))
         End Using
     End Sub
 

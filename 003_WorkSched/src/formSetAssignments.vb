@@ -277,8 +277,10 @@ Public Class formSetAssignments
                 ' shared loop counter clsGlobals.i.
                 clsGlobals.A.Pos = clsGlobals.i
                 clsGlobals.A.G = clsGlobals.G
-                'set length: all of it, as the Job dialog sets it (.Hours left out the days)
-                Dim hrs As Double = (clsGlobals.G.JobEndDate - clsGlobals.G.JobStartDate).TotalHours
+                'set length as the Job dialog sets it (formJobAddEdit.SaveEmpsAssigned): under a day the total hours,
+                'a day or more 8 hours a whole day plus the whole-hour difference of the times of day.
+                Dim t As TimeSpan = clsGlobals.G.JobEndDate - clsGlobals.G.JobStartDate
+                Dim hrs As Double = If(t.Days < 1, t.TotalHours, (t.Days * 8) + (clsGlobals.G.JobEndDate.TimeOfDay - clsGlobals.G.JobStartDate.TimeOfDay).Hours)
                 clsGlobals.A.HoursWorked = hrs
                 clsGlobals.A.AddtoDB(True, True)
                 clsGlobals.G.Assignments.Add(clsGlobals.A.ID, clsGlobals.A)
