@@ -263,6 +263,7 @@ End Class
     End Function
     Public Overrides Sub Show(ByVal RefNum As Integer)
         'Shows AddEdit screen for this item.
+        If frmSch IsNot Nothing Then frmSch.Dispose()
         frmSch = New formCustomerAddEdit
         frmSch.WindowState = FormWindowState.Normal
         frmSch.LoadItems()

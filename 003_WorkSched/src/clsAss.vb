@@ -317,6 +317,7 @@ Public Class clsAss
             Exit Sub
         End If
 
+        If frmAss IsNot Nothing Then frmAss.Dispose()
         frmAss = New formAssAddEdit
         frmAss.fMain = frmMain
 

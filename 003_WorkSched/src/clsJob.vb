@@ -341,6 +341,7 @@ Public Class clsJob
 
     '........................................................................
     Public Overrides Sub Show(ByVal JobNum As Integer)
+        If gb.frmJob IsNot Nothing Then gb.frmJob.Dispose()
         gb.frmJob = New formJobAddEdit
         gb.frmJob.fMain = gb.frmMain
         ' bLoaded stays False during Setup and is set to True before ShowItem is assigned.

@@ -231,6 +231,7 @@ Public Class clsSite
             Exit Sub
         End If
 
+        If frmSite IsNot Nothing Then frmSite.Dispose()
         frmSite = New formSiteAddEdit
         frmSite.WindowState = FormWindowState.Normal
         frmSite.Setup()

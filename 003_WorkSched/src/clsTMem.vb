@@ -175,6 +175,7 @@ Imports SW = System.Windows
                  "No Teams Exist", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return
         End If
+        If frmTeam IsNot Nothing Then frmTeam.Dispose()
         frmTeam = New formTeamAddEdit
         frmTmem.bLoaded = False : frmTmem.WindowState = FormWindowState.Normal : frmTmem.Setup() : frmTmem.bLoaded = True
         ' The All List grid passes the membership's ID: its team is the one to show.

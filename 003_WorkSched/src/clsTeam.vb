@@ -212,6 +212,7 @@ Public Class clsTeam : Inherits clsItem
     Public Overrides Sub Show(ByVal TeamID As Integer)
 
 
+        If clsGlobals.frmTeam IsNot Nothing Then clsGlobals.frmTeam.Dispose()
         clsGlobals.frmTeam = New formTeamAddEdit
 
         ' bLoaded stays False while Setup runs and becomes True before the item is shown.
