@@ -138,15 +138,17 @@ Public Class ImportExportTests
         End Using
     End Sub
 
-    ' Rows naming two teams not in the database: each employee goes on the team its row names.
+    ' Rows naming two teams not in the database: each employee goes on the team its row names, and
+    ' each new team takes the next team DID, whatever an earlier import left.
     <Fact>
     Public Sub EmployeesImportPutsEachOnTheNewTeamItsRowNames()
         Using Db As ProgramDb = ProgramDb.Opened()
+            clsGlobals.XTeams.bCreateNextDIDs = False
             Db.Boxes.FileName = Path.Combine(Db.Dir, "Staff.txt")
             File.WriteAllLines(Db.Boxes.FileName, {"Firstname,Lastname,PrimaryTeam", "Bo,Ames,Blue Crew", "Clara,Diaz,Red Crew", "Di,Cole,Blue Crew"})
             ProgramDb.Raise(clsGlobals.frmMain, "mnuFromText_Click")
             Assert.Equal({"Ames Blue Crew", "Cole Blue Crew", "Diaz Red Crew"}, clsGlobals.Dbo.GetTab("Select E.Lastname, T.TeamTitle from WS_Employees E inner join WS_Teams T on E.PrimaryTeam_ID=T.Team_ID order by E.Lastname", "T").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)))
-            Assert.Equal(2, CInt(ProgramDb.Scalar("Select count(*) from WS_Teams")))
+            Assert.Equal({"1 Blue Crew", "2 Red Crew"}, clsGlobals.Dbo.GetTab("Select DID, TeamTitle from WS_Teams order by DID", "T").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)))
         End Using
     End Sub
 

@@ -152,6 +152,8 @@ Public Class clsEmployees : Inherits clsItems
                             'Add New Team
                             T = New clsTeam
                             T.TeamTitle = tmp
+                            ' A team made here has no DID in the source: it takes the next team DID.
+                            XTeams.bCreateNextDIDs = True
                             XTeams.AddItem(T, NTeamsAlreadyExist, TeamAddMess, NTeamsAdded, MessTeamsAdded)
                         End If
                         ENew.PrimaryTeam_ID = T.ID
