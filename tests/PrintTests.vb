@@ -173,7 +173,8 @@ Public Class PrintTests
     End Sub
 
     ' The site print options show the Landscape box as the preference has it and keep what it is set to:
-    ' unticked, the site workbooks print on upright paper.
+    ' unticked, the site workbooks print on upright paper, the columns past its right edge (the Employee)
+    ' on further pages.
     <Fact>
     Public Sub SitePrintOptionsLandscapeBoxTurnsThePaper()
         Using Db As ProgramDb = ProgramDb.Opened()
@@ -186,9 +187,11 @@ Public Class PrintTests
                                                       Shown = Box.Checked : Box.Checked = False
                                                   End Sub)
             Assert.True(Shown)
-            Dim Sizes As List(Of Match) = Pdfs(Since, 2).Select(Function(f) Regex.Match(Poppler("pdfinfo", f), "Page size: +([\d.]+) x ([\d.]+)")).ToList
+            Dim Printed As List(Of String) = Pdfs(Since, 2)
+            Dim Sizes As List(Of Match) = Printed.Select(Function(f) Regex.Match(Poppler("pdfinfo", f), "Page size: +([\d.]+) x ([\d.]+)")).ToList
             Assert.Equal(2, Sizes.Count)
             Assert.All(Sizes, Sub(Size) Assert.True(CDbl(Size.Groups(1).Value) < CDbl(Size.Groups(2).Value), Size.Value))
+            Assert.Equal({"Lee, Ann", "Ray, Bob"}, Printed.Select(Function(f) Regex.Match(Poppler("pdftotext", f), "Lee, Ann|Ray, Bob").Value).OrderBy(Function(n) n))
         End Using
     End Sub
 

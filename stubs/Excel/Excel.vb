@@ -185,11 +185,14 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        ''' <summary>Prints the used cells to the default printer, a page after another, with the page setup's orientation and centre header.</summary>
+        ''' <summary>
+        ''' Prints the used cells to the default printer, a page after another, with the page setup's orientation and
+        ''' centre header. A sheet wider than the page goes down, then over: all rows of the columns that fit, then the next columns.
+        ''' </summary>
         Public Sub PrintOut()
             Dim Used As IXLRange = Sheet.RangeUsed()
             Dim Header As String = Sheet.PageSetup.Header.Center.GetText(XLHFOccurrence.OddPages)
-            Dim R As Integer = 1
+            Dim R As Integer = 1, C0 As Integer = 1
             Using pd As New PrintDocument, Fnt As New Drawing.Font("Arial", 9), Bold As New Drawing.Font("Arial", 9, FontStyle.Bold)
                 pd.DocumentName = Sheet.Name
                 pd.DefaultPageSettings.Landscape = Sheet.PageSetup.PageOrientation = XLOrientation.Landscape
@@ -201,9 +204,13 @@ Namespace Microsoft.Office.Interop.Excel
                         Dim m As Rectangle = e.MarginBounds, b As New RectangleF(m.X * 0.72F, m.Y * 0.72F, m.Width * 0.72F, m.Height * 0.72F), y As Single = b.Top
                         e.Graphics.DrawString(Header, Bold, Brushes.Black, b.Left + (b.Width - e.Graphics.MeasureString(Header, Bold).Width) / 2, b.Top - 2 * Bold.SizeInPoints)
                         Dim W() As Single = If(Used Is Nothing, {}, Enumerable.Range(1, Used.ColumnCount()).Select(Function(c) Used.Column(c).Cells().Max(Function(cl) e.Graphics.MeasureString(cl.GetFormattedString(), Bold).Width) + 6).ToArray())
+                        Dim C1 As Integer = C0
+                        Do While C1 < W.Length AndAlso W.Skip(C0 - 1).Take(C1 - C0 + 2).Sum() <= b.Width
+                            C1 += 1
+                        Loop
                         Do While Used IsNot Nothing AndAlso R <= Used.RowCount() AndAlso y < b.Bottom
                             Dim x As Single = b.Left, h As Single = CSng(Used.Row(R).WorksheetRow().Height)
-                            For c As Integer = 1 To Used.ColumnCount()
+                            For c As Integer = C0 To C1
                                 Dim cell As IXLCell = Used.Cell(R, c)
                                 e.Graphics.DrawString(cell.GetFormattedString(), If(cell.Style.Font.Bold, Bold, Fnt), Brushes.Black, x, y)
                                 x += W(c - 1)
@@ -211,7 +218,8 @@ Namespace Microsoft.Office.Interop.Excel
                             y += h
                             R += 1
                         Loop
-                        e.HasMorePages = Used IsNot Nothing AndAlso R <= Used.RowCount()
+                        If Used IsNot Nothing AndAlso R > Used.RowCount() Then R = 1 : C0 = C1 + 1
+                        e.HasMorePages = Used IsNot Nothing AndAlso C0 <= Used.ColumnCount()
                     End Sub
                 pd.Print()
             End Using
