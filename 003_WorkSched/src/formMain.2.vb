@@ -480,6 +480,12 @@ Partial Public Class formMain
             ' The database is closed and the connection released only after the user confirms.
             Dbo.CloseDB()
             Dbo.cnn = Nothing
+            ' The kept dialogs are disposed while the program still stands: left to Mono's finalizer,
+            ' they and the message boxes they own are laid out after their fonts are gone, and Exit
+            ' ends in a crash trace.
+            For Each Dlg As Form In New Form() {frmRef, frmTeam, frmTmem, frmSch, frmSite, frmJob, frmAss}
+                If Dlg IsNot Nothing Then Dlg.Dispose()
+            Next
             Me.Close()
 
         Else
