@@ -46,6 +46,10 @@ Public Class StartTests
             Tm.Start()
             formMain.Main()
         End Using
+        ' Exit disposed the kept dialogs and set gClosing; the tests that follow start afresh, as a new start would.
+        clsGlobals.frmRef = New formEmpAddEdit : clsGlobals.frmTeam = New formTeamAddEdit : clsGlobals.frmTmem = New formTeamAddEdit
+        clsGlobals.frmSch = New formCustomerAddEdit : clsGlobals.frmSite = New formSiteAddEdit
+        clsGlobals.frmJob = New formJobAddEdit : clsGlobals.frmAss = New formAssAddEdit : clsGlobals.gClosing = False
         If Saved Is Nothing Then File.Delete(Pref.PreferencesFile) Else File.WriteAllText(Pref.PreferencesFile, Saved)
 
         Assert.Equal(2, Emps)
