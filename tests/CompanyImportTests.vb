@@ -1,7 +1,7 @@
 Imports WorkSched
 Imports WorkSched.clsGlobals
 
-''' <summary>Database > Import > Company from an Access and a SQL Server database; Import > Assignments from a text file.</summary>
+''' <summary>Database > Import > Company from an Access and a SQL Server database; Import > Assignments and Jobs from a text file.</summary>
 Public Class CompanyImportTests
 
     ' A company of every list in Db, with an unavailable day, a photo, a preference and an announcement; the DID counters as the program keeps them.
@@ -92,10 +92,14 @@ Public Class CompanyImportTests
         End Using
     End Sub
 
-    ' A row with no employee is skipped and listed by its own first columns.
+    ' A row with no employee is skipped and listed by its own first columns. In a company numbered 1..n, the
+    ' customer, site and employee made on the fly take the next DIDs, whatever an earlier import left.
     <Fact>
     Public Sub AssignmentsFromTextCreateTheMissingJobCustomerSiteAndEmployee()
         Using Db As ProgramDb = ProgramDb.Opened()
+            Seed(Dbo)
+            frmAll2.InitAllItemsTables()
+            XCustomers.bCreateNextDIDs = False : XSites.bCreateNextDIDs = False : XEmployees.bCreateNextDIDs = False
             Db.Boxes.FileName = Path.Combine(Db.Dir, "asss.txt")
             File.WriteAllLines(Db.Boxes.FileName, {"JobTitle,CustomerName,SiteName,JobStartDate,JobStartTime,JobEndDate,JobEndTime,Employee",
                                                    "Paint,Zeta,Yard,03/08/27,9:00 AM,03/08/27,11:00 AM,Dunn Cy",
@@ -107,8 +111,27 @@ Public Class CompanyImportTests
             Assert.NotEqual(0, CInt(ProgramDb.Scalar("Select DID from WS_Jobs where Job_ID=" & Job)))
             Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_Assignments A inner join WS_Employees E on A.Employee_ID=E.Employee_ID " &
                                                   "where A.Job_ID=" & Job & " and E.Lastname='Dunn' and E.Firstname='Cy'")))
-            Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_Assignments")))
+            Assert.Equal(3, CInt(ProgramDb.Scalar("Select count(*) from WS_Assignments")))
+            Assert.Equal({2, 2, 3}, {"Customers where CustomerName='Zeta'", "Sites where SiteName='Yard'", "Employees where Lastname='Dunn'"}.Select(Function(w) CInt(ProgramDb.Scalar("Select DID from WS_" & w))))
             Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("1 Assignments Not Added because they did not have Title/Name.: ") AndAlso s.Contains("Sweep Zeta Yard"))
+        End Using
+    End Sub
+
+    ' Import > Jobs > From a Text File, in a company numbered 1..n: the customer, site and team a row names
+    ' that the company lacks are made on the fly and take the next DIDs, whatever an earlier import left.
+    <Fact>
+    Public Sub JobsFromTextGiveTheCustomerSiteAndTeamTheyMakeTheNextDIDs()
+        Using Db As ProgramDb = ProgramDb.Opened()
+            Seed(Dbo)
+            frmAll2.InitAllItemsTables()
+            XCustomers.bCreateNextDIDs = False : XSites.bCreateNextDIDs = False : XTeams.bCreateNextDIDs = False
+            Db.Boxes.FileName = Path.Combine(Db.Dir, "jobs.txt")
+            File.WriteAllLines(Db.Boxes.FileName, {"JobTitle,CustomerName,SiteName,JobStartDate,JobStartTime,JobEndDate,JobEndTime,Status,TeamTitle",
+                                                   "Paint,Zeta,Yard,03/08/27,9:00 AM,03/08/27,11:00 AM,Open,Blue"})
+            ProgramDb.Raise(frmMain, "FromATextFileToolStripMenuItem_Click")
+            Assert.Equal({"2 Paint Yard Zeta Blue"}, Dbo.GetTab("Select J.DID, J.JobTitle, S.SiteName, C.CustomerName, T.TeamTitle from ((WS_Jobs J inner join WS_Sites S on J.Site_ID=S.Site_ID) " &
+                                                             "inner join WS_Customers C on S.Customer_ID=C.Customer_ID) inner join WS_Teams T on J.Team_ID=T.Team_ID where J.DID>1", "T").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
+            Assert.Equal({2, 2, 2}, {"Customers where CustomerName='Zeta'", "Sites where SiteName='Yard'", "Teams where TeamTitle='Blue'"}.Select(Function(w) CInt(ProgramDb.Scalar("Select DID from WS_" & w))))
         End Using
     End Sub
 End Class

@@ -87,6 +87,17 @@ Public Class PrintTests
         End Using
     End Function
 
+    ' Whether page 2 of a PDF, rendered as a printer prints it (the clip included), shows ink right of 600 pt.
+    Private Shared Function InkPastUprightWidth(ByVal Pdf As String) As Boolean
+        Dim Png As String = Path.Combine(Path.GetTempPath(), Path.GetFileNameWithoutExtension(Pdf))
+        Using P As Process = Process.Start("pdftoppm", "-f 2 -l 2 -r 72 -png -singlefile """ & Pdf & """ """ & Png & """")
+            P.WaitForExit(60000)
+        End Using
+        Using Img As New Bitmap(Png & ".png")
+            Return Enumerable.Range(600, Math.Max(0, Img.Width - 600)).Any(Function(x) Enumerable.Range(0, Img.Height).Any(Function(y) Img.GetPixel(x, y).R < 128))
+        End Using
+    End Function
+
     ' The PDFs printed since Since, once N of them are whole (a minute at most).
     Private Shared Function Pdfs(ByVal Since As Date, ByVal N As Integer) As List(Of String)
         Dim Dir As String = PdfDir(), Found As New List(Of String), Until As Date = Date.UtcNow.AddSeconds(60)
@@ -173,25 +184,28 @@ Public Class PrintTests
     End Sub
 
     ' The site print options show the Landscape box as the preference has it and keep what it is set to:
-    ' unticked, the site workbooks print on upright paper, the columns past its right edge (the Employee)
-    ' on further pages.
+    ' ticked, the site workbooks print on turned paper, the second page whole past the upright width (TotalPay, SiteAddress);
+    ' unticked, on upright paper, the columns past its right edge (the Employee) on further pages.
     <Fact>
     Public Sub SitePrintOptionsLandscapeBoxTurnsThePaper()
         Using Db As ProgramDb = ProgramDb.Opened()
             Seed(Db)
             Pref.bPrintLandscape = True
-            Dim Shown As Boolean
-            Dim Since As Date = Date.UtcNow
-            PrintMenu("tsmiPrintSiteExcel_Click", Sub(F)
-                                                      Dim Box As CheckBox = CType(F.Controls.Find("chkLandscape", True)(0), CheckBox)
-                                                      Shown = Box.Checked : Box.Checked = False
-                                                  End Sub)
-            Assert.True(Shown)
-            Dim Printed As List(Of String) = Pdfs(Since, 2)
-            Dim Sizes As List(Of Match) = Printed.Select(Function(f) Regex.Match(Poppler("pdfinfo", f), "Page size: +([\d.]+) x ([\d.]+)")).ToList
-            Assert.Equal(2, Sizes.Count)
-            Assert.All(Sizes, Sub(Size) Assert.True(CDbl(Size.Groups(1).Value) < CDbl(Size.Groups(2).Value), Size.Value))
-            Assert.Equal({"Lee, Ann", "Ray, Bob"}, Printed.Select(Function(f) Regex.Match(Poppler("pdftotext", f), "Lee, Ann|Ray, Bob").Value).OrderBy(Function(n) n))
+            For Each Landscape As Boolean In {True, False}
+                Dim Shown As Boolean
+                Dim Since As Date = Date.UtcNow
+                PrintMenu("tsmiPrintSiteExcel_Click", Sub(F)
+                                                          Dim Box As CheckBox = CType(F.Controls.Find("chkLandscape", True)(0), CheckBox)
+                                                          Shown = Box.Checked : Box.Checked = Landscape
+                                                      End Sub)
+                Assert.True(Shown)
+                Dim Printed As List(Of String) = Pdfs(Since, 2)
+                Dim Sizes As List(Of Match) = Printed.Select(Function(f) Regex.Match(Poppler("pdfinfo", f), "Page size: +([\d.]+) x ([\d.]+)")).ToList
+                Assert.Equal(2, Sizes.Count)
+                Assert.All(Sizes, Sub(Size) Assert.True((CDbl(Size.Groups(1).Value) > CDbl(Size.Groups(2).Value)) = Landscape, Size.Value))
+                Assert.Equal({"Lee, Ann", "Ray, Bob"}, Printed.Select(Function(f) Regex.Match(Poppler("pdftotext", f), "Lee, Ann|Ray, Bob").Value).OrderBy(Function(n) n))
+                If Landscape Then Assert.All(Printed, Sub(f) Assert.True(InkPastUprightWidth(f), f))
+            Next
         End Using
     End Sub
 

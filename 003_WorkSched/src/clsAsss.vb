@@ -272,6 +272,8 @@ Public Class clsAsss
                         C = New clsCustomer
                         C.ItemID = 0
                         C.Name = tmp
+                        ' A customer made here has no DID in the source: it takes the next customer DID.
+                        XCustomers.bCreateNextDIDs = True
                         XCustomers.AddItem(C, NCustomersAlreadyExist, CustomerAddMess, NCustomersAdded, MessCustomersAdded)
                     End If
                     CustomerName = tmp
@@ -288,6 +290,8 @@ Public Class clsAsss
                         S.CustomerName = CustomerName
                         S.CustomerID = CustomerID
                         S.SiteName = tmp
+                        ' A site made here has no DID in the source: it takes the next site DID.
+                        XSites.bCreateNextDIDs = True
                         XSites.AddItem(S, NSitesAlreadyExist, SiteAddMess, NSitesAdded, MessSitesAdded)
                     End If
                     GNew.Site_ID = S.ItemID

@@ -1203,7 +1203,12 @@ Public Class clsGlobals
             tmp = tmp.Replace(",", "")
             NameParts = tmp.Split()   'first in Lastname next is Firstname
             MakeName(NameParts, Emp)
+            ' An employee made here has no DID in the source: it takes the next employee DID. The
+            ' setting is put back, as an Access Teams import follows the last Employees import's.
+            Dim bNextDIDs As Boolean = XEmployees.bCreateNextDIDs
+            XEmployees.bCreateNextDIDs = True
             XEmployees.AddItem(Emp, ItemIndex, SiteKey, ItemType, SiteName)
+            XEmployees.bCreateNextDIDs = bNextDIDs
         End If
         Return Emp
     End Function

@@ -258,6 +258,8 @@ Public Class clsJobs
                             C = New clsCustomer
                             C.ItemID = 0
                             C.Name = tmp
+                            ' A customer made here has no DID in the source: it takes the next customer DID.
+                            XCustomers.bCreateNextDIDs = True
                             XCustomers.AddItem(C, NCustomersAlreadyExist, CustomerAddMess, NCustomersAdded, MessCustomersAdded)
                         End If
                     End If
@@ -275,6 +277,8 @@ Public Class clsJobs
                                 S.ItemID = 0
                                 S.SiteName = tmp
                                 S.CustomerID = C.ItemID
+                                ' A site made here has no DID in the source: it takes the next site DID.
+                                XSites.bCreateNextDIDs = True
                                 XSites.AddItem(S, NSitesAlreadyExist, SiteAddMess, NSitesAdded, MessSitesAdded)
                             End If
                             JNew.Site_ID = S.ItemID
@@ -326,6 +330,8 @@ Public Class clsJobs
                             T = New clsTeam
                             T.ItemID = 0
                             T.TeamTitle = tmp
+                            ' A team made here has no DID in the source: it takes the next team DID.
+                            XTeams.bCreateNextDIDs = True
                             XTeams.AddItem(T, NTeamsAlreadyExist, TeamAddMess, NTeamsAdded, MessTeamsAdded)
                         End If
                         JNew.Team_ID = T.ItemID

@@ -69,6 +69,8 @@ Public Class clsSites : Inherits clsItems
                     If C.ItemID = 0 Then
                         C = New clsCustomer
                         C.ItemID = 0 : C.Name = tmp
+                        ' A customer made here has no DID in the source: it takes the next customer DID.
+                        XCustomers.bCreateNextDIDs = True
                         XCustomers.AddItem(C, NCustomersAlreadyExist, CustomerAddMess, NCustomersAdded, MessCustomersAdded)
                     End If
                     ' CustomerID is read after AddItem, so a newly added customer's ID is whatever

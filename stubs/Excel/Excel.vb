@@ -195,8 +195,11 @@ Namespace Microsoft.Office.Interop.Excel
             Dim R As Integer = 1, C0 As Integer = 1
             Using pd As New PrintDocument, Fnt As New Drawing.Font("Arial", 9), Bold As New Drawing.Font("Arial", 9, FontStyle.Bold)
                 pd.DocumentName = Sheet.Name
-                pd.DefaultPageSettings.Landscape = Sheet.PageSetup.PageOrientation = XLOrientation.Landscape
-                AddHandler pd.QueryPageSettings, Sub(s As Object, e As QueryPageSettingsEventArgs) e.PageSettings.Landscape = pd.DefaultPageSettings.Landscape
+                ' Landscape goes as the paper turned: Mono sends Landscape as CUPS's landscape option, which cuts each page after the first at the upright width.
+                If Sheet.PageSetup.PageOrientation = XLOrientation.Landscape Then
+                    Dim Paper As PaperSize = pd.DefaultPageSettings.PaperSize
+                    pd.DefaultPageSettings.PaperSize = New PaperSize(Paper.PaperName, Paper.Height, Paper.Width)
+                End If
                 AddHandler pd.PrintPage,
                     Sub(s As Object, e As PrintPageEventArgs)
                         ' Drawn in points, the unit of row heights; the margins come in 1/100 inch.
