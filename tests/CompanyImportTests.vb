@@ -1,7 +1,7 @@
 Imports WorkSched
 Imports WorkSched.clsGlobals
 
-''' <summary>Database > Import > Company from an Access and a SQL Server database; Import > Assignments and Jobs from a text file.</summary>
+''' <summary>Database > Import > Company from an Access and a SQL Server database; Import > Assignments, Jobs, Sites and Team Memberships from a text file.</summary>
 Public Class CompanyImportTests
 
     ' A company of every list in Db, with an unavailable day, a photo, a preference and an announcement; the DID counters as the program keeps them.
@@ -132,6 +132,29 @@ Public Class CompanyImportTests
             Assert.Equal({"2 Paint Yard Zeta Blue"}, Dbo.GetTab("Select J.DID, J.JobTitle, S.SiteName, C.CustomerName, T.TeamTitle from ((WS_Jobs J inner join WS_Sites S on J.Site_ID=S.Site_ID) " &
                                                              "inner join WS_Customers C on S.Customer_ID=C.Customer_ID) inner join WS_Teams T on J.Team_ID=T.Team_ID where J.DID>1", "T").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
             Assert.Equal({2, 2, 2}, {"Customers where CustomerName='Zeta'", "Sites where SiteName='Yard'", "Teams where TeamTitle='Blue'"}.Select(Function(w) CInt(ProgramDb.Scalar("Select DID from WS_" & w))))
+        End Using
+    End Sub
+
+    ' Import > Jobs, Sites and Team Memberships from text files: a row without its name (a job's title; a site's customer
+    ' and site name; a membership's known team and its employee) is listed as Not Added and not stored.
+    <Fact>
+    Public Sub ListImportsFromTextLeaveOutRowsWithoutTheirName()
+        Using Db As ProgramDb = ProgramDb.Opened()
+            Seed(Dbo)
+            frmAll2.InitAllItemsTables()
+            For Each Imp As String() In {New String() {"FromATextFileToolStripMenuItem_Click", "JobTitle,CustomerName,SiteName,JobStartDate,JobStartTime,JobEndDate,JobEndTime",
+                                                       "Paint,Acme,Depot,03/08/27,9:00 AM,03/08/27,11:00 AM", ",Acme,Depot,03/09/27,9:00 AM,03/09/27,11:00 AM"},
+                                         New String() {"tsmiImportSitesText_Click", "CustomerName,SiteName,SiteType,City", "Acme,East,Plant,Ogden", ",,Shed,Nowhere"},
+                                         New String() {"tsmiImportTmemText_Click", "TeamTitle,TeamType,TeamLead,Employee", "Red,Crew,none,Ray Bob", "Ghost,Crew,none,Lee Ann", "Red,Crew,none,"}}
+                Db.Boxes.FileName = Path.Combine(Db.Dir, Imp(0) & ".txt")
+                File.WriteAllLines(Db.Boxes.FileName, Imp.Skip(1))
+                ProgramDb.Raise(frmMain, Imp(0))
+            Next
+            Assert.Equal({"Clean", "Paint", "Depot", "East", "Red Lee", "Red Ray"},
+                         {"JobTitle, '' from WS_Jobs order by DID", "SiteName, '' from WS_Sites order by DID", "TeamTitle, Lastname from (WS_TeamMems M inner join WS_Teams T on M.Team_ID=T.Team_ID) " &
+                          "inner join WS_Employees E on M.Employee_ID=E.Employee_ID order by Lastname"}.SelectMany(Function(q) Dbo.GetTab("Select " & q, "T").Rows.Cast(Of DataRow).Select(Function(r) Trim(r(0) & " " & r(1)))))
+            Assert.Equal(2, CInt(ProgramDb.Scalar("Select count(*) from WS_TeamMems")))
+            Assert.Equal({"1 Jobs", "1 Sites", "2 Team Memberships"}, Db.Boxes.Shown.Where(Function(b) b.Contains(" Not Added because")).Select(Function(b) b.Substring(0, b.IndexOf(" Not Added"))))
         End Using
     End Sub
 End Class

@@ -74,6 +74,12 @@ Public Class clsJob
             TextA = JobTitle & IIf(gb.DBPrefs.bShowIDs, " (JID:" & DID.ToString & ")", "")
         End Get
     End Property
+    ' Empty for a job without a title, whatever TextA's " (JID:n)" adds: an import does not add it.
+    Public Overrides ReadOnly Property TextARaw() As String
+        Get
+            Return JobTitle.Trim
+        End Get
+    End Property
 
     '.....................................................................
     ReadOnly Property ShortText() As String

@@ -42,6 +42,12 @@ Public Class clsSite
             TextA = CustomerName & " " & SiteName
         End Get
     End Property
+    ' Empty for a site with neither a customer nor a site name: an import does not add it.
+    Public Overrides ReadOnly Property TextARaw() As String
+        Get
+            Return (CustomerName & " " & SiteName).Trim
+        End Get
+    End Property
     Public ReadOnly Property Address() As String
         Get
             ' For example, "1 Main St, Springfield, IL 62701". SiteAddress below also puts a comma

@@ -43,6 +43,13 @@ Imports SW = System.Windows
             Return "Undefined"
         End Get
     End Property
+    ' Empty unless both the team and the employee are set with nonzero IDs, as IsOkToAddtoDB asks: an import does not add it.
+    Public Overrides ReadOnly Property TextARaw As String
+        Get
+            If Emp Is Nothing OrElse Emp.ID = 0 OrElse Team Is Nothing OrElse Team.ID = 0 Then Return ""
+            Return TextA
+        End Get
+    End Property
     Public ReadOnly Property ShortText As String
         Get
             If ItemID = 0 Then
