@@ -48,22 +48,22 @@ Public Class clsAnn
     End Function
 
     Public Overrides Function RemoveFromDBSql() As String
-        Return "Delete from RS_SchClubs where RS_SchClubs.SchClub_ID=" & ItemID
+        Return "Delete from RS_Announcements where RS_Announcements.Ann_ID=" & ItemID
     End Function
 
     Public Overrides Function GetFldsFromDBSql() As String
-        Return "Select *, SchClubName+'' as ItemText from RS_SchClubs "
+        Return "Select *, Message+'' as ItemText from RS_Announcements "
     End Function
     Public Overrides Function GetItemFromDBSql() As String
-        Return GetFldsFromDBSql() & " where SchClub_Id=" & ItemID
+        Return GetFldsFromDBSql() & " where Ann_ID=" & ItemID
     End Function
 
     Public Overrides Function GetItemIDFromDBSql() As String
-        Return "Select SchClub_ID From RS_SchClubs Where SchClubName='" & SqlText(Name) & "'  and Cmp_ID=" & Cmp_ID.ToString
+        Return "Select Ann_ID From RS_Announcements Where Message='" & SqlText(Ann_Message) & "' and Ann_Date='" & SqlText(Ann_Date) & "' and DID=" & DID.ToString & " and Cmp_ID=" & Cmp_ID.ToString
     End Function
 
     Public Overrides Function GetItemsFromDBSql() As String
-        Return GetFldsFromDBSql() & " Where Cmp_ID=" & Cmp_ID.ToString & Constraints & " Order by SchClubName "
+        Return GetFldsFromDBSql() & " Where Cmp_ID=" & Cmp_ID.ToString & Constraints & " Order by Ann_ID "
     End Function
 
     Public Overrides Sub GetData(ByVal Rw As OleDbDataReader)
@@ -72,7 +72,7 @@ Public Class clsAnn
         ' previously read row.
         DID = 0 : ItemText = "" : Name = ""
         If Not IsDBNull(Rw("DID")) Then DID = Rw("DID")
-        If Not IsDBNull(Rw("SchClubName")) Then ItemText = Rw("SchClubName")
+        If Not IsDBNull(Rw("ItemText")) Then ItemText = Rw("ItemText")
     End Sub
 
     Public Overrides Sub Show(ByVal IAnnNum As Integer)
