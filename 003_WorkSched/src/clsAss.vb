@@ -88,6 +88,8 @@ Public Class clsAss
             ' An unsaved item shows "(new)" whatever ICalText is.
             If ItemID = 0 Then
                 CalText = "(new)"
+            ElseIf G Is Nothing Then
+                CalText = ShortTextA
             ElseIf ICalText = 1 Then
                 ' dtofBx is compared with a date that has no time part, so it only matches when it
                 ' is also a bare date. The start time is shown for single-day jobs, or on the
@@ -110,12 +112,12 @@ Public Class clsAss
                     GetSrcDest(OkForContact, FromLoc, E2)
                     If OkForContact Then
                         temps = temps & ", <a href='http://maps.google.com/maps?" & _
-                                        "saddr=" & FromLoc & _
-                                      "&daddr=" & G.CustomerSiteAddress & _
+                                        "saddr=" & Uri.EscapeDataString(FromLoc & "") & _
+                                      "&daddr=" & Uri.EscapeDataString(G.CustomerSiteAddress & "") & _
                                      "' target='_Blank'>" & G.SiteName & "</a>"
                     Else
                         temps = temps & ", <a href='http://maps.google.com?" & _
-                                    "q=" & G.CustomerSiteAddress & _
+                                    "q=" & Uri.EscapeDataString(G.CustomerSiteAddress & "") & _
                                    "' target='_Blank'>" & G.SiteName & "</a>"
 
                     End If
@@ -154,7 +156,7 @@ Public Class clsAss
                                                 & ") values " _
                                                 & "(" & Job_ID & "," & DID.ToString & "," & Employee_ID & "," & Pos & ",'" _
                                                 & IIf(NotfRef, "Y", "N") & "','" & IIf(ConfRef, "Y", "N") & "','" & IIf(RemdRef, "Y", "N") & "','" & IIf(PaidRef, "Y", "N") & "'," _
-                                                & EmpHrlyRate.ToString() & "," & HoursWorked.ToString() & "," & FlatRateFee.ToString() & "," _
+                                                & EmpHrlyRate.ToString(Globalization.CultureInfo.InvariantCulture) & "," & HoursWorked.ToString(Globalization.CultureInfo.InvariantCulture) & "," & FlatRateFee.ToString(Globalization.CultureInfo.InvariantCulture) & "," _
                                                 & Cmp_ID.ToString _
                                                 & ")"
     End Function
@@ -165,9 +167,9 @@ Public Class clsAss
                     & "Confirmed='" & IIf(Me.ConfRef, "Y", "N") & "', " _
                     & "ReminderSent='" & IIf(Me.RemdRef, "Y", "N") & "', " _
                     & "Paid='" & IIf(Me.PaidRef, "Y", "N") & "', " _
-                    & "EmpHrlyRate=" & EmpHrlyRate.ToString() & ", " _
-                    & "HoursWorked=" & HoursWorked.ToString() & ", " _
-                    & "FlatRateFee=" & FlatRateFee.ToString() & " " _
+                    & "EmpHrlyRate=" & EmpHrlyRate.ToString(Globalization.CultureInfo.InvariantCulture) & ", " _
+                    & "HoursWorked=" & HoursWorked.ToString(Globalization.CultureInfo.InvariantCulture) & ", " _
+                    & "FlatRateFee=" & FlatRateFee.ToString(Globalization.CultureInfo.InvariantCulture) & " " _
                     & " where " _
                     & "Assign_ID=" & ItemID
     End Function
