@@ -49,14 +49,16 @@ Public Class clsBox                           ' A BOX in the calendar -> a DayTi
         If (bOff = False) Then
             If (bPicture = True) Then
                 If (System.IO.File.Exists(strPictureFile) And IFill = 1) Then
-                    Cal.PlotObj.DrawImage(Image.FromFile(strPictureFile), Cal.LocBox.ILeft + ILeft, Cal.LocBox.ITop + ITop, IWid, IHeight)
+                    Using img As Image = Image.FromFile(strPictureFile)
+                        Cal.PlotObj.DrawImage(img, Cal.LocBox.ILeft + ILeft, Cal.LocBox.ITop + ITop, IWid, IHeight)
+                    End Using
                 End If
                 If (bBox = True) Then
-                    mPen = New Pen(boxOutlineColor)
+                    ResetPen()
                     Cal.MBar(ILeft, ITop, IWid, IHeight, IDepthUp, IDepthRight, 0, 0, IColor, IShade, ShadeToColor, bBox, mPen)
                 End If
             Else
-                mPen = New Pen(boxOutlineColor)
+                ResetPen()
                 Cal.MBar(ILeft, ITop, IWid, IHeight, IDepthUp, IDepthRight, IFill, I3D, IColor, IShade, ShadeToColor, bBox, mPen)
                 ' Transparent 3D boxes also draw the hidden edges: the left and bottom edges, the
                 ' back face shifted by IDepthRight, the right edge and two depth diagonals.
@@ -72,21 +74,25 @@ Public Class clsBox                           ' A BOX in the calendar -> a DayTi
             End If
         End If
     End Sub
+    Private Sub ResetPen()
+        If (mPen IsNot Nothing) Then mPen.Dispose()
+        mPen = New Pen(boxOutlineColor)
+    End Sub
     Public Sub DrawFrontOutline()
         If (bOff = False) Then
-            mPen = New Pen(boxOutlineColor)
+            ResetPen()
             Cal.MBar(ILeft, ITop, IWid, IHeight, 0, 0, 0, 0, IColor, IShade, ShadeToColor, bBox, mPen)
         End If
     End Sub
     Public Sub DrawHorzLine(ByVal IUnitsFromTop As Integer)
         If (bOff = False) Then
-            mPen = New Pen(boxOutlineColor)
+            ResetPen()
             Cal.MLine(ILeft, ITop + IUnitsFromTop, IWid, 0, mPen)
         End If
     End Sub
     Public Sub DrawVertLine(ByVal IUnitsFromLeft As Integer)
         If (bOff = False) Then
-            mPen = New Pen(boxOutlineColor)
+            ResetPen()
             Cal.MLine(ILeft + IUnitsFromLeft, ITop, 0, IHeight, mPen)
         End If
     End Sub
@@ -155,8 +161,8 @@ Public Class clsBox                           ' A BOX in the calendar -> a DayTi
         ' old height of 200 and a new height of 400 becomes 100.
         If (OldContainerBox.IHeight > 0) Then Me.IHeight = CType(Me.IHeight / OldContainerBox.IHeight * NewContainerBox.IHeight, Integer)
         If (OldContainerBox.IWid > 0) Then Me.IWid = CType(Me.IWid / OldContainerBox.IWid * NewContainerBox.IWid, Integer)
-        If (OldContainerBox.ILeft > 0) Then Me.ILeft = CType(Me.ILeft / OldContainerBox.IWid * NewContainerBox.IWid, Integer)
-        If (OldContainerBox.ITop > 0) Then Me.ITop = CType(Me.ITop / OldContainerBox.IHeight * NewContainerBox.IHeight, Integer)
+        If (OldContainerBox.IWid > 0) Then Me.ILeft = CType(Me.ILeft / OldContainerBox.IWid * NewContainerBox.IWid, Integer)
+        If (OldContainerBox.IHeight > 0) Then Me.ITop = CType(Me.ITop / OldContainerBox.IHeight * NewContainerBox.IHeight, Integer)
     End Sub
 
     ''' <summary>
@@ -166,7 +172,8 @@ Public Class clsBox                           ' A BOX in the calendar -> a DayTi
     Public Overrides Function Equals(ByVal oMBx As Object) As Boolean
         Dim MBx2 As clsBox
 
-        MBx2 = CType(oMBx, clsBox)
+        MBx2 = TryCast(oMBx, clsBox)
+        If MBx2 Is Nothing Then Return False
 
         If (Me.ITransparent <> MBx2.ITransparent) Then
             Return False
@@ -194,7 +201,7 @@ Public Class clsBox                           ' A BOX in the calendar -> a DayTi
     End Function
 
     Public Overrides Function GetHashCode() As Integer
-        Return MyBase.GetHashCode
+        Return ITransparent.GetHashCode() Xor IShade.GetHashCode() Xor IColor.GetHashCode() Xor ShadeToColor.GetHashCode() Xor boxOutlineColor.GetHashCode() Xor bBox.GetHashCode() Xor bOff.GetHashCode()
     End Function
 
     ''' <summary>
