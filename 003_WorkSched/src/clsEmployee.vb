@@ -92,13 +92,13 @@ Public Class clsEmployee : Inherits clsItem
             SqlText(ActiveFlag) & "','" & _
             SqlText(Clss) & "','" & _
             SqlText(DuesPaid) & "'," & _
-            FormatNumber(FeesOwed, 2) & "," & _
-            FormatNumber(FeesDue, 2) & "," & _
+            FeesOwed.ToString("0.00", Globalization.CultureInfo.InvariantCulture) & "," & _
+            FeesDue.ToString("0.00", Globalization.CultureInfo.InvariantCulture) & "," & _
             MeetingsAttended & ",'" & _
             InternetDisplayPrivilege.ToString() & "','" & _
             SqlText(Password) & "','" & _
             SqlText(TimeAvailable) & "'," & _
-            FormatNumber(HourlyRate, 2) & _
+            HourlyRate.ToString("0.00", Globalization.CultureInfo.InvariantCulture) & _
             "," & PrimaryTeam_ID.ToString & _
             ")"
     End Function
@@ -153,7 +153,7 @@ Public Class clsEmployee : Inherits clsItem
             "InternetDisplayPrivilege=" & InternetDisplayPrivilege.ToString() & "," & _
             "InternetPassword='" & SqlText(Password) & "'," & _
             "TimeAvailable='" & SqlText(TimeAvailable) & "', " & _
-            "HourlyRate =" & FormatNumber(HourlyRate, 2) & ", " & _
+            "HourlyRate =" & HourlyRate.ToString("0.00", Globalization.CultureInfo.InvariantCulture) & ", " & _
             "PrimaryTeam_ID=" & PrimaryTeam_ID.ToString() & " " & _
             "where Employee_ID=" & ItemID
     End Function
@@ -403,8 +403,9 @@ Public Class clsEmployee : Inherits clsItem
                 aAlist.Add(A)
             End If
         Loop
+        Dr.Close()
         For Each A In aAlist
-            XAsss.Remove(AssID)
+            If A IsNot Nothing Then XAsss.Remove(A.ItemID)
         Next
     End Sub
     Public Sub AddTeamAssignments(ByVal Team_ID As Integer)
@@ -432,6 +433,7 @@ Public Class clsEmployee : Inherits clsItem
             aAss.ItemID = aAss.GetItemIDFromDB()
             If Not XAsss.oItems.Contains(aAss.ItemID) Then XAsss.oAdd(aAss)
         Loop
+        Dr.Close()
     End Sub
     Public Sub PrimaryTeamUpdate()
         Dim sSql As String
@@ -444,9 +446,11 @@ Public Class clsEmployee : Inherits clsItem
         If PrimaryTeam_ID > 0 Then
             sSql = "Select * from WS_TeamMems Where Employee_ID=" & ID.ToString & " and Team_ID=" & PrimaryTeam_ID.ToString
             Dr = Dbo.GenGetReader(sSql)
+            Dim bHasRows As Boolean = Dr.HasRows
+            Dr.Close()
             ' The membership is added only when missing, so repeated saves do not create a second
             ' row for the same team; with no primary team nothing is added.
-            If Not Dr.HasRows Then 'add new member
+            If Not bHasRows Then 'add new member
                 M = New clsTmem
                 M.Emp = Me
                 T = New clsTeam
