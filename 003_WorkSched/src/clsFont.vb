@@ -26,7 +26,8 @@ Public Class clsFont
     ''' and every flag match. Height and AvgWidth are not compared.
     ''' </summary>
     Public Overrides Function Equals(ByVal ofntCls2 As Object) As Boolean
-        Dim ofntCls As clsFont = ofntCls2
+        Dim ofntCls As clsFont = TryCast(ofntCls2, clsFont)
+        If ofntCls Is Nothing Then Return False
         If font.Name <> ofntCls.font.Name Then Return False
         If font.Size <> ofntCls.font.Size Then Return False
         If font.Style <> ofntCls.font.Style Then Return False
@@ -58,7 +59,10 @@ Public Class clsFont
         fntCls2.bBox = bBox
     End Sub
     Public Overrides Function GetHashCode() As Integer
-        Return MyBase.GetHashCode()
+        Return font.Name.GetHashCode() Xor font.Size.GetHashCode() Xor font.Style.GetHashCode() Xor _
+            foreColor.GetHashCode() Xor backColor.GetHashCode() Xor backShadetoColor.GetHashCode() Xor _
+            boxColor.GetHashCode() Xor bBackColorTransparent.GetHashCode() Xor _
+            (bBackColorShadeto.GetHashCode() * 3) Xor (bBox.GetHashCode() * 7)
     End Function
   
 End Class
