@@ -203,6 +203,7 @@ Public Class clsGlobals
                 If OpenDatabase(False) Then   'don't show company stats
                     frmAll2.InitAllTables()
                     frmAll2.Show()
+                    Return True
                 Else
                     MessageBox.Show("Could not reopen previous Database.", "Closing", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End
@@ -238,32 +239,35 @@ Public Class clsGlobals
         End If
         Pref.Write()
         DBPrefs.GetPrefFromDB(Dbo, Cmp_ID)
-        If Not XEmployees.GetItemsFromDB() Then
-            Return False
-        End If
-        If Not XTeams.GetItemsFromDB() Then
-            Return False
-        End If
-        If Not XTmems.GetItemsFromDB() Then
-            Return False
-        End If
-        If Not XCustomers.GetItemsFromDB() Then
-            Return False
-        End If
-        If Not XSites.GetItemsFromDB() Then
-            Return False
-        End If
-        If Not XJobs.GetItemsFromDB() Then
-            Return False
-        End If
-        If Not XAsss.GetItemsFromDB() Then
-            Return False
-        End If
+        Try
+            If Not XEmployees.GetItemsFromDB() Then
+                Return False
+            End If
+            If Not XTeams.GetItemsFromDB() Then
+                Return False
+            End If
+            If Not XTmems.GetItemsFromDB() Then
+                Return False
+            End If
+            If Not XCustomers.GetItemsFromDB() Then
+                Return False
+            End If
+            If Not XSites.GetItemsFromDB() Then
+                Return False
+            End If
+            If Not XJobs.GetItemsFromDB() Then
+                Return False
+            End If
+            If Not XAsss.GetItemsFromDB() Then
+                Return False
+            End If
 
-        If Not XJobs.GetItemsFromDB() Then
-            Return False
-        End If
-
+            If Not XJobs.GetItemsFromDB() Then
+                Return False
+            End If
+        Finally
+            frmMain.Cursor = Cursors.Default
+        End Try
         frmMain.tsmiSSSS.Visible = Not Dbo.bIsDbSqlServer  'if SqlServer make not visible
         ' The reminder timer is touched only when Gmail details are set. Otherwise it keeps its
         ' previous state.
@@ -332,6 +336,7 @@ Public Class clsGlobals
             Company_Code2 = D2.Rows(0)("Company_Code")
         Catch ex As Exception
             MessageBox.Show("Import_Access - problem getting Company Code to Import")
+            Return False
         End Try
         Return True
     End Function
@@ -861,10 +866,6 @@ Public Class clsGlobals
         If Message1.Length > 0 Then
             MessageBox.Show(Message1, Heading1, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
-
-        If Message1.Length > 0 Then
-            MessageBox.Show(Message1, Heading1, MessageBoxButtons.OK, MessageBoxIcon.Information)
-        End If
         dlgResult = MessageBox.Show("Show Menus?" + ControlChars.CrLf + _
                 "(if so, Click 'Excel Out', then 'Ok' for default Report.)", "Show Report Menus?", _
                 MessageBoxButtons.YesNoCancel)
@@ -932,7 +933,7 @@ Public Class clsGlobals
             End If
             Sql5 = "Order by " & Ord & " Asc "
 
-            strSql = Sql1 & Sql2 & Sql3 & Sql6 & Sql4
+            strSql = Sql1 & Sql2 & Sql3 & Sql6 & Sql4 & " " & Sql5
             Return Dbo.GetTab(strSql, "WS_Assignments")
         Catch ex As Exception
             MessageBox.Show("Problem creating Assignment Table")
@@ -988,8 +989,9 @@ Public Class clsGlobals
     Public Shared Sub GetWorkBookName(ByRef ExcelFile As String, ByRef WorkSheetName As String)
         ' Only the name of the first sheet of the first workbook is returned. On failure,
         ' WorkSheetName keeps its incoming value.
+        Dim ExcelApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
-            Dim ExcelApp As New Microsoft.Office.Interop.Excel.Application
+            ExcelApp = New Microsoft.Office.Interop.Excel.Application
             ExcelApp.Workbooks.Open(ExcelFile)
             Dim pWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = ExcelApp.Workbooks.Item(1).Worksheets(1)
             WorkSheetName = pWorkSheet.Name
@@ -998,6 +1000,7 @@ Public Class clsGlobals
             ExcelApp.Quit()
             GC.Collect()
         Catch ex As Exception
+            If ExcelApp IsNot Nothing Then ExcelApp.Quit()
             MessageBox.Show("Unable to find Excel WorkSheet Name." + ControlChars.CrLf + ex.Message, "WorkSheet Name.", MessageBoxButtons.OK)
         End Try
     End Sub
