@@ -116,6 +116,7 @@ Public Class clsItem
                 NextID = dR.Item(0)
             End If
         End If
+        dR.Close()
         NextID = NextID + 1
 
         Dbo.GenNonQuerySql("Update WS_Companys Set " & DIDfld & "=" & NextID.ToString & " where Cmp_ID=" & Cmp_ID.ToString)
@@ -281,6 +282,7 @@ Public Class clsItem
                 Dr.Read()
                 GetData(Dr)
             End If
+            Dr.Close()
 
         Catch ex As Exception
             MessageBox.Show("Error getting Item ID: " & ID.ToString & " DID: " & DID.ToString & " ." & vbCrLf & ex.Message)
@@ -310,6 +312,7 @@ Public Class clsItem
                 Dr.Read()
                 ItemID = Dr.Item(0)
             End If
+            Dr.Close()
 
         Catch ex As Exception
             MessageBox.Show("Error getting Item ID: " & ID.ToString & " DID: " & DID.ToString & " ." & vbCrLf & ex.Message)
