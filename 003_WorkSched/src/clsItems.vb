@@ -357,9 +357,9 @@ Public MustInherit Class clsItems
             'Find starts of columns:
             For i = 0 To SRLine.Length - 1
                 If SRLine.Substring(i, 1) = " " Then
-                    'This char not start or in middle of text
-                    'This char ends top Text if values
-                    If bNStarted Then
+                    'This char not start of text; a single space stays in the middle of text
+                    'A double space ends top Text if values
+                    If bNStarted AndAlso i + 1 < SRLine.Length AndAlso SRLine.Substring(i + 1, 1) = " " Then
                         bNStarted = False
                     End If
                 Else
@@ -707,8 +707,11 @@ Public MustInherit Class clsItems
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Unexpected exception", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If bOpenDb2 AndAlso dbo2 IsNot Nothing Then dbo2.CloseDB()
             Return False
 
+        Finally
+            If ImpDataSrc = DSrc.Text AndAlso SR IsNot Nothing Then SR.Close()
         End Try
         Return True
     End Function
