@@ -155,7 +155,7 @@ Public Class clsJob
         gb.Dbo.SqlDateTime(JobStartDate) & "," & _
         gb.Dbo.SqlDateTime(JobEndDate) & ",'" & _
         Replace(Status, "'", "''") & "'," & _
-        FlatRateFee.ToString & ",'" & _
+        FlatRateFee.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & _
         Replace(Comments, "'", "''") & "' )"
     End Function
     '.....................................................................
@@ -168,7 +168,7 @@ Public Class clsJob
         "JobEndDate=" & gb.Dbo.SqlDateTime(JobEndDate) & "," & _
         "JobTitle='" & Replace(JobTitle, "'", "''") & "'," & _
         "Status='" & Replace(Status, "'", "''") & "'," & _
-        "FlatRateFee=" & FlatRateFee.ToString & "," & _
+        "FlatRateFee=" & FlatRateFee.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
         "Comments='" & Replace(Comments, "'", "''") & "'" & _
         " where Job_ID=" & ItemID
 
@@ -242,6 +242,7 @@ Public Class clsJob
         ' The row is found by title within the company, so the title must be set before this is
         ' used after an insert.
         Return ("Select Job_ID From WS_Jobs Where JobTitle='" & Replace(JobTitle, "'", "''") & "' " & _
+                 " and DID=" & DID.ToString & _
                  " and Cmp_ID=" & gb.Cmp_ID.ToString)
     End Function
     '.....................................................................
@@ -258,7 +259,11 @@ Public Class clsJob
 
         ' These defaults cover null columns, and JobEndDate here is only a placeholder that the
         ' end-date branch below always overwrites.
-        JobStartDate = Date.Today.AddDays(1).ToShortDateString & " " & gb.DBPrefs.strJobTime
+        Try
+            JobStartDate = Date.Today.AddDays(1).ToShortDateString & " " & gb.DBPrefs.strJobTime
+        Catch ex As Exception
+            JobStartDate = Date.Today.AddDays(1).AddHours(18)
+        End Try
         JobEndDate = JobStartDate
 
         JobTitle = ""
@@ -298,21 +303,23 @@ Public Class clsJob
 
         Sql = "Select * from WS_Assignments Where Job_ID=" & Me.ItemID & " Order by Pos"
         Dr = gb.Dbo.GenGetReader(Sql)
-        Do While Dr.Read
-            Assign_ID = Dr.Item("Assign_ID")
+        Try
+            Do While Dr.Read
+                Assign_ID = Dr.Item("Assign_ID")
 
-            ' Only assignments already loaded into gb.XAsss are attached, and rows missing from
-            ' that list are skipped without notice.
-            If gb.XAsss.oItems.Contains(Assign_ID) Then
+                ' Only assignments already loaded into gb.XAsss are attached, and rows missing from
+                ' that list are skipped without notice.
+                If gb.XAsss.oItems.Contains(Assign_ID) Then
 
-                Ass = CType(gb.XAsss.oItems.Item(Assign_ID), clsAss)
-                ' Hashtable.Add throws on a key already present, and Assignments is not cleared
-                ' here, so calling GetEmps twice on the same job raises an error.
-                Assignments.Add(Ass.ItemID, Ass)
-            End If
-        Loop
-
-        Dr.Close()
+                    Ass = CType(gb.XAsss.oItems.Item(Assign_ID), clsAss)
+                    ' Hashtable.Add throws on a key already present, and Assignments is not cleared
+                    ' here, so calling GetEmps twice on the same job raises an error.
+                    Assignments.Add(Ass.ItemID, Ass)
+                End If
+            Loop
+        Finally
+            Dr.Close()
+        End Try
 
     End Sub
 
