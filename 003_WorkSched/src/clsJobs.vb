@@ -317,7 +317,8 @@ Public Class clsJobs
                 Case 7
                     If IsDate(tmp) Then
                         dt = tmp
-                        JNew.JobEndDate = JNew.JobEndDate.AddHours(dt.Hour)
+                        ' The time goes on the end's date, replacing any time copied from the start.
+                        JNew.JobEndDate = JNew.JobEndDate.Date.AddHours(dt.Hour)
                         JNew.JobEndDate = JNew.JobEndDate.AddMinutes(dt.Minute)
                     End If
                 Case 8
