@@ -123,9 +123,9 @@ Public Class clsPrefClass
         SRLine = SR.ReadLine()
         If Len(SRLine) = 0 Then Return False
 
-        ' Split is at the last "=", so "/DBDir=C:\a=b" gives the keyword "/DBDir=C:\a=", which
-        ' matches no case and is skipped.
-        Pos = SRLine.LastIndexOf("=")
+        ' Split is at the first "=", so "/DBDir=C:\a=b" gives the keyword "/DBDir=" and the
+        ' value "C:\a=b".
+        Pos = SRLine.IndexOf("=")
         If SRLine.StartsWith("/") And Pos > 0 Then
             Keyword = SRLine.Substring(0, Pos + 1)
             If SRLine.Length > Pos + 1 Then Valu = SRLine.Substring(Pos + 1)
