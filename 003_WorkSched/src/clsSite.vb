@@ -120,6 +120,7 @@ Public Class clsSite
                 sSQL = "Delete from WS_Assignments where Job_ID=" & Dr.Item(0).ToString
                 Dbo.GenNonQuerySql(sSQL)
             End While
+            Dr.Close()
 
             sSQL = "Delete from WS_Jobs where WS_Jobs.Site_ID=" & ItemID
             Dbo.GenNonQuerySql(sSQL)
