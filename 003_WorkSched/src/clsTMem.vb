@@ -130,7 +130,8 @@ Imports SW = System.Windows
             If (Emp IsNot Nothing) And (Team IsNot Nothing) Then
                 Sql = "Select * from WS_Employees where Employee_ID=" & Emp.ItemID.ToString & " and PrimaryTeam_ID=" & Team.ItemID.ToString
                 Dr = clsGlobals.Dbo.GenGetReader(Sql)
-                If Dr.HasRows = True Then
+                Dim bHasRows As Boolean = Dr.HasRows : Dr.Close()
+                If bHasRows = True Then
                     Sql = "Update WS_Employees Set PrimaryTeam_ID=0 where Employee_ID=" & Emp.ItemID.ToString
                     clsGlobals.Dbo.GenNonQuerySql(Sql)
                     Emp.PrimaryTeam_ID = 0
@@ -237,7 +238,7 @@ Public Class clsTmems : Inherits clsItems
                 Msg &= "Team Membership: " & M.Text & " is not defined." & vbCrLf : Return False
             For Each DE As DictionaryEntry In oItems
                 M2 = DE.Value
-                If M2.TeamTitle = M.TeamTitle And (Not M2.ID = M.ID) Then _
+                If M2.Team IsNot Nothing AndAlso M2.Emp IsNot Nothing AndAlso M2.Team.ID = M.Team.ID AndAlso M2.Emp.ID = M.Emp.ID And (Not M2.ID = M.ID) Then _
                    Msg &= "Team Membership: " & M.Text & "  already exists." & vbCrLf : OkToAdd = False : Exit For
             Next
             If OkToAdd = True And Item.TextA = "(new)" Then Msg &= "Item Name cannot be '(new)'." : OkToAdd = False
