@@ -167,6 +167,7 @@ Public Class clsTeam : Inherits clsItem
         TeamLead_ID = 0
         TeamTitle = ""
         TeamType = ""
+        Members = New ArrayList
 
         If Not IsDBNull(Rw("DID")) Then DID = CInt(Rw("DID"))
         If Not IsDBNull(Rw("TeamLead_ID")) Then TeamLead_ID = CInt(Rw("TeamLead_ID"))
