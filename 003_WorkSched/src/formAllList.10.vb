@@ -121,6 +121,7 @@ Partial Public Class formAllList
             ILoadedAsss = 1 'SelectIndexChanged Code can now work
 
         Catch ex As Exception
+            ILoadedAsss = 1 'SelectIndexChanged Code can now work
             MessageBox.Show("LoadSelectors Assignments Exception: " & ex.Message)
         End Try
 
@@ -487,7 +488,7 @@ Partial Public Class formAllList
 
         'v5.0.9 New feature - Optional emailing of details of assignments that had to be deleted...
         'v5.0.13 - Changing from Deleted Assignment Email to Assignment Email (of type Deleted)
-        If clsGlobals.DBPrefs.bSendDeletedAssignmentEmails And Ain.Employee_ID > 0 Then
+        If clsGlobals.DBPrefs.bSendDeletedAssignmentEmails And Ain.Employee_ID > 0 And XJobs.oItems.Contains(Ain.Job_ID) Then
             Dim alEmps As New ArrayList
             If clsGlobals.XEmployees.FindItemWithID(Ain.Employee_ID, clsGlobals.E) Then
                 alEmps.Clear()
