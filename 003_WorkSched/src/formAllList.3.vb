@@ -207,6 +207,7 @@ Partial Public Class formAllList
     Public Sub WrtAssignmentsXlsTxtCal(ByVal FileName As String, ByVal Dest As String, ByVal bInform As Boolean, ByRef ICnt As Integer)
 
         If Dest = "Excel" Then
+            Dim bSaved As Boolean = False
             OutputExcel(Subject.Assignments)
             If Not blnEECancel Then
                 If File.Exists(FileName) And Not Pref.bExportAutoReplaceFiles Then
@@ -215,17 +216,20 @@ Partial Public Class formAllList
                         File.Delete(FileName)
 
                     End If
-                    If blnEECancel = True Then Exit Sub
                 End If
-                Try
-                    ' A failed SaveAs is swallowed. ICnt counts only files actually saved.
-                    OBookList.Saveas(FileName)
-                    ICnt += 1
-                Catch ex As Exception
-                End Try
+                If Not blnEECancel And (Not File.Exists(FileName) Or Pref.bExportAutoReplaceFiles) Then
+                    Try
+                        ' A failed SaveAs is reported. ICnt counts only files actually saved.
+                        OBookList.Saveas(FileName)
+                        ICnt += 1
+                        bSaved = True
+                    Catch ex As Exception
+                        MessageBox.Show("Unable to save " & FileName & ": " & ex.Message)
+                    End Try
+                End If
             End If
             If Not OBookList Is Nothing Then
-                OBookList.Close()
+                OBookList.Close(False)
             End If
             If Not OExcelList Is Nothing Then
                 For Each wkbk In OExcelList.Workbooks
@@ -246,7 +250,7 @@ Partial Public Class formAllList
             Application.DoEvents()
             OExcelList = Nothing
             OBookList = Nothing
-            If Not blnEECancel And bInform Then
+            If Not blnEECancel And bInform And bSaved Then
                 ' Choosing Cancel here sets blnEECancel, which tells the caller to stop any
                 ' further exports.
                 If MessageBox.Show(Me.NRowsList.ToString & " Assignments were written to :" & ControlChars.CrLf & FileName, Me.NRowsList.ToString & " Assignments were written.", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Cancel Then blnEECancel = True : Exit Sub
@@ -378,7 +382,7 @@ Partial Public Class formAllList
         Next
         For iRow = 0 To IRows - 1
             For iCol = 0 To ICols - 1
-                If CVals(iRow, iCol).Length > IColWid(iCol) Then IColWid(iCol) = CVals(iRow, iCol).Length
+                If Len(CVals(iRow, iCol)) > IColWid(iCol) Then IColWid(iCol) = Len(CVals(iRow, iCol))
             Next
         Next
         For iCol = 0 To ICols - 1
