@@ -57,7 +57,7 @@ Partial Public Class formAllList
                 Grp = strGrp
             ElseIf cmbFunctionsRefs.SelectedIndex = 2 Then
                 ' Show Employees that are not members of any TEAM	
-                Whr = "Where PrimaryTeam_ID=0 or " & clsGlobals.Dbo.SqlIsNull("PrimaryTeam_ID")
+                Whr = "Where (PrimaryTeam_ID=0 or " & clsGlobals.Dbo.SqlIsNull("PrimaryTeam_ID") & ") "
             ElseIf cmbFunctionsRefs.SelectedIndex = 3 Then
                 '  Busiest (Most Assigments)
                 Sel = strSel & ", Count(*) as NumJobs "
@@ -256,6 +256,10 @@ Partial Public Class formAllList
             Dim bmpStream As New MemoryStream()
             bmp.Save(bmpStream, Imaging.ImageFormat.Jpeg)
             dr("Image_Content") = bmpStream.ToArray()
+            bmpStream.Dispose()
+            bmp.Dispose()
+            i.Dispose()
+            stmBLOBData.Dispose()
         End If
     End Sub
 
@@ -265,6 +269,7 @@ Partial Public Class formAllList
     Public Function GetFeesDueDate() As Date
         Dim frmFeesDueDate As New formEmpFeesDueDate
         frmFeesDueDate.ShowDialog()
+        frmFeesDueDate.Dispose()
 
         Return clsGlobals.dtFeesDueDate
     End Function
