@@ -31,7 +31,7 @@ Partial Public Class formAllList
         Dim J As Integer
         Dim strMapDest As String = ""
         Dim bDestInit As Boolean
-        Dim IEmpNameCol As Integer = 0
+        Dim IEmpNameCol As Integer = -1
 
         Try
             frmAll2.Show()
@@ -61,9 +61,9 @@ Partial Public Class formAllList
                 OSheetList.Range("A2").Resize(NRowsList + 1, NEESel).Value = CopyArray(CVals)
 
                 If SchedType = "Site" Then
-                    ' IEmpNameCol stays 0 when no Employee column is found. The tests below use >
-                    ' 0, so only an Employee column after the first one drives the lookup. If
-                    ' there are several matches, the last one wins.
+                    ' IEmpNameCol stays -1 when no Employee column is found. The tests below use
+                    ' >= 0, so any Employee column drives the lookup. If there are several
+                    ' matches, the last one wins.
                     For I = 0 To NColsList - 1
                         If ColNamesSel(I) = "Employee" Then
                             IEmpNameCol = I
@@ -79,7 +79,7 @@ Partial Public Class formAllList
                                 ' Value, so ToString throws. The inner catch then skips the row
                                 ' and it gets no link.
                                 tmpAddress = OSheetList.cells(J, I + 1).Value.ToString
-                                If IEmpNameCol > 0 Then
+                                If IEmpNameCol >= 0 Then
                                     ' With no Employee column this lookup is skipped, and E goes
                                     ' to GetSrcDest unchanged for that row.
                                     XEmployees.FindItemWithText((OSheetList.cells(J, IEmpNameCol + 1).value.ToString), E)
@@ -91,9 +91,9 @@ Partial Public Class formAllList
                                     ' to the address. Without one it is a plain search for the
                                     ' address.
                                     If bDestInit Then
-                                        URL = "http://maps.google.com/maps?saddr=" & strMapDest & "&daddr=" & tmpAddress
+                                        URL = "http://maps.google.com/maps?saddr=" & Uri.EscapeDataString(strMapDest) & "&daddr=" & Uri.EscapeDataString(tmpAddress)
                                     Else
-                                        URL = "http://maps.google.com?q=" & tmpAddress
+                                        URL = "http://maps.google.com?q=" & Uri.EscapeDataString(tmpAddress)
                                     End If
 
                                     ' The display text is the address, so the cell still reads the
@@ -148,10 +148,10 @@ Partial Public Class formAllList
     ''' </summary>
     Public Sub OutputText(ByVal TextOutFileName As String, ByVal elist As Subject, ByVal bInform As Boolean)
         Dim ASubject As String = elist.ToString
-        Dim wr As StreamWriter
+        Dim wr As StreamWriter = Nothing
         Dim j As Integer
         Dim bDestInit As Boolean
-        Dim IEmpNameCol As Integer = 0
+        Dim IEmpNameCol As Integer = -1
         Dim URL As String
         Dim strMapDest As String = ""
 
@@ -174,14 +174,14 @@ Partial Public Class formAllList
             End If
 
             Try
-                ' The user is asked only when the file exists and auto-replace is off. Only a
-                ' cancel, seen through blnEECancel, stops the export here.
+                ' The user is asked only when the file exists and auto-replace is off. A cancel,
+                ' seen through blnEECancel, or a No that keeps the file stops the export here.
                 If (System.IO.File.Exists(TextOutFileName) And Not Pref.bExportAutoReplaceFiles) Then
                     If AskYesNoCancel("Replace " & TextOutFileName & "?",
                         "Replace Existing File", Pref.bExportInform) Then
                         System.IO.File.Delete(TextOutFileName)
                     End If
-                    If blnEECancel Then Exit Sub
+                    If blnEECancel Or System.IO.File.Exists(TextOutFileName) Then Exit Sub
                 End If
 
                 wr = New System.IO.StreamWriter(TextOutFileName)
@@ -213,11 +213,11 @@ Partial Public Class formAllList
                         If ITextOutputType = 2 Then
                             ' Commas are removed from every value for type 2. CVals is changed in
                             ' place, so the stripped text stays in the array after the export.
-                            CVals(i, j) = CVals(i, j).Replace(",", "")
+                            CVals(i, j) = Replace(CVals(i, j), ",", "")
                         ElseIf ITextOutputType = 4 Then
                             If ColNamesSel(j) = "SiteAddress" Then
                                 Try
-                                    If IEmpNameCol > 0 Then
+                                    If IEmpNameCol >= 0 Then
                                         XEmployees.FindItemWithText(CVals(i, IEmpNameCol), E)
                                     End If
 
@@ -225,9 +225,9 @@ Partial Public Class formAllList
 
 
                                     If bDestInit Then
-                                        URL = "<a href='http://maps.google.com/maps?saddr=" & strMapDest & "&daddr=" & CVals(i, j) & "' target='_Blank'>" & CVals(i, j) & "</a>"
+                                        URL = "<a href='http://maps.google.com/maps?saddr=" & Uri.EscapeDataString(strMapDest) & "&daddr=" & Uri.EscapeDataString(CVals(i, j)) & "' target='_Blank'>" & System.Net.WebUtility.HtmlEncode(CVals(i, j)) & "</a>"
                                     Else
-                                        URL = "<a href='http://maps.google.com?q=" & CVals(i, j) & "' target='_Blank'>" & CVals(i, j) & "</a>"
+                                        URL = "<a href='http://maps.google.com?q=" & Uri.EscapeDataString(CVals(i, j)) & "' target='_Blank'>" & System.Net.WebUtility.HtmlEncode(CVals(i, j)) & "</a>"
                                     End If
 
                                     ' The cell in CVals is replaced by the anchor, so a later
@@ -267,6 +267,10 @@ Partial Public Class formAllList
             Catch ex As Exception
                 System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                 MsgBox("** An error occurred writing to the text file **." & vbCrLf & ex.Message)
+            Finally
+                If wr IsNot Nothing Then
+                    wr.Close()
+                End If
             End Try
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Unexpected exception", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -481,6 +485,10 @@ Partial Public Class formAllList
                                     "Problem sending email message", MessageBoxButtons.OK,
                                     MessageBoxIcon.Information)
                     Return False
+                Finally
+                    attachFile.Dispose()
+                    mm.Dispose()
+                    client.Dispose()
                 End Try
 
             Catch ex As Exception
