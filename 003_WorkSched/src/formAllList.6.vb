@@ -51,7 +51,7 @@ Partial Public Class formAllList
                     Msg = Msg & E.Text & vbCrLf
                     NoEmailAddrs += 1
                     ' OK skips only this employee; Cancel ends the whole loop.
-                    If MessageBox.Show(E.Text & " has no Email Address specified so this email will not be sent.", "Missing Email Address", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = System.Windows.Forms.DialogResult.Cancel Then Exit For
+                    If MessageBox.Show(E.Text & " has no Email Address specified so this email will not be sent.", "Missing Email Address", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = System.Windows.Forms.DialogResult.Cancel Then blnEECancel = True : Exit For
                     Continue For
                 End If
 
@@ -59,7 +59,7 @@ Partial Public Class formAllList
                     Cursor.Current = Cursors.Default
                     Msg = Msg & E.Text & vbCrLf
                     NoEmailAddrs += 1
-                    If MessageBox.Show(E.Text & " has no Internet Password specified so this email will not be sent.", "Missing Internet Password", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = System.Windows.Forms.DialogResult.Cancel Then Exit For
+                    If MessageBox.Show(E.Text & " has no Internet Password specified so this email will not be sent.", "Missing Internet Password", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = System.Windows.Forms.DialogResult.Cancel Then blnEECancel = True : Exit For
                     Continue For
                 End If
 
@@ -222,6 +222,7 @@ SkipEmail:
                     Catch ex As Exception
                         MessageBox.Show("Problem sending email message.  Gmail Username or Password may not be correct." & vbCrLf & vbCrLf & "Problem sending Gmail was:" & vbCrLf & ex.Message, "Problem sending email message.", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End Try
+                    mailOb.Dispose()
                 End If
 
                 If blnEECancel Then Exit For
@@ -329,7 +330,7 @@ E_x:
 
         Dim Msg As String
 
-        If DGCustomers.RowCount <> XCustomers.oItems.Count - 1 Then
+        If frmAll2.TblRefs.Rows.Count <> XEmployees.oItems.Count - 1 Then
             Msg = "Delete all Employees (Including Undisplayed Employees) (This will also delete all Job assignments)?"
         Else
             Msg = "Delete all Employees (and all Job assignments)?"
