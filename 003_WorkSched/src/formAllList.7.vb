@@ -24,9 +24,9 @@ Partial Public Class formAllList
             Case "CustomerName"
                 strSortKeyTmems = "CustomerName+Tmems.TmemName"
             Case "Employee"
-                strSortKeyTmems = "E.Lastname+E.Firstname"
+                strSortKeyTmems = "E.Lastname + ', '+ E.Firstname"
             Case "TeamLead"
-                strSortKeyTmems = "TL.Lastname+TL.Firstname"
+                strSortKeyTmems = "TL.Lastname + ', '+ TL.Firstname"
         End Select
 
         strSortDirTmems = strSortSql(DGTMems.SortOrder)
@@ -282,7 +282,7 @@ Partial Public Class formAllList
         ' The header's column name is turned into a SQL sort expression. The new key and direction
         ' take effect on the next LoadTableTeams.
         strSortKeyTeams = TblTeams.Columns(e.ColumnIndex).ToString
-        If strSortKeyTeams = "TeamLead" Then strSortKeyTeams = "E.Lastname+E.Firstname"
+        If strSortKeyTeams = "TeamLead" Then strSortKeyTeams = "E.Lastname + ', '+ E.Firstname"
         ' strSortSql is indexed by the grid's SortOrder value, so it needs an entry for each of
         ' None, Ascending and Descending.
         strSortDirTeams = strSortSql(DGTeams.SortOrder)
