@@ -446,7 +446,6 @@ Partial Public Class formAllList
     Private Sub btnDeleteJobsAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteJobsAll.Click
 
         Dim Gjob As New clsJob
-        Dim DRow As DataRow
         Dim iCnt As Integer = -1, sText As String
         Dim bSendEmail As Boolean = False
 
@@ -462,10 +461,8 @@ Partial Public Class formAllList
             If DBPrefs.bSendDeletedAssignmentEmails Then bSendEmail = MessageBox.Show("Send Deleted Job Emails to each Employee Assigned to these Jobs?", "Send Emails Confirm.", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes
 
             If bSendEmail Then
-                For Each DRow In TblJobs.Rows
+                For Each IDNoJobs In New ArrayList(XJobs.oItems.Keys)
                     iCnt += 1
-                    ' Column 0 of TblJobs is Job_ID.
-                    IDNoJobs = DRow(0)
                     If GetJob(IDNoJobs, Gjob) Then
                         DeleteJobA(Gjob)
                     End If
