@@ -495,6 +495,7 @@ Partial Public Class formAllList
                 e.Graphics.DrawString(line, PrintFont2, Brushes.Black, leftMargin, yPos, New StringFormat)
                 count += 1
             End While
+            myFont1.Dispose()
             ' HasMorePages is set only when the loop stopped with a line still in hand, that is,
             ' when the page filled up. A file whose lines exactly fill a page therefore gets one
             ' more page holding only the title.
