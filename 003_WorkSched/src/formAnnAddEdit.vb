@@ -44,6 +44,7 @@ Public Class formAnnAddEdit
 
 
             End If
+            DRead.Close()
         Else
             txtMessage.Text = ""
             chkHideAnn.Checked = False
@@ -96,6 +97,7 @@ Public Class formAnnAddEdit
                     Dr.Read()
                     IRefAssignerID = CInt(Dr(0))
                 End If
+                Dr.Close()
                 If sender Is btnUpdate Then
                     Sql = "Update WS_Announcements Set EmpAuthor_ID=" & IRefAssignerID.ToString & ", Ann_Date='" & strDate & "', " _
                     & "Message='" & Ann_Message & "', Ann_Hide='" & IDHide & "' Where Ann_ID=" & ID.ToString & " "
