@@ -343,6 +343,7 @@ Public Class formAssAddEdit
         ' of frmAll2.DGAsss.
         frmAll2.InitTables() 'Reload all the tables
         LoadItems()                 'Change screen
+        Return True
     End Function
 
     '********************************************************************************************
@@ -557,6 +558,7 @@ Public Class formAssAddEdit
         cmbJobTitle.Items.Clear()
         cmbJobTitle.Items.Add("None")
 
+        Dim G As clsJob
         Dim E As DictionaryEntry
         For Each E In XJobs.oItems
             G = CType(E.Value, clsJob)
@@ -697,6 +699,7 @@ Public Class formAssAddEdit
                             MessageBox.Show(E.NameFL & " is unavailable on " & vbCrLf & vbCrLf & Format(Dr2("UnavailableDay"), Pref.Display_mmddyy) & " from " & Format(Dr2("StartTime"), "hh:mm tt") & " to " & Format(Dr2("EndTime"), "hh:mm tt") & ".", E.NameFL & " unavailable.", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                         End If
                     End If
+                    Dr2.Close()
                     Return False                         'Show employee is NOT available to work On This Day 
                 Else
                     Dr2.Close()
@@ -961,10 +964,11 @@ Public Class formAssAddEdit
             lblEndDate.Text = Format(G.JobEndDate, Pref.Display_mmddyy)
             lblEndTime.Text = Format(G.JobEndDate, "hh:mm tt")
 
-            ' The start and end are rebuilt from the label text with the invariant culture, so
-            ' they keep only minute precision. A job starting at 14:30:45 gives 14:30:00.
-            dtJobStartDateTime = DateTime.ParseExact(lblStartDate.Text & " " & lblStartTime.Text, Pref.Display_mmddyy & " hh:mm tt", System.Globalization.DateTimeFormatInfo.InvariantInfo)
-            dtJobEndDateTime = DateTime.ParseExact(lblEndDate.Text & " " & lblEndTime.Text, Pref.Display_mmddyy & " hh:mm tt", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+            ' The start and end are rebuilt from the job's dates formatted with the invariant
+            ' culture, so they keep only minute precision. A job starting at 14:30:45 gives
+            ' 14:30:00.
+            dtJobStartDateTime = DateTime.ParseExact(G.JobStartDate.ToString(Pref.Display_mmddyy & " hh:mm tt", System.Globalization.DateTimeFormatInfo.InvariantInfo), Pref.Display_mmddyy & " hh:mm tt", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+            dtJobEndDateTime = DateTime.ParseExact(G.JobEndDate.ToString(Pref.Display_mmddyy & " hh:mm tt", System.Globalization.DateTimeFormatInfo.InvariantInfo), Pref.Display_mmddyy & " hh:mm tt", System.Globalization.DateTimeFormatInfo.InvariantInfo)
 
             ' The default hours are the job's span. For example, 08:00 to 16:30 gives 8.5. An end
             ' before the start gives a negative value, which is below the control's minimum of 0
