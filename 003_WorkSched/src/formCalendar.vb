@@ -53,6 +53,7 @@ Public Class formCalendar
     ''' </summary>
     Public Sub DisplayForm()
         If Not clsGlobals.Cal.myBitmap Is Nothing Then
+            If FrmPlotObj IsNot Nothing Then FrmPlotObj.Dispose()
             FrmPlotObj = Me.CreateGraphics()
             FrmPlotObj.DrawImage(clsGlobals.Cal.myBitmap, 0, IDisplayTop)
         End If
@@ -366,7 +367,7 @@ Public Class formCalendar
 #End Region
 
     Private Sub tsmiPrint_Click(ByVal sender As System.Object, ByVal ee As System.EventArgs) Handles tsmiPrint.Click
-        Dim sF As String = ""
+        Dim sF As String = clsGlobals.Cal.strCalFile
         Dim bYes As Boolean = False         ' Print all months?
         If clsGlobals.Cal.NMonths > 1 Then
             bYes = (MessageBox.Show("Print All Months of the Schedule?", "Print All Months", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes)
@@ -380,7 +381,7 @@ Public Class formCalendar
         ElseIf clsGlobals.Pref.bCalFilesAsHtml And clsGlobals.Pref.bAlwaysWriteSchedules Then
             AutoSaveCalFile(sF, clsGlobals.E, S, IFiletype, True, clsGlobals.Pref.bCalFilesAsHtml)
         End If
-        PrintCal(sF, (clsGlobals.i = clsGlobals.Cal.IFirstMonth))
+        PrintCal(sF, True)
     End Sub
 
     ''' <summary>
@@ -807,10 +808,13 @@ Public Class formCalendar
                         End If
                     End If
                 Catch ex As Exception
+                    Me.Cursor = Cursors.Default
                     clsGlobals.ShowEmailErrorMessage(1, ex)
                 End Try
             Catch ex As Exception
                 MessageBox.Show(sFileName & " was not found.", "Schedule Calendar File not found.", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            Finally
+                If mail IsNot Nothing Then mail.Dispose()
             End Try
         End If
     End Sub
@@ -890,10 +894,13 @@ Public Class formCalendar
                         End If
                     End If
                 Catch ex As Exception
+                    Me.Cursor = Cursors.Default
                     clsGlobals.ShowEmailErrorMessage(1, ex)
                 End Try
             Catch ex As Exception
                 MessageBox.Show(sFileName & " was not found.", "Schedule Calendar File not found.", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            Finally
+                If mail IsNot Nothing Then mail.Dispose()
             End Try
         End If
     End Sub
