@@ -162,7 +162,7 @@ Public Class formChgJobTime
         For Each E As DictionaryEntry In XJobs.oItems
             Me.J = CType(E.Value, clsJob)
             ' The comparison is strict, so a job that ends exactly at the cutoff is kept.
-            If J.JobEndDate < Microsoft.VisualBasic.Now.AddMonths(NMonths) Then
+            If J.ItemID > 0 AndAlso J.JobEndDate < Microsoft.VisualBasic.Now.AddMonths(NMonths) Then
                 J.RemoveFromDB()
                 I = I + 1
             End If
