@@ -99,6 +99,12 @@ Public Class formCompanys
             MessageBox.Show("Company Code cannot be Blank ('')")
             Exit Sub
         End If
+        ' The list holds every code, and FindStringExact ignores case as the database's compare does.
+        If ddlCompanys.FindStringExact(txtCompanyCode.Text) >= 0 And String.Compare(txtCompanyCode.Text, tmpCompany_Code, True) <> 0 Then
+            MessageBox.Show("Company Code: '" & txtCompanyCode.Text _
+            & "' already exists.  Enter a different Company Code.", "Company not renamed.", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
         tmpCompany_Code = txtCompanyCode.Text
         Sql = "Update WS_Companys Set Company_Code='" & tmpCompany_Code & "' Where Cmp_ID=" & tmpCmp_ID.ToString
         Dbo.GenNonQuerySql(Sql)
@@ -200,7 +206,9 @@ Public Class formCompanys
     End Sub
 
     Public Sub DeleteCompany()
-        ' Clears the company's records before its WS_Companys row is removed.
+        ' Makes the displayed company the current one, then clears its records before its
+        ' WS_Companys row is removed.
+        SelectCompany()
         ClearCompany()
         DBPrefs.DeleteAllItems()
         Sql = "Delete from WS_Companys Where Cmp_ID=" & Cmp_ID.ToString
@@ -237,6 +245,7 @@ Public Class formCompanys
         & vbCrLf & vbCrLf & "(All Employees, Teams, TeamMemberships, Customers, CustomerSites, Jobs, and Assignments will be Deleted for this Company)", _
         "Clear Company " & tmpCompany_Code & "?", _
         MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+            SelectCompany()
             Call ClearCompany()
         End If
     End Sub
