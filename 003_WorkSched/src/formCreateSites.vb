@@ -306,11 +306,11 @@ Public Class formCreateSites
                 'this one is checked... remove it
                 bFound = False
                 For j = clbAvl.Items.Count To 1 Step -1
-                    If clbSel.Items(i - 1).ToString = clbAvl.Items(j - 1).ToString Then
+                    If clbSel.Items(i - 1).ToString = clbAvl.Items(j - 1).ToString AndAlso clbAvl.GetItemChecked(j - 1) Then
                         bFound = True
                         ' Unchecking the clbAvl entry fires clbAvl_ItemCheck, which removes the
-                        ' matching name from clbSel. Only names not found in clbAvl are removed
-                        ' directly below.
+                        ' matching name from clbSel. Only names not found checked in clbAvl are
+                        ' removed directly below.
                         clbAvl.SetItemChecked(j - 1, False)
                         Exit For
                     End If
