@@ -83,16 +83,16 @@ Public Class formEmail
                     E = Ecur
                     If E.Email.Trim.Length > 0 Then
                         ' Creating a MailAddress throws FormatException for a malformed address.
-                        ' That lands in the outer Catch, which shows only the general email
-                        ' problem box. An address already in To is not added twice, but it still
-                        ' counts toward myCount.
+                        ' That lands in the outer Catch, which shows the general email problem box
+                        ' with the exception message. An address already in To is not added twice,
+                        ' but it still counts toward myCount.
                         If Not email.To.Contains(New MailAddress(E.Email)) Then
                             email.To.Add(E.Email)
                         End If
                         myCount += 1
-                        ' Names are appended only while the running count is below
-                        ' NoRecipientsToList, so with a limit of 30 at most 29 names appear.
-                        If myCount < NoRecipientsToList Then
+                        ' Names are appended only while the running count is at most
+                        ' NoRecipientsToList, so with a limit of 30 at most 30 names appear.
+                        If myCount <= NoRecipientsToList Then
                             myRecipients = myRecipients & E.Text & " (" & E.Email & ")" & Chr(13) & Chr(10)
                         End If
                     End If
@@ -105,7 +105,7 @@ Public Class formEmail
                             email.To.Add(S.SiteContactEmail)
                         End If
                         myCount += 1
-                        If myCount < NoRecipientsToList Then
+                        If myCount <= NoRecipientsToList Then
                             myRecipients = myRecipients & S.Text & " (" & S.SiteContactEmail & ")" & Chr(13) & Chr(10)
                         End If
                     End If
@@ -118,7 +118,7 @@ Public Class formEmail
                             email.To.Add(C.Email)
                         End If
                         myCount += 1
-                        If myCount < NoRecipientsToList Then
+                        If myCount <= NoRecipientsToList Then
                             myRecipients = myRecipients & C.Text & " (" & C.Email & ")" & Chr(13) & Chr(10)
                         End If
                     End If
@@ -140,9 +140,9 @@ Public Class formEmail
 
                 If myCount > NoRecipientsToList Then
                     ' email.To.Count holds distinct addresses, while myCount counts every entry
-                    ' that has an address, so the two can differ. With 40 distinct addresses this
-                    ' adds "Plus 10 others".
-                    myRecipients = myRecipients & vbCrLf & vbCrLf & "Plus " & (email.To.Count - NoRecipientsToList) & " others..."
+                    ' that has an address, so the remainder is taken from myCount. With 40
+                    ' entries this adds "Plus 10 others".
+                    myRecipients = myRecipients & vbCrLf & vbCrLf & "Plus " & (myCount - NoRecipientsToList) & " others..."
                 End If
 
                 Try
@@ -165,9 +165,13 @@ Public Class formEmail
 
         Catch ex As Exception
 
-            MessageBox.Show("Email problem", "Problem sending email message", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Email problem" & vbCrLf & vbCrLf & ex.Message, "Problem sending email message", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             SendEmail = False
+
+        Finally
+
+            If emailClient IsNot Nothing Then emailClient.Dispose()
 
         End Try
 
