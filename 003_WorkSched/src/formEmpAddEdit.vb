@@ -96,7 +96,7 @@ Public Class formEmpAddEdit
         For i = 0 To Me.lbUnavlDays.Items.Count - 1
             UADay = New clsEmployee.clsUADay
             Me.GetUADate(Me.lbUnavlDays.Items(i).ToString, UADay, False)
-            If CancelUD(UADay) Then
+            If Me.curItem.ItemID <> 0 AndAlso CancelUD(UADay) Then
                 ChkSave = False
                 Msg = Msg & Me.txtFirstname.Text & " " & Me.txtLastname.Text & " has Jobs scheduled on some selected Unavailable days." & vbNewLine & "Change his Unavailable days or his Scheduled Jobs to make these changes." & vbNewLine & vbNewLine & "These changes were not written to the database." & vbNewLine & vbNewLine
             End If
@@ -261,11 +261,11 @@ Public Class formEmpAddEdit
     Public Sub UpdateAssEmpHrlyRate(ByVal newEmpHrlyRate As Double)
         Try
             If Dbo.bIsDbSqlServer Then
-                Sql = "Update A Set EmpHrlyRate =" & newEmpHrlyRate.ToString & " From WS_Assignments A left join  WS_Jobs J on J.Job_ID=A.Job_ID  " & _
+                Sql = "Update A Set EmpHrlyRate =" & newEmpHrlyRate.ToString(CultureInfo.InvariantCulture) & " From WS_Assignments A left join  WS_Jobs J on J.Job_ID=A.Job_ID  " & _
                       "Where Employee_ID=" & E.ID.ToString & " and JobEndDate>=" & Dbo.SqlDate(Now.Date) & "  and A.Cmp_ID=" & Cmp_ID.ToString
             Else
                 Sql = "UPDATE WS_Assignments A left join  WS_Jobs J on J.Job_ID=A.Job_ID  " & _
-                      "Set A.EmpHrlyRate=" & newEmpHrlyRate.ToString & " " & _
+                      "Set A.EmpHrlyRate=" & newEmpHrlyRate.ToString(CultureInfo.InvariantCulture) & " " & _
                       "Where Employee_ID=" & E.ID.ToString & " and JobEndDate>=" & Dbo.SqlDate(Now.Date) & "  and A.Cmp_ID=" & Cmp_ID.ToString
             End If
             ' If this throws, the change flags and the table refresh below are skipped.
@@ -503,6 +503,8 @@ Public Class formEmpAddEdit
         Catch ex As Exception
             MessageBox.Show("Unable to check Jobs Dates in Employee Sched Database." & vbNewLine & "Database may be in Edit mode, or" & vbNewLine & "Database may not be a Work Scheduler Database.", "Database UnAvailableDays Table.", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        ' GenGetReader shows the error itself and gives Nothing, so the day is refused then too.
+        If Dr2 Is Nothing Then Return True
 
         If Dr2.HasRows Then  ' Cannot set Available Day - he has a Job!
             If UADay.IPartialDay = 0 Then
@@ -661,13 +663,17 @@ Public Class formEmpAddEdit
             End If
             Dim bmp As New System.Drawing.Bitmap(cx, cy)
             Dim g As Graphics = Graphics.FromImage(bmp)
-            g.DrawImage(System.Drawing.Image.FromFile(strImageFile), 0, 0, cx, cy)
+            g.DrawImage(img, 0, 0, cx, cy)
+            g.Dispose()
+            img.Dispose()
 
             Try
                 If NoWrite() Then Exit Sub
                 SavePicture(bmp, Employee_ID)
             Catch ex As Exception
                 MessageBox.Show("An Error Occured: " & ex.Message)
+            Finally
+                bmp.Dispose()
             End Try
         End If
     End Sub
@@ -795,7 +801,7 @@ Public Class formEmpAddEdit
         UADay.dtEnd = Me.dtUAEndTime.Value
 
         bAsssRemoved = False
-        bCancel = CancelUD(UADay)
+        bCancel = Me.curItem.ItemID <> 0 AndAlso CancelUD(UADay)
         If Not bCancel Then
             Me.InsertUADay(UADay)
             bDaysChanged = True
@@ -921,7 +927,7 @@ Public Class formEmpAddEdit
         Do While UADay.dtUADate <= Me.calUA.SelectionRange.End
             ' Stops at the first refused day. Days already inserted stay in the list. The same
             ' UADay is reused because InsertUADay stores only its text.
-            bCancel = CancelUD(UADay)
+            bCancel = Me.curItem.ItemID <> 0 AndAlso CancelUD(UADay)
             If bCancel Then
                 If bAsssRemoved Then
                     MessageBox.Show(Me.curItem.Text & " was removed from some of his Assignments.", "Assignments were removed.", MessageBoxButtons.OK, MessageBoxIcon.Information)
