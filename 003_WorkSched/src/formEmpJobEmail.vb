@@ -94,12 +94,12 @@ Public Class formEmpJobEmail
             End If
             If bGetDirns Then
                 JobSiteLink = "<b><a href='http://maps.google.com/maps?saddr=" _
-                            & E.Address & "&daddr=" _
-                            & G.CustomerSiteAddress & "' target='_Blank'>" _
+                            & Uri.EscapeDataString(E.Address & "") & "&daddr=" _
+                            & Uri.EscapeDataString(G.CustomerSiteAddress & "") & "' target='_Blank'>" _
                             & G.CustomerSiteAddress & "</a></b><br /><br />"
             Else
                 JobSiteLink = "<b><a href='http://maps.google.com?q=" _
-                            & G.CustomerSiteAddress & "' target='_Blank'>" _
+                            & Uri.EscapeDataString(G.CustomerSiteAddress & "") & "' target='_Blank'>" _
                             & G.CustomerSiteAddress & "</a></b><br /><br />"
             End If
 
@@ -168,6 +168,9 @@ Public Class formEmpJobEmail
                       "Problem sending email message", _
                       MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return False
+        Finally
+            sc.Dispose()
+            email.Dispose()
         End Try
     End Function
     Private Sub btnCancel_Click( _
@@ -192,7 +195,14 @@ Public Class formEmpJobEmail
             email = New MailMessage
             For Each TmpEmp In EmpsToMail
                 E = TmpEmp
-                email.To.Add(E.Email)
+                Try
+                    email.To.Add(E.Email)
+                Catch ex As Exception
+                    MessageBox.Show("Email address is not valid for " & E.Text & ":" _
+                                    & vbCrLf & ex.Message, "Problem sending email message", _
+                                    MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Continue For
+                End Try
                 If EmpsToMail.Count = 1 Then
                     EmailToList = E.Text & vbCrLf & "Email Address: " & E.Email
                 Else
@@ -212,7 +222,15 @@ Public Class formEmpJobEmail
                 ' is also set on each pass, so each body names that employee and can carry that
                 ' employee's directions link.
                 email = New MailMessage
-                email.To.Add(E.Email)
+                Try
+                    email.To.Add(E.Email)
+                Catch ex As Exception
+                    email.Dispose()
+                    MessageBox.Show("Email address is not valid for " & E.Text & ":" _
+                                    & vbCrLf & ex.Message, "Problem sending email message", _
+                                    MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Continue For
+                End Try
                 EmailToList = E.Text & vbCrLf & "Email Address: " & E.Email
                 If EmailEmpJob(1, EmailToList) Then
                     bMailSent = True
