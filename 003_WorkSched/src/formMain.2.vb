@@ -57,7 +57,7 @@ Partial Public Class formMain
             Pref.DefDB = Pref.DBDir & Pref.DefDBFileName
 
             Pref.Read()
-            bAlwaysWriteSchedules = bAlwaysWriteSchedules
+            bAlwaysWriteSchedules = Pref.bAlwaysWriteSchedules
             bTextFilesAsHtml = Pref.bTextFilesAsHtml
 
             Dbo.Display_mmddyy = Pref.Display_mmddyy
