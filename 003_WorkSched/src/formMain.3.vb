@@ -99,9 +99,10 @@ Partial Class formMain
             ' throws into the Catch below.
             If Pref.AssignersGmailAddr.Length = 0 Or Pref.GmailPassword.Length = 0 Then
                 MessageBox.Show("Assigners Gmail Address or Gmail Password is not currently set in 'Program Preferences'.", "Email not Entered in Program Preferences.", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                ' The send is not cancelled here. It continues with whatever values the
-                ' preferences action leaves once it returns.
+                ' The send continues only if the preferences action leaves both values set
+                ' once it returns.
                 frmMain.tsmiProgramPreferences.PerformClick()
+                If Pref.AssignersGmailAddr.Length = 0 Or Pref.GmailPassword.Length = 0 Then Exit Sub
             End If
             ' The "Text" argument selects the output format passed to the e-mail routine. The
             ' Excel menu items reach the same routine through other handlers.
@@ -118,6 +119,7 @@ Partial Class formMain
             If Pref.AssignersGmailAddr.Length = 0 Or Pref.GmailPassword.Length = 0 Then
                 MessageBox.Show("Assigners Gmail Address or Gmail Password is not currently set in 'Program Preferences'.", "Email not Entered in Program Preferences.", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 frmMain.tsmiProgramPreferences.PerformClick()
+                If Pref.AssignersGmailAddr.Length = 0 Or Pref.GmailPassword.Length = 0 Then Exit Sub
             End If
             frmAll2.EmailSiteScheds("Text")
         Catch ex As Exception
@@ -243,6 +245,7 @@ Partial Class formMain
         If Pref.AssignersGmailAddr.Length = 0 Or Pref.GmailPassword.Length = 0 Then
             MessageBox.Show("Assigners Gmail Address or Gmail Password is not currently set in 'Program Preferences'.", "Email not Entered in Program Preferences.", MessageBoxButtons.OK, MessageBoxIcon.Information)
             frmMain.tsmiProgramPreferences.PerformClick()
+            If Pref.AssignersGmailAddr.Length = 0 Or Pref.GmailPassword.Length = 0 Then Exit Sub
         End If
         frmAll2.EmailRefPasswords()
     End Sub
