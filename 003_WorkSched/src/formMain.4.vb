@@ -195,6 +195,9 @@ Partial Public Class formMain
         Catch ex As Exception
             MessageBox.Show("Email problem", "Problem sending email message", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return False
+        Finally
+            If Email IsNot Nothing Then Email.Dispose()
+            SmtpMail.Dispose()
         End Try
 
     End Function
@@ -302,12 +305,12 @@ Partial Public Class formMain
         If bGotAddress Then
             ' The check is on StreetAddr, but the start point of the link is E.Address.
             sAddress = ("<b><a href='http://maps.google.com/maps?" & _
-                                   "saddr=" & E.Address & "&" & _
-                                   "daddr=" & G.CustomerSiteAddress & "' target='_Blank'>" & _
+                                   "saddr=" & System.Net.WebUtility.UrlEncode(E.Address) & "&" & _
+                                   "daddr=" & System.Net.WebUtility.UrlEncode(G.CustomerSiteAddress) & "' target='_Blank'>" & _
                                    G.CustomerSiteAddress & _
                                    "</a></b><br /><br />")
         Else
-            sAddress = ("<b><a href='http://maps.google.com?q=" & G.CustomerSiteAddress & "' " & _
+            sAddress = ("<b><a href='http://maps.google.com?q=" & System.Net.WebUtility.UrlEncode(G.CustomerSiteAddress) & "' " & _
                         "target='_Blank'>" & G.CustomerSiteAddress & _
                         "</a></b><br /><br />")
         End If
@@ -431,15 +434,13 @@ Partial Public Class formMain
                 ' With "ALL" chosen, the employee comes from the selected grid row instead.
                 If frmAll2.cmbRefRefs.Text.ToUpper = "ALL" Then
                     frmAll2.GetIDNo(frmAll2.DGRefs, iD)
-                    XEmployees.FindItemWithID(iD, E)
-                    sRef = E.Text
+                    If XEmployees.FindItemWithID(iD, E) Then sRef = E.Text
                 Else
                     sRef = frmAll2.cmbRefRefs.Text
                 End If
             Case "Sites"
                 frmAll2.GetIDNo(frmAll2.DGSites, iD)
-                XSites.FindItemWithID(iD, S)
-                sSite = S.Text
+                If XSites.FindItemWithID(iD, S) Then sSite = S.Text
             Case "Customers"
                 ' Customers sets neither value, so both calendar combo boxes fall back to their
                 ' first entries.
