@@ -114,9 +114,9 @@ Public Class formPreferencesDB
                 If txtDefPassword.Text.Contains(strPasswordChk.Substring(i, 1)) Then
                     MessageBox.Show("Password cannot contain any one of the following characters: " & strPasswordChk,
                                     "Password Character Restrictions", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    ' Exit For stops at the first banned character, so the message appears only
-                    ' once.
-                    Exit For
+                    ' Exit Sub stops at the first banned character, so the message appears only
+                    ' once and nothing is saved.
+                    Exit Sub
                 End If
             Next
 
@@ -237,7 +237,7 @@ Public Class formPreferencesDB
             If txtDefPassword.Text.Contains(strPasswordChk.Substring(i, 1)) Then
                 MessageBox.Show("Password cannot contain any one of the following characters: " & strPasswordChk,
                                 "Password Character Restrictions", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Exit For
+                Exit Sub
             End If
         Next
 
