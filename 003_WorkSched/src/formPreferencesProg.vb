@@ -187,11 +187,9 @@ Public Class formPreferencesProg
     Private Sub btnDBDir_Click(sender As System.Object, e As System.EventArgs) Handles btnDBDir.Click
         Dim sPath As String = Pref.DBDir
         GetFolderName(sPath, False, "Default Work Scheduler Database Directory")
-        ' An empty path leaves the label and Pref as they were. Otherwise Pref is changed here at
-        ' once, not only on OK.
+        ' An empty path leaves the label as it was. Pref is changed only on OK.
         If Len(sPath) > 0 Then
-            Pref.DBDir = sPath
-            lblDBDir.Text = Pref.DBDir
+            lblDBDir.Text = sPath
         End If
     End Sub
 
@@ -199,8 +197,7 @@ Public Class formPreferencesProg
         Dim sPath As String = Pref.RefExDir
         GetFolderName(sPath, False, "Default Employee Schedule Excel Directory")
         If Len(sPath) > 0 Then
-            Pref.RefExDir = sPath
-            lblRSDir.Text = Pref.RefExDir
+            lblRSDir.Text = sPath
         End If
     End Sub
 
@@ -208,8 +205,7 @@ Public Class formPreferencesProg
         Dim sPath As String = Pref.SiteExDir
         GetFolderName(sPath, False, "Default Site Schedule Excel Directory")
         If Len(sPath) > 0 Then
-            Pref.SiteExDir = sPath
-            lblTSDir.Text = Pref.SiteExDir
+            lblTSDir.Text = sPath
         End If
     End Sub
 
@@ -278,6 +274,7 @@ Public Class formPreferencesProg
             Exit Sub
         End If
 
+        SetSSMenus(Pref.bSSEnable)
         DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
