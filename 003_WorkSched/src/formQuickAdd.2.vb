@@ -98,9 +98,8 @@ Partial Public Class formQuickAdd
                         cmbSitesCust.Items.Add(C.TextA)
                     End If
                 Next
-                ' Needs at least one customer with ID > 0. With an empty list, SelectedIndex = 0
-                ' throws ArgumentOutOfRangeException.
-                cmbSitesCust.SelectedIndex = 0
+                ' Selects the first customer with ID > 0, if there is one.
+                If cmbSitesCust.Items.Count > 0 Then cmbSitesCust.SelectedIndex = 0
 
             ElseIf TC.SelectedTab.Name = JobsTab.Name Then
                 'clear dds
@@ -438,7 +437,7 @@ Partial Public Class formQuickAdd
                 Asss(I) = New clsAss
             End If
 
-            QAssSetup(N + I, lblNumber1, cmbAsssJobs(I), cmbAsssEmps(I))
+            QAssSetup(N + I, CType(Choose(I, lblNumber1, lblNumber2, lblNumber3, lblNumber4, lblNumber5, lblNumber6, lblNumber7, lblNumber8, lblNumber9, lblNumber10), Label), cmbAsssJobs(I), cmbAsssEmps(I))
         Next
     End Sub
 
