@@ -318,7 +318,7 @@ Partial Public Class formQuickAdd
         Dim BS As Integer = 0
         For i = 1 To NSlots
             If Tmems(i) Is Nothing Then Tmems(i) = New clsTmem
-            QTmemSetup(BS + i, lblNumber1, cmbTMEmps(i), cmbTMTeams(i))
+            QTmemSetup(BS + i, CType(Choose(i, lblNumber1, lblNumber2, lblNumber3, lblNumber4, lblNumber5, lblNumber6, lblNumber7, lblNumber8, lblNumber9, lblNumber10), Label), cmbTMEmps(i), cmbTMTeams(i))
         Next i
     End Sub
     Sub QTmemSetup(I As Integer, lbl As Label, ByRef cmbEmp As ComboBox, ByRef cmbTeam As ComboBox)
@@ -327,12 +327,12 @@ Partial Public Class formQuickAdd
         If M.Emp Is Nothing OrElse M.Emp.ID = 0 Then
             cmbEmp.Text = " "
         Else
-            cmbEmp.Text = E.TextA
+            cmbEmp.Text = M.Emp.TextA
         End If
         If M.Team Is Nothing OrElse M.Team.ID = 0 Then
             cmbTeam.Text = " "
         Else
-            cmbTeam.Text = T.TextA
+            cmbTeam.Text = M.Team.TextA
         End If
     End Sub
     Sub TmemStorePage()
