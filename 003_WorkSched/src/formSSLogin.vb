@@ -38,17 +38,22 @@ Public Class formSSLogin
         Db.DbName = Me.txtDatabase.Text
         ' strCnn carries the OLE DB provider and strSSCnn does not; both get the same credentials,
         ' e.g. "Data Source=srv1;Initial Catalog=Sched;Integrated Security=SSPI;".
-        Db.strCnn = "Provider=SQLOLEDB;Data Source=" & Db.SSServer & ";Initial Catalog=" & Db.DbName & ";"
-        Db.strSSCnn = "Data Source=" & Db.SSServer & ";Initial Catalog=" & Db.DbName & ";"
+        Db.strCnn = "Provider=SQLOLEDB;Data Source=" & CnnValue(Db.SSServer) & ";Initial Catalog=" & CnnValue(Db.DbName) & ";"
+        Db.strSSCnn = "Data Source=" & CnnValue(Db.SSServer) & ";Initial Catalog=" & CnnValue(Db.DbName) & ";"
         If Me.chkIntegratedSecurity.Checked Then
             Db.strCnn &= "Integrated Security=SSPI;"
             Db.strSSCnn &= "Integrated Security=SSPI;"
         Else
-            Db.strCnn &= "User Id=" & Db.SSUsername & ";Password=" & Db.SSPassword & ";"
-            Db.strSSCnn &= "User Id=" & Db.SSUsername & ";Password=" & Db.SSPassword & ";"
+            Db.strCnn &= "User Id=" & CnnValue(Db.SSUsername) & ";Password=" & CnnValue(Db.SSPassword) & ";"
+            Db.strSSCnn &= "User Id=" & CnnValue(Db.SSUsername) & ";Password=" & CnnValue(Db.SSPassword) & ";"
         End If
 
     End Sub
+
+    Private Shared Function CnnValue(ByVal s As String) As String
+        If s.IndexOf(";"c) < 0 AndAlso Not s.StartsWith("""") AndAlso Not s.StartsWith("'") Then Return s
+        Return """" & s.Replace("""", """""") & """"
+    End Function
 
     ''' <summary>
     ''' Toggling this replaces any server and database the user typed.
