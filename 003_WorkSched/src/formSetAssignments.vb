@@ -30,6 +30,7 @@ Public Class formSetAssignments
         clsGlobals.XEmployees.FindItemWithText(strRef, E)
 
         tblAssignments = clsGlobals.EtSelectAsss(et, "", "Select Assignments to change to: " & strRef)
+        If tblAssignments Is Nothing Then Exit Sub
         NAssignments = tblAssignments.Rows.Count
         If NAssignments > 0 Then
             If MessageBox.Show("Set the Selected " & NAssignments.ToString & " Assignments to '" & strRef & "'?", _
