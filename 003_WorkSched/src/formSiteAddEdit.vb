@@ -140,6 +140,7 @@ Public Class formSiteAddEdit : Implements BaseItemAddEditForm
         End If
         ' The combo is rebuilt so an added or renamed site shows its new text.
         LoadItems()
+        Return True
     End Function
     ' compare all the items except those calculated
     Public Function ChgItem() As Boolean Implements BaseItemAddEditForm.ChgItem
