@@ -193,7 +193,7 @@ Public Class formTeamAddEdit
             curItem = New clsTeam
         End If
         T = curItem
-        If T.TeamTitle = txtTeamTitle.Text Then blnTitlesChanged = True
+        If T.TeamTitle <> txtTeamTitle.Text Then blnTitlesChanged = True
         T.TeamTitle = txtTeamTitle.Text
         T.TeamType = txtTeamType.Text
         XEmployees.FindItemWithText(cmbTeamLead.Text, E)
