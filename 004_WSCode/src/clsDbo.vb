@@ -163,6 +163,7 @@ Public Class clsDbo
                 ' here, and a failed read or conversion lands in the Catch and asks for an
                 ' upgrade.
                 If Not IsDBNull(Dr.Item("VersionNumber")) Then DBVersion = Dr.Item("VersionNumber")
+                Dr.Close()
 
                 If DBVersion = ExpectedDBVersion Then
                     'The Versions are the same.
@@ -175,10 +176,12 @@ Public Class clsDbo
                 'Now Lets Update the Database to the newer version.
                 Return 1
             Catch ex As Exception
+                Dr.Close()
                 Return 1
             End Try
         Else
             'No recs in Version table
+            Dr.Close()
             Return -1
         End If
 
@@ -562,6 +565,7 @@ Public Class clsDbo
             Dr.Read()
             If Not IsDBNull(Dr(0)) Then IMaxDID = Dr(0)
         End If
+        Dr.Close()
 
         Return IMaxDID.ToString
     End Function
@@ -672,7 +676,7 @@ Public Class clsDbo
     ''' </summary>
     Public Function GetCatFlds(ByVal EECat As String, ByRef Flds() As String) As Boolean
         Dim i As Integer = 0
-        Dim Qry As String = "Select Valu From WS_Preferences where KeyName=? "
+        Dim Qry As String = "Select Valu From WS_Preferences where KeyName=? and Cmp_ID=" & Cmp_ID.ToString
         cmd = New OleDbCommand(Qry, cnn)
         ' If(x, "") turns Nothing into an empty string, so the parameter always carries a string
         ' value.
@@ -720,7 +724,7 @@ Public Class clsDbo
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             MessageBox.Show("Error deleting Preferences Columns for " & EECat & " ." + vbCrLf + ex.Message, "Error deleting Preferences.", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Return True
+            Return False
         End Try
 
         ' GetUpperBound(0) + 1 is the element count, so i runs from 1 to the length and Flds(i -
@@ -768,7 +772,7 @@ Public Class clsDbo
                              + vbCrLf + _
                              "Database may not be a Work Scheduler Database." _
                          , "Database Preferences Table.", MessageBoxButtons.OK, MessageBoxIcon.Error)
-
+            Return Deflt
         End Try
 
         If Dr.Read Then
@@ -938,6 +942,7 @@ Public Class clsDbo
                 If blob.Length > 0 Then
                     dstream = New MemoryStream(blob.Length)
                     dstream.Write(blob, 0, blob.Length)
+                    dstream.Seek(0, SeekOrigin.Begin)
                     ' Image.FromStream needs its stream for the life of the image. Copying it into
                     ' a new Bitmap gives an image that no longer depends on dstream.
                     Img = New System.Drawing.Bitmap(System.Drawing.Image.FromStream(dstream))
@@ -1788,10 +1793,9 @@ Public Class clsDbo
         ' bytes.
         imgstream.Seek(0, SeekOrigin.Begin)
         Img_Size = imgstream.Length
-        ' VB array bounds are inclusive, so this allocates Img_Size + 1 bytes. A 1,000-byte PNG
-        ' gives a 1,001-byte array whose last byte stays zero, and the whole array is passed on to
-        ' be stored.
-        Image_Bytes = New Byte(Img_Size) {}
+        ' VB array bounds are inclusive, so an upper bound of Img_Size - 1 allocates exactly
+        ' Img_Size bytes, and the whole array is passed on to be stored.
+        Image_Bytes = New Byte(Img_Size - 1) {}
         imgstream.Read(Image_Bytes, 0, Img_Size)
 
         SaveImageToDatabase(Image_Bytes, Employee_ID)
