@@ -219,7 +219,10 @@ Public Class clsEmployees : Inherits clsItems
             GetItemsFromDB()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Unexpected exception", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If bOpenDb2 AndAlso Dbo2 IsNot Nothing Then Dbo2.CloseDB()
             Return False
+        Finally
+            If ImpDataSrc = DSrc.Text AndAlso SR IsNot Nothing Then SR.Close()
         End Try
         Return True
     End Function
