@@ -234,7 +234,10 @@ Public Class clsAsss
             End If
         Catch ex As Exception ' This method will trap any errors that might occur
             MessageBox.Show(ex.Message, "Unexpected exception", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If bOpenDb2 AndAlso Dbo2 IsNot Nothing Then Dbo2.CloseDB()
             Return False
+        Finally
+            If ImpDataSrc = DSrc.Text AndAlso SR IsNot Nothing Then SR.Close()
         End Try
 
         Return True
