@@ -513,6 +513,7 @@ Partial Public Class formAllList
             ILoadedJobs = 1
 
         Catch ex As System.Exception
+            ILoadedJobs = 1 'SelectIndexChanged Code can now work
             MessageBox.Show("LoadSelectors Jobs Exception: " & ex.Message)
         End Try
     End Sub
