@@ -132,6 +132,10 @@ Public Class CompanyImportTests
             Assert.Equal({"2 Paint Yard Zeta Blue"}, Dbo.GetTab("Select J.DID, J.JobTitle, S.SiteName, C.CustomerName, T.TeamTitle from ((WS_Jobs J inner join WS_Sites S on J.Site_ID=S.Site_ID) " &
                                                              "inner join WS_Customers C on S.Customer_ID=C.Customer_ID) inner join WS_Teams T on J.Team_ID=T.Team_ID where J.DID>1", "T").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
             Assert.Equal({2, 2, 2}, {"Customers where CustomerName='Zeta'", "Sites where SiteName='Yard'", "Teams where TeamTitle='Blue'"}.Select(Function(w) CInt(ProgramDb.Scalar("Select DID from WS_" & w))))
+            ' An end date that can't be read takes the start's date, and the end time is set on it.
+            File.WriteAllLines(Db.Boxes.FileName, {"JobTitle,CustomerName,SiteName,JobStartDate,JobStartTime,JobEndDate,JobEndTime", "Trim,Zeta,Yard,03/09/27,9:00 AM,?,11:00 AM"})
+            ProgramDb.Raise(frmMain, "FromATextFileToolStripMenuItem_Click")
+            Assert.Equal(New Date(2027, 3, 9, 11, 0, 0), CDate(ProgramDb.Scalar("Select JobEndDate from WS_Jobs where JobTitle='Trim'")))
         End Using
     End Sub
 

@@ -165,6 +165,10 @@ Public Class CompanyQuickAddTests
             F.btnSave.PerformClick()
             Assert.Equal("WestCo", ProgramDb.Scalar("Select Company_Code from WS_Companys where Cmp_ID=" & West))
             Assert.Equal("WestCo", Company_Code)
+            F.txtCompanyCode.Text = "1"
+            F.btnSave.PerformClick()
+            Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("Company not renamed."))
+            Assert.Equal("WestCo", ProgramDb.Scalar("Select Company_Code from WS_Companys where Cmp_ID=" & West))
 
             Dbo.GenNonQuerySql("Insert into WS_Employees (DID,Firstname,Lastname,Cmp_ID) values (1,'Ann','Lee',1)")
             F.ddlCompanys.SelectedItem = "1"
@@ -192,6 +196,25 @@ Public Class CompanyQuickAddTests
             Assert.Contains(Db.Boxes.Shown, Function(s) s.EndsWith("Must have at least one Company.  New Company: '1' added."))
             Assert.Equal({"1"}, Col("Select Company_Code from WS_Companys"))
             Assert.Equal(0, CInt(ProgramDb.Scalar("Select count(*) from WS_Employees")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteTakesTheDisplayedCompany()
+        Using Db As ProgramDb = ProgramDb.Opened()
+            ' The current code is not in the list, so the list shows its first company, East.
+            For Each Stmt As String In {"Update WS_Companys set Company_Code='Main' where Cmp_ID=1",
+                "Insert into WS_Companys (Company_Code) values ('East')",
+                "Insert into WS_Employees (DID,Firstname,Lastname,Cmp_ID) values (1,'Ann','Lee',1)"}
+                Dbo.GenNonQuerySql(Stmt)
+            Next
+            Using F As formCompanys = Companys()
+                Assert.Equal("East", F.ddlCompanys.Text)
+                F.btnDelete.PerformClick()
+            End Using
+            Assert.Contains("Company Deleted: Company East deleted.", Db.Boxes.Shown)
+            Assert.Equal({"Main"}, Col("Select Company_Code from WS_Companys"))
+            Assert.Equal({"Lee"}, Col("Select Lastname from WS_Employees"))
         End Using
     End Sub
 

@@ -130,6 +130,13 @@ Public Class DboTests
         Assert.True(Db.WriteDb("State", "CA"))
         Assert.Equal({"CA", "x"}, {Db.ReadDb("State", "x"), Db.ReadDb("Zip", "x")})
         Assert.Equal(1, Db.GetTab("Select * from WS_Preferences where KeyName='state'", "P").Rows.Count)
+        ' A list is kept for each company.
+        Assert.True(Db.PutCatFlds("Emps", {"A", "B"}))
+        Db.Cmp_ID = 2 : Assert.True(Db.PutCatFlds("Emps", {"C"}))
+        Db.Cmp_ID = 1
+        Dim Flds() As String = Nothing
+        Assert.True(Db.GetCatFlds("Emps", Flds))
+        Assert.Equal({"A", "B"}, Flds)
         Db.GenNonQuerySql("Insert into WS_Jobs (Cmp_ID,DID,Site_ID,Team_ID,JobTitle,JobStartDate,JobEndDate,Status,FlatRateFee,Comments) values (1,1,0,0,'Clean'," &
                           Db.SqlDateTime(D) & "," & Db.SqlDateTime(D.AddHours(2)) & ",'Open',0,'' )")
         Dim J = Db.GetTab("Select * from WS_Jobs where JobStartDate >= " & Db.SqlDate(D) & " and JobStartDate < " & Db.SqlDate(D.AddDays(1)), "J")

@@ -74,6 +74,17 @@ Public Class EmployeeTests
             Assert.Equal(25.0, CDbl(ProgramDb.Scalar("Select HourlyRate from WS_Employees where Employee_ID=" & ID)))
             Assert.Equal(10.0, CDbl(ProgramDb.Scalar("Select EmpHrlyRate from WS_Assignments where Assign_ID=" & Past)))
             Assert.Equal(25.0, CDbl(ProgramDb.Scalar("Select EmpHrlyRate from WS_Assignments where Assign_ID=" & Coming)))
+            ' Amounts of 1000 or more go into the SQL without a thousands separator.
+            Using F As formEmpAddEdit = Dlg(ID)
+                F.nudHourlyRate.Value = 1500
+                Assert.True(F.AskSave(False))
+            End Using
+            Using F As formEmpAddEdit = Dlg(0)
+                F.txtFirstname.Text = "Bob" : F.txtLastname.Text = "Ray" : F.txtFeesOwed.Text = "1200"
+                Assert.True(F.AskSave(False))
+            End Using
+            Assert.Equal(1500.0, CDbl(ProgramDb.Scalar("Select HourlyRate from WS_Employees where Employee_ID=" & ID)))
+            Assert.Equal(1200.0, CDbl(ProgramDb.Scalar("Select FeesOwed from WS_Employees where Lastname='Ray'")))
         End Using
     End Sub
 
@@ -207,6 +218,9 @@ Public Class EmployeeTests
                 .cmbRefRefs.SelectedItem = "Ray, Bob" : Assert.Equal({"Ray"}, Rows())
                 ProgramDb.Raise(frmAll2, "btnShowAllRefs_Click")
                 .cmbPrimaryTeamEmps.SelectedItem = "Red" : Assert.Equal({"Ray"}, Rows())
+                ProgramDb.Raise(frmAll2, "btnShowAllRefs_Click")
+                ' "No Primary Team" keeps the other selectors: no class B employee is without a team.
+                .cmbClassRefs.SelectedItem = "B" : .cmbFunctionsRefs.SelectedIndex = 2 : Assert.Empty(Rows())
                 ProgramDb.Raise(frmAll2, "btnShowAllRefs_Click")
                 ' A header click keeps the column and the grid's order; the next load sorts in SQL.
                 Dim Col As Integer = .DGRefs.Columns("City").Index

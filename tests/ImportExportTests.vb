@@ -24,6 +24,35 @@ Public Class ImportExportTests
         Return T
     End Function
 
+    ' Files > Export > Employee Schedules > Excel, from the default folder: a No to replacing a schedule file keeps it.
+    <Fact>
+    Public Sub ScheduleExportKeepsAFileTheUserWillNotReplace()
+        Dim P As clsPrefClass = clsGlobals.Pref, Saved As Boolean() = {P.bExportUseDefaultDir, P.bExportSelectItems, P.bExportAutoReplaceFiles, P.bExportInform, P.bExportSelectFlds}
+        Using Db As ProgramDb = ProgramDb.Opened(), Tm = Mail.OnDialog("formEmpSchedExportOptions", Sub(F)
+                                                                                                        For Each C In F.Controls.OfType(Of CheckBox)
+                                                                                                            C.Checked = C.Name = "chkDefaultDirectory" OrElse C.Name = "chkNotifyNumberOfJobs"
+                                                                                                        Next
+                                                                                                        F.Controls.OfType(Of Button).First(Function(b) b.Name = "btnOK").PerformClick()
+                                                                                                    End Sub)
+            AddEmps()
+            ProgramDb.Exec("Insert into WS_Jobs (DID,JobTitle,Site_ID,JobStartDate,JobEndDate,Status,Cmp_ID) values (1,'Paint',0,?,?,'Open',1)", Today.AddDays(1), Today.AddDays(1).AddHours(2))
+            ProgramDb.Exec("Insert into WS_Assignments (DID,Job_ID,Employee_ID,Pos,Cmp_ID) values (1,1,1,0,1)")
+            clsGlobals.XJobs.GetItemsFromDB() : clsGlobals.XAsss.GetItemsFromDB() : clsGlobals.XJobs.GetItemsFromDB()
+            clsGlobals.frmAll2.InitAllTables()
+            P.RefExDir = Db.Dir
+            Dim Kept As String = Path.Combine(Db.Dir, "Ann_Lee_Sched." & P.ExcelExt)
+            File.WriteAllText(Kept, "kept")
+            Db.Boxes.Answer = "No"
+            Try
+                ProgramDb.Raise(clsGlobals.frmMain, "mnuRefSchedExcel_Click")
+            Finally
+                P.bExportUseDefaultDir = Saved(0) : P.bExportSelectItems = Saved(1) : P.bExportAutoReplaceFiles = Saved(2) : P.bExportInform = Saved(3) : P.bExportSelectFlds = Saved(4)
+            End Try
+            Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Replace Existing File"))
+            Assert.Equal("kept", File.ReadAllText(Kept))
+        End Using
+    End Sub
+
     Private Shared Sub AddEmps()
         ProgramDb.Exec("Insert into WS_Employees (DID,Firstname,Lastname,City,Cmp_ID) values (1,'Ann','Lee','Erie',1)")
         ProgramDb.Exec("Insert into WS_Employees (DID,Firstname,Lastname,City,Cmp_ID) values (2,'Bob','Ray','Reno',1)")

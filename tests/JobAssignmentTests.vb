@@ -311,8 +311,12 @@ Public Class JobAssignmentTests
                 F.Close()
                 Assert.Equal("1", Scalar("Select count(*) from WS_Assignments"))
                 Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Gmail Address or Password not Entered"))
+                AddJob("Later", "ToDo", Date.Today.AddDays(9).AddHours(9))
                 With clsGlobals.frmAll2
                     .TC.SelectedTab = .JobsTab
+                    ' Undisplayed jobs go too, as the prompt says.
+                    .cmbDateJobs.Text = Date.Today.AddDays(9).ToString(clsGlobals.Pref.Display_mmddyy)
+                    Assert.Equal(1, .DGJobs.Rows.Count)
                     .btnDeleteJobsAll.PerformClick()
                 End With
                 Assert.Contains(Db.Boxes.Shown, Function(b) b.StartsWith("Send Emails Confirm."))

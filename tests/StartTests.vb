@@ -23,7 +23,11 @@ Public Class StartTests
         Pref.InitKeyWords()
         Pref.DBDir = Dir & "\"
         Pref.DefDB = Db.DbName
+        ' A value holding "=" is read back whole.
+        Dim Pwd As String = Pref.GmailPassword
+        Pref.GmailPassword = "pa=ss"
         Pref.Write()
+        Pref.GmailPassword = ""
 
         Dim Emps As Integer = -1, Custs As Integer = -1, Rows As Integer = -1, Title As String = ""
         Using Boxes As New Ui("Yes"), Tm As New System.Windows.Forms.Timer With {.Interval = 200}
@@ -51,11 +55,14 @@ Public Class StartTests
         clsGlobals.frmSch = New formCustomerAddEdit : clsGlobals.frmSite = New formSiteAddEdit
         clsGlobals.frmJob = New formJobAddEdit : clsGlobals.frmAss = New formAssAddEdit : clsGlobals.gClosing = False
         If Saved Is Nothing Then File.Delete(Pref.PreferencesFile) Else File.WriteAllText(Pref.PreferencesFile, Saved)
+        Dim ReadPwd As String = Pref.GmailPassword
+        Pref.GmailPassword = Pwd
 
         Assert.Equal(2, Emps)
         Assert.Equal(1, Custs)
         Assert.Equal(2, Rows)
         Assert.Contains("Start.mdb", Title)
+        Assert.Equal("pa=ss", ReadPwd)
         Directory.Delete(Dir, True)
     End Sub
 End Class

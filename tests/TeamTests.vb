@@ -73,6 +73,18 @@ Public Class TeamTests
             Assert.Equal(0, Num("Select PrimaryTeam_ID from WS_Employees where Employee_ID=2"))
             Assert.Equal(T, Num("Select PrimaryTeam_ID from WS_Employees where Employee_ID=3"))
             Assert.Contains("Team Saved: Alpha saved.", Db.Boxes.Shown)
+
+            ' Answering Yes removes each of a dropped member's assignments to the team's coming jobs.
+            For Each Day In {3, 4}
+                ProgramDb.Exec("Insert into WS_Jobs (Cmp_ID,DID,JobTitle,Team_ID,JobStartDate,JobEndDate) values (1,1,'J',?,?,?)", T, Today.AddDays(Day), Today.AddDays(Day).AddHours(2))
+                ProgramDb.Exec("Insert into WS_Assignments (Cmp_ID,DID,Job_ID,Employee_ID,Pos) values (1,1,?,3,0)", Num("Select max(Job_ID) from WS_Jobs"))
+            Next
+            clsGlobals.frmAll2.InitAllItemsTables()
+            Db.Boxes.Answer = "Yes"
+            F = Editor(T)
+            F.lbEmpMembers.Items.Remove("Cole, Cy")
+            Assert.True(F.AskSave(False))
+            Assert.Equal(0, Num("Select count(*) from WS_Assignments where Employee_ID=3"))
         End Using
     End Sub
 
