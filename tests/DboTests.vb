@@ -196,7 +196,7 @@ Public Class DboTests
         Assert.Equal({"03/05/24", If(ss, " 2:05PM", "02:05 pm"), "Lee, Ann", "2.50", If(ss, "0.50", ".50")},
                      {A("Job_StartDate"), A("Job_StartTime"), A("Employee"), A("HoursWorked"), A("FlatRateFee")})
 
-        ' formAllList.4.vb:29-32, 170: a header sort on an alias of a formatted column sorts by the column, as in Jet
+        ' formAllList.Employees.vb:29-32, 170: a header sort on an alias of a formatted column sorts by the column, as in Jet
         Assert.Equal("Ray", Db.GetTab("Select E.Employee_ID,Lastname," & Db.SqlFormatDate("StartDate", 2) & " as StartDate," & Db.SqlFormatDbl("HourlyRate", 1) &
                                       " as HourlyRate from (WS_Employees E Left Join WS_Teams on E.PrimaryTeam_ID=WS_Teams.Team_ID) Where E.Employee_ID <> 0 Order by StartDate", "E").Rows(0)("Lastname"))
 
