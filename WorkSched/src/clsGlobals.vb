@@ -381,7 +381,7 @@ Public Class clsGlobals
         sMsg = sDbms & "Database: " & Dbo.DbName.Trim & ControlChars.CrLf & _
         "Number of Companies: " & NCompanies.ToString & ControlChars.CrLf & _
         "Current Company_Code: " & Company_Code & ControlChars.CrLf & _
-        "Database Version: " & (14).ToString & ControlChars.CrLf & ControlChars.CrLf & _
+        "Database Version: " & WSCode.clsDbo.ExpectedDBVersion.ToString & ControlChars.CrLf & ControlChars.CrLf & _
         "Company_Code: " & Company_Code & ControlChars.CrLf & _
         "Contains: " & ControlChars.CrLf & ControlChars.CrLf & _
         "Number of Employees: " & ControlChars.Tab & ControlChars.Tab & ControlChars.Tab & (XEmployees.oItems.Count - 1).ToString & ControlChars.CrLf & _
@@ -1396,7 +1396,7 @@ Public Class clsGlobals
         If FileType.ToLower = "excel" Then
             Return "." & Pref.ExcelExt
         ElseIf FileType.ToLower = "text" Then
-            If ITextOutputType = 4 Then
+            If ITextOutputType = TextOutputType.HTML Then
                 Return (".html")
             Else
                 Return (".txt")

@@ -419,11 +419,11 @@ Partial Public Class formAllList
 
     Public Sub WriteTextField(ByVal Sw As StreamWriter, ByVal str As String, ByVal bAddDelimiter As Boolean, ByVal ICol As Integer)
 
-        If ITextOutputType = 1 Then 'fixed length
+        If ITextOutputType = TextOutputType.FORMATTED Then 'fixed length
             ' Fixed-length output left-aligns the field and pads it to IColWid(ICol). A width of
             ' 12 builds "{0,-12:A}".
             Sw.Write("{0,-" & IColWid(ICol).ToString.Trim & ":A}", str)
-        ElseIf ITextOutputType = 4 Then
+        ElseIf ITextOutputType = TextOutputType.HTML Then
             ' In HTML mode, column 0 opens the row, and the call without a delimiter (the last
             ' column) closes it.
             If ICol = 0 Then Sw.Write("<tr>")

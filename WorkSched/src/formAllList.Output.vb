@@ -169,7 +169,7 @@ Partial Public Class formAllList
             NColsList = CVals.GetUpperBound(1)
             NRowsList = CVals.GetUpperBound(0)
 
-            If ITextOutputType = 1 Then
+            If ITextOutputType = TextOutputType.FORMATTED Then
                 SetTextOutputColumnWids(ColNamesSel, CVals)
             End If
 
@@ -200,7 +200,7 @@ Partial Public Class formAllList
                 wr.WriteLine()
                 bTextOutputTypeBold = False
 
-                If SchedType = "Site" And ITextOutputType = 4 Then
+                If SchedType = "Site" And ITextOutputType = TextOutputType.HTML Then
                     For j = 0 To NColsList - 1
                         If ColNamesSel(j) = "Employee" Then
                             IEmpNameCol = j
@@ -210,11 +210,11 @@ Partial Public Class formAllList
 
                 For i = 0 To NRowsList - 1
                     For j = 0 To NColsList - 1
-                        If ITextOutputType = 2 Then
+                        If ITextOutputType = TextOutputType.CSV Then
                             ' Commas are removed from every value for type 2. CVals is changed in
                             ' place, so the stripped text stays in the array after the export.
                             CVals(i, j) = Replace(CVals(i, j), ",", "")
-                        ElseIf ITextOutputType = 4 Then
+                        ElseIf ITextOutputType = TextOutputType.HTML Then
                             If ColNamesSel(j) = "SiteAddress" Then
                                 Try
                                     If IEmpNameCol >= 0 Then
@@ -246,7 +246,7 @@ Partial Public Class formAllList
 
                     wr.WriteLine()
                 Next
-                If ITextOutputType = 4 Then
+                If ITextOutputType = TextOutputType.HTML Then
                     wr.Write("</table>")
                 End If
                 wr.Close()

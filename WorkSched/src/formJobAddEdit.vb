@@ -1170,7 +1170,7 @@ Public Class formJobAddEdit
         ' The job is kept before curItem is cleared so the deletion email (type 5) can still
         ' describe it.
         Dim job As clsJob = curItem
-        If DBPrefs.bSendDeletedAssignmentEmails Then EmailEmps(5, job)
+        If DBPrefs.bSendDeletedAssignmentEmails Then EmailEmps(MailItemType.Deleted, job)
         XJobs.Remove(curItem.ID)
         curItem = Nothing
         frmAll2.InitItemsTables()
