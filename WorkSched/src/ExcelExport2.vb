@@ -92,7 +92,7 @@ Public Class ExcelExport2
         ElseIf rbPipe.Checked Then
 
             ITextOutputType = clsGlobals.TEXT_TAB
-            EEDel = CType(Chr(9), Char)
+            EEDel = ControlChars.Tab
 
         Else
 

@@ -201,8 +201,8 @@ Public Class clsAsss
                             XJobs.GetItem(Jobnum, G)  ' get the added existing Job
                             ' The employee is attached to the job only if it is in the employee
                             ' list, and only once per Employee_ID.
-                            If (XEmployees.oItems.Contains(CType(ANew.Employee_ID, Integer))) Then
-                                E = CType(XEmployees.oItems.Item(CType(ANew.Employee_ID, Integer)), clsEmployee)
+                            If (XEmployees.oItems.Contains(ANew.Employee_ID)) Then
+                                E = CType(XEmployees.oItems.Item(ANew.Employee_ID), clsEmployee)
                                 If Not (G.Assignments.Contains(ANew.Employee_ID)) Then G.Assignments.Add(ANew.Employee_ID, E)
                             End If
                             GNew.SavetoDB()                                      ' save to the JobList and PaidJobList

@@ -530,7 +530,7 @@ Public MustInherit Class clsItems
             If IsDBNull(InputRow(ImpColLoc(j))) Then
                 Return ""
             Else
-                Return CType(InputRow(ImpColLoc(j)).ToString().Trim, String)
+                Return InputRow(ImpColLoc(j)).ToString().Trim
             End If
         ElseIf (ImpDataSrc = DSrc.Text) And ImpColLoc(j) < NameParts.Length Then
             Return NameParts(ImpColLoc(j)).Trim
@@ -543,14 +543,14 @@ Public MustInherit Class clsItems
             ' Needs more than three columns; otherwise the record number is given, which is
             ' 1-based because GetNextRecord has already advanced IRec.
             If InputTbl.Columns.Count > 3 Then
-                Return CType(InputRow(0).ToString + " " + InputRow(1).ToString + " " + InputRow(2).ToString + vbCrLf, String)
+                Return InputRow(0).ToString + " " + InputRow(1).ToString + " " + InputRow(2).ToString + vbCrLf
             End If
         Else
             If NameParts.Length > 3 Then
-                Return CType(NameParts(0).ToString + " " + NameParts(1).ToString + " " + NameParts(2).ToString + vbCrLf, String)
+                Return NameParts(0) + " " + NameParts(1) + " " + NameParts(2) + vbCrLf
             End If
         End If
-        Return CType("Record " + IRec.ToString + vbCrLf, String)
+        Return "Record " + IRec.ToString + vbCrLf
     End Function
 
 

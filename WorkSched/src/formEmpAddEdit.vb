@@ -89,7 +89,7 @@ Public Class formEmpAddEdit
     Public Function ChkSave(ByRef Msg As String) As Boolean Implements BaseItemAddEditForm.ChkSave
         ChkSave = True
         Msg = ""
-        Dim RefFound As clsEmployee = CType(Nothing, clsEmployee)
+        Dim RefFound As clsEmployee = Nothing
         Dim UADay As clsEmployee.clsUADay
         ' CancelUD may prompt and unassign jobs here, so validating a save can change assignments
         ' before anything else is checked. Messages from all failed checks pile up in Msg.
