@@ -194,18 +194,18 @@ Public Class clsETEleTab
                 lv.Items(e.Ise(k) - 1).Checked = True
             Next
             Dim p As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .FlowDirection = FlowDirection.RightToLeft, .Height = 36}
-            Dim bCan As New Button With {.Text = "Cancel", .DialogResult = DialogResult.Cancel}
-            Dim bOK As New Button With {.Text = "OK", .DialogResult = DialogResult.OK}
-            p.Controls.AddRange({bCan, bOK})
+            Dim btnCancel As New Button With {.Text = "Cancel", .DialogResult = DialogResult.Cancel}
+            Dim btnOK As New Button With {.Text = "OK", .DialogResult = DialogResult.OK}
+            p.Controls.AddRange({btnCancel, btnOK})
             If e.ExcelOn Then
-                Dim bX As New Button With {.Text = "Excel Out"}
-                AddHandler bX.Click, Sub()
+                Dim btnExcel As New Button With {.Text = "Excel Out"}
+                AddHandler btnExcel.Click, Sub()
                                          ApplySel()
                                          et.ExportExcel(True)
                                      End Sub
-                p.Controls.Add(bX)
+                p.Controls.Add(btnExcel)
             End If
-            AcceptButton = bOK : CancelButton = bCan
+            AcceptButton = btnOK : CancelButton = btnCancel
             Controls.Add(lv) : Controls.Add(p)
         End Sub
 

@@ -579,7 +579,7 @@ Public Class clsDbo
         Dim cnnA As ADODB.Connection = New ADODB.Connection
         Dim TblName As String = ""
         strCnn = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & DbName
-        Dim TAo() As String = New String() _
+        Dim OldTableNames() As String = New String() _
                      {"Employees", "Customers", "Sites", "Jobs", _
                       "Assignments", "Teams", "TeamMems", "Preferences", _
                        "UnAvailableDays", "Version"}
@@ -590,7 +590,7 @@ Public Class clsDbo
         Try
             ' The first failure ends the loop, and the tables after it keep their old names.
             ' TblName still holds the failing name for the message.
-            For Each TblName In TAo
+            For Each TblName In OldTableNames
                 Cat.Tables(TblName).Name = "WS_" + TblName
             Next
         Catch ex As Exception

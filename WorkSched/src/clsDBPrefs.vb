@@ -81,7 +81,7 @@ Public Class clsDBPrefs
     ''' <summary>
     ''' Hours adds the duration as is: a 7:00 PM start with duration 1 ends at 8:00 PM.
     ''' </summary>
-    Public Function GetDefJobEndData(JobStartDate As Date) As Date
+    Public Function GetDefJobEndDate(JobStartDate As Date) As Date
         If DBPrefs.strJobDurationUnit = "Hours" Then
             Return JobStartDate.AddHours(DBPrefs.IJobDuration)
         ElseIf DBPrefs.strJobDurationUnit = "Days" Then
@@ -89,16 +89,16 @@ Public Class clsDBPrefs
             ' with 2 Days ends at 5:00 PM the next day. Later starts end at the same time of day:
             ' 2:00 PM with 2 Days ends at 2:00 PM two days later.
             If JobStartDate.Hour <= 12 Then
-                GetDefJobEndData = JobStartDate.AddDays(DBPrefs.IJobDuration - 1)
-                GetDefJobEndData = GetDefJobEndData.AddHours(8)
+                GetDefJobEndDate = JobStartDate.AddDays(DBPrefs.IJobDuration - 1)
+                GetDefJobEndDate = GetDefJobEndDate.AddHours(8)
             Else
                 Return JobStartDate.AddDays(DBPrefs.IJobDuration)
             End If
         ElseIf DBPrefs.strJobDurationUnit = "Weeks" Then
             ' Weeks count whole days minus one, plus 8 hours: a Monday 9:00 AM start with 1 Week
             ' ends Sunday at 5:00 PM.
-            GetDefJobEndData = JobStartDate.AddDays(DBPrefs.IJobDuration * 7 - 1)
-            GetDefJobEndData = GetDefJobEndData.AddHours(8)
+            GetDefJobEndDate = JobStartDate.AddDays(DBPrefs.IJobDuration * 7 - 1)
+            GetDefJobEndDate = GetDefJobEndDate.AddHours(8)
         End If
     End Function
 

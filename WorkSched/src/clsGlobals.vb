@@ -942,13 +942,13 @@ Public Class clsGlobals
 
     End Function
 
-    Private Shared Function GetTableAsssPaidNotPaid(Optional ByVal strOderBy As String = "") As DataTable
+    Private Shared Function GetTableAsssPaidNotPaid(Optional ByVal strOrderBy As String = "") As DataTable
         Dim Sql1, Sql2, Sql3, Sql4, Sql5, Sql7, strSql As String
         Dim strOrd As String = ""
         Try
-            ' strOderBy is pasted into the SQL verbatim. It must be a column list built in code.
-            If strOderBy.Length > 0 Then
-                strOrd = strOderBy
+            ' strOrderBy is pasted into the SQL verbatim. It must be a column list built in code.
+            If strOrderBy.Length > 0 Then
+                strOrd = strOrderBy
             End If
             Sql1 = "Select "
             ' HourlyPay is EmpHrlyRate times HoursWorked, and TotalPay adds FlatRateFee to it. For

@@ -31,7 +31,7 @@ Public Class clsJob
         Catch ex As Exception
             JobStartDate = Date.Today.AddDays(1).AddHours(18)
         End Try
-        JobEndDate = gb.DBPrefs.GetDefJobEndData(JobStartDate)
+        JobEndDate = gb.DBPrefs.GetDefJobEndDate(JobStartDate)
         Status = "ToDo"
 
     End Sub
@@ -284,7 +284,7 @@ Public Class clsJob
         Else
             ' With no stored end date, the end is derived from the start through the database
             ' preferences, as in New.
-            JobEndDate = gb.DBPrefs.GetDefJobEndData(JobStartDate)
+            JobEndDate = gb.DBPrefs.GetDefJobEndDate(JobStartDate)
         End If
 
         If Not IsDBNull(Rw("JobTitle")) Then JobTitle = Rw("JobTitle")

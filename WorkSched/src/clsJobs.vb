@@ -43,7 +43,7 @@ Public Class clsJobs
             ' that start.
             Try
                 JNew.JobStartDate = Date.Today.AddDays(1).ToShortDateString & " " & DBPrefs.strJobTime
-                JNew.JobEndDate = DBPrefs.GetDefJobEndData(JNew.JobStartDate)
+                JNew.JobEndDate = DBPrefs.GetDefJobEndDate(JNew.JobStartDate)
             Catch
                 ' If the preferred time can't be combined, start falls back to tomorrow at 18:00
                 ' and the end date is left as it was.

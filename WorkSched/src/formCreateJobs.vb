@@ -96,7 +96,7 @@ Public Class formCreateJobs
                 clsGlobals.G = New clsJob
                 clsGlobals.G.Site_ID = Site.ItemID
                 clsGlobals.G.JobStartDate = StartDate.AddDays(ISiteNo - 1)
-                clsGlobals.G.JobEndDate = clsGlobals.DBPrefs.GetDefJobEndData(clsGlobals.G.JobStartDate)
+                clsGlobals.G.JobEndDate = clsGlobals.DBPrefs.GetDefJobEndDate(clsGlobals.G.JobStartDate)
                 clsGlobals.G.JobTitle = clsGlobals.G.JobStartDate & " " & Site.TextA
                 ' Appends the next expected ID, e.g. LastAutoNumber 41 gives "(ID:42)".
                 If clsGlobals.XJobs.LastAutoNumber > 0 Then

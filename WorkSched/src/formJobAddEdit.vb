@@ -356,7 +356,7 @@ Public Class formJobAddEdit
     End Function
 
     Function SaveItem() As Boolean Implements BaseItemAddEditForm.SaveItem
-        Dim bSendUpdateEmat As Boolean = False, bSendEmails As Boolean = False
+        Dim bSendUpdateEmail As Boolean = False, bSendEmails As Boolean = False
         Dim SelectColl As New Collection, iEmpsSent As Integer = 0
 
         If cmdSave.Text = "Add" Then curItem = New clsJob
@@ -371,7 +371,7 @@ Public Class formJobAddEdit
                                                     'If a Job Element is Changed, update all employees assigned to the job, (send email to all), with pref to change if there is an assignment change.
             If G.Assignments.Count <> EmpsAssigned.Count Or G.Site_ID <> S.ItemID _
               Or G.JobStartDate <> dtJobStartDateTime Or G.JobEndDate <> dtJobEndDateTime Then
-                bSendUpdateEmat = True
+                bSendUpdateEmail = True
             End If
 
             For i = 0 To G.Assignments.Count - 1
@@ -381,7 +381,7 @@ Public Class formJobAddEdit
                 If E.ItemID > 0 And Not EmpsAssigned.Contains(E) Then
                     iEmpsSent += 1
                     SelectColl.Add(E)
-                    bSendUpdateEmat = True
+                    bSendUpdateEmail = True
                 End If
             Next
             ' Each removed employee gets a separate type-3 email.
@@ -414,7 +414,7 @@ Public Class formJobAddEdit
 
             SB.Panels(0).Text = G.Text & " saved."
             MessageBox.Show(G.Text & " saved.", "Job Saved", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            If bSendUpdateEmat And chkSendAssignmentEmails.Checked Then bSendEmails = EmailEmps(2, G)
+            If bSendUpdateEmail And chkSendAssignmentEmails.Checked Then bSendEmails = EmailEmps(2, G)
         Else    'Must be ADD function
             If bLimitedVersion Then
                 ' The job count includes the key-0 entry that cmbItems shows first. Example: with

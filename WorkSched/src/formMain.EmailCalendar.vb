@@ -646,7 +646,7 @@ Partial Public Class formMain
     End Sub
 
     Private Sub tsmiCreateNewSSDatabase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiCreateNewSSDatabase.Click
-        CreatNewDatabaseMain(True)
+        CreateNewDatabaseMain(True)
     End Sub
 
     Private Sub tsmiImportCompanyAccess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiImportCompanyAccess.Click

@@ -162,13 +162,13 @@ Partial Public Class formMain
 
     End Sub
     Private Sub mnuCreateDB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiCreateNewDB.Click
-        CreatNewDatabaseMain(False)
+        CreateNewDatabaseMain(False)
     End Sub
     ''' <summary>
     ''' The current database is recorded first so that a failed create can restore it with
     ''' ReOpenPreviousDB. On the Access path bAlwaysCreateSchedules keeps its default of False.
     ''' </summary>
-    Public Sub CreatNewDatabaseMain(ByVal bIsSqlServer As Boolean)
+    Public Sub CreateNewDatabaseMain(ByVal bIsSqlServer As Boolean)
         Dim bAlwaysCreateSchedules As Boolean
 
         Dim strNewDBName As String

@@ -161,7 +161,7 @@ Public Class formPreferencesDB
             ' The default job starts tomorrow at the saved time, e.g. 8:00 AM tomorrow. The date
             ' and time strings are built and parsed with the same culture.
             G.JobStartDate = CDate(Date.Today.AddDays(1).ToShortDateString & " " & DBPrefs.strJobTime)
-            G.JobEndDate = DBPrefs.GetDefJobEndData(G.JobStartDate)
+            G.JobEndDate = DBPrefs.GetDefJobEndDate(G.JobStartDate)
 
             ' The old value must be compared before the next line overwrites it. Otherwise a
             ' change to ShowIDs would never trigger the refresh.

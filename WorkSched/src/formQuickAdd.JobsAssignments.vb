@@ -420,7 +420,7 @@ Partial Public Class formQuickAdd
         ' dropped.
         G.JobStartDate = GDate.Value.Date + (GTime.Value - GTime.Value.Date)
         ' The end follows this start, as clsJob's constructor sets it from its own default start.
-        G.JobEndDate = DBPrefs.GetDefJobEndData(G.JobStartDate)
+        G.JobEndDate = DBPrefs.GetDefJobEndDate(G.JobStartDate)
     End Sub
     'NOTE: Each Asst refers to a Job ID and a Roster ID, for that Job
     'The Job - Asst combo can only occur once in the Whole XAsssList (Ick)

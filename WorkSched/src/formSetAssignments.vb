@@ -196,9 +196,9 @@ Public Class formSetAssignments
     End Sub
 
     Private Sub btnCreateAssign_Click(sender As Object, e As EventArgs) Handles btnCreateAssign.Click
-        Dim dictEmployees As ArrayList = New ArrayList()
-        Dim dictAvailEmps As ArrayList = New ArrayList()
-        Dim dictJobs As ArrayList = New ArrayList()
+        Dim alEmployees As ArrayList = New ArrayList()
+        Dim alAvailEmps As ArrayList = New ArrayList()
+        Dim alJobs As ArrayList = New ArrayList()
         Dim curAssignDates As New ArrayList
         Dim Emp As clsEmployee
         Dim AEmp As clsEmployee
@@ -213,28 +213,28 @@ Public Class formSetAssignments
         For Each kvp As DictionaryEntry In clsGlobals.XEmployees.oItems
             Emp = kvp.Value
             If Emp.ItemId > 0 Then
-                dictEmployees.Add(Emp)
+                alEmployees.Add(Emp)
             End If
         Next
         ' Sort uses the comparison defined by clsEmployee, and the order it gives decides ties in
         ' the Clss ordering below.
-        dictEmployees.Sort()
+        alEmployees.Sort()
         For Each kvp As DictionaryEntry In clsGlobals.XJobs.oItems
             clsGlobals.G = kvp.Value
             If clsGlobals.G.ItemId > 0 Then
-                dictJobs.Add(clsGlobals.G)
+                alJobs.Add(clsGlobals.G)
             End If
         Next
-        dictJobs.Sort()
+        alJobs.Sort()
 
         ' for each position
-        Dim maxPos As Integer = dictEmployees.Count
+        Dim maxPos As Integer = alEmployees.Count
 
         'first build list for each position with lowest class employees first
         For clsGlobals.i = 1 To maxPos
             AEmp = Nothing
-            For Each Emp In dictEmployees
-                If Not dictAvailEmps.Contains(Emp) Then
+            For Each Emp In alEmployees
+                If Not alAvailEmps.Contains(Emp) Then
                     If AEmp Is Nothing Then
                         AEmp = Emp
                     End If
@@ -243,9 +243,9 @@ Public Class formSetAssignments
                     End If
                 End If
             Next
-            dictAvailEmps.Add(AEmp)
+            alAvailEmps.Add(AEmp)
         Next
-        For Each clsGlobals.G In dictJobs
+        For Each clsGlobals.G In alJobs
             Dim numPosToCreate As Integer = numAssign
             For clsGlobals.i = 1 To numPosToCreate
                 jobPos = 0
@@ -254,17 +254,17 @@ Public Class formSetAssignments
                     ' Each position tries every employee at most once. With no employees at all
                     ' this triggers on the first try. Assignments made before this point stay
                     ' saved.
-                    If jobPos > dictAvailEmps.Count Then
+                    If jobPos > alAvailEmps.Count Then
                         MessageBox.Show("All Employees have Conflicts.", "Auto Create Assignments Cannot be Completed.", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Call clsGlobals.frmAll2.InitItemsTables()
                         Exit Sub
                     End If
                     empnum += 1
-                    If empnum >= dictAvailEmps.Count Then
+                    If empnum >= alAvailEmps.Count Then
                         empnum = 0
                     End If
                     ' GET NEXT EMPLOYEE FOR ASSIGNMENT
-                    Emp = DirectCast(dictAvailEmps.Item(empnum), clsEmployee)
+                    Emp = DirectCast(alAvailEmps.Item(empnum), clsEmployee)
                     ' Conflicts are read from the database for each candidate.
                     GetCurrentAssDates(Emp, curAssignDates)
                 Loop While curAssignDates.Contains(clsGlobals.G.JobStartDate)
