@@ -178,15 +178,15 @@ Public Class DboTests
                 "Insert into WS_Assignments (Cmp_ID,DID,Job_ID,Employee_ID,Pos,Paid,HoursWorked,EmpHrlyRate,FlatRateFee) values (1,1,1,1,1,'N',2.5,12.5,0)"}
             Db.GenNonQuerySql(Stmt)
         Next
-        ' clsItems.vb:86: @@IDENTITY after an insert
+        ' clsItems.SetLastAutoNumber: @@IDENTITY after an insert
         Assert.Equal(1, CInt(New OleDbCommand("SELECT @@IDENTITY", Db.cnn).ExecuteScalar))
 
-        ' clsTeams.vb:114-124: iif, isnull and string +; text sorts without regard to case
+        ' clsTeams.DBSql: iif, isnull and string +; text sorts without regard to case
         Dim T = Db.GetTab("Select T.Team_ID, T.DID, T.TeamTitle, T.TeamType, " & Db.Sqliif(Db.SqlIsNull("E.Employee_ID"), "' '", "(E.Lastname + ', '+ E.Firstname)") &
                           " as TeamLead from WS_Teams T left join WS_Employees E on T.TeamLead_ID=E.Employee_ID Where Team_ID <> 0 and T.Cmp_ID=1 Order by TeamTitle", "T")
         Assert.Equal({"blue", " ", "Red", "Lee, Ann"}, {T.Rows(0)("TeamTitle"), T.Rows(0)("TeamLead"), T.Rows(1)("TeamTitle"), T.Rows(1)("TeamLead")})
 
-        ' clsAsss.vb:127-146: Format$ / Convert of dates, times and numbers, nested joins
+        ' clsAsss.DBSql: Format$ / Convert of dates, times and numbers, nested joins
         Dim A = Db.GetTab("Select Assign_ID, A.DID,A.Job_ID,J.DID as Job_DID," & Db.SqlFormatDate("J.JobStartDate", 1) & " as Job_StartDate," &
                           Db.SqlFormatDate("J.JobStartDate", 3) & "  as Job_StartTime," & Db.Sqliif("A.Employee_ID=0", "'None'", "(E.Lastname  + ', ' + E.Firstname)") &
                           " as Employee," & Db.SqlFormatDbl("HoursWorked", 2) & " as HoursWorked," & Db.SqlFormatDbl("J.FlatRateFee", 2) & " as FlatRateFee" &
@@ -196,20 +196,20 @@ Public Class DboTests
         Assert.Equal({"03/05/24", If(ss, " 2:05PM", "02:05 pm"), "Lee, Ann", "2.50", If(ss, "0.50", ".50")},
                      {A("Job_StartDate"), A("Job_StartTime"), A("Employee"), A("HoursWorked"), A("FlatRateFee")})
 
-        ' formAllList.Employees.vb:29-32, 170: a header sort on an alias of a formatted column sorts by the column, as in Jet
+        ' formAllList.LoadTableEmps: a header sort on an alias of a formatted column sorts by the column, as in Jet
         Assert.Equal("Ray", Db.GetTab("Select E.Employee_ID,Lastname," & Db.SqlFormatDate("StartDate", 2) & " as StartDate," & Db.SqlFormatDbl("HourlyRate", 1) &
                                       " as HourlyRate from (WS_Employees E Left Join WS_Teams on E.PrimaryTeam_ID=WS_Teams.Team_ID) Where E.Employee_ID <> 0 Order by StartDate", "E").Rows(0)("Lastname"))
 
-        ' clsGlobals.vb:1564: "A.*, J.*" names the shared columns A.Job_ID and J.Job_ID, as formJobAddEdit.vb:1090 reads them
+        ' clsGlobals.GetAssignments: "A.*, J.*" names the shared columns A.Job_ID and J.Job_ID, as formJobAddEdit.IsEmpAvailable reads them
         Dim Dr = Db.GenGetReader("Select A.*, J.* from WS_Assignments A Left Join WS_Jobs J on A.Job_ID=J.Job_ID where A.Employee_ID=1 and J.Job_ID <> 0" &
                                  " and (J.JobStartDate between " & Db.SqlDateTime(D.AddHours(-1)) & " and " & Db.SqlDateTime(D.AddHours(1)) & ")")
         Assert.True(Dr.HasRows And Dr.Read)
         Assert.Equal({1, 1, D}, {Dr("J.Job_ID"), Dr("a.job_id"), Dr("JobStartDate")})
 
-        ' clsJob.vb:224-225: the ItemText with SqlInt2String
+        ' clsJob.GetFldsFromDBSql: the ItemText with SqlInt2String
         Assert.Equal("Clean (JID:7)", Db.GetTab("Select J.*, JobTitle  +' (JID:'+" & Db.SqlInt2String("J.DID") & "+')' as ItemText from WS_Jobs J", "J").Rows(0)("ItemText"))
 
-        ' formSetAssignments.vb:172/177: UPDATE with a join, in each dialect's form
+        ' formSetAssignments.btnRefJobsPaidOnorBefore_Click: UPDATE with a join, in each dialect's form
         Dim Upd = If(ss, "Update WS_Assignments Set Paid='Y' From WS_Assignments A left join WS_Jobs J on A.Job_ID=J.Job_ID Where JobStartDate<=" & Db.SqlDateTime(D) & " and A.Cmp_ID=1",
                          "Update WS_Assignments A left join WS_Jobs J on A.Job_ID=J.Job_ID Set Paid='Y' where JobStartDate<=" & Db.SqlDateTime(D) & " and A.Cmp_ID = 1")
         Assert.Equal(1, Db.GenNonQuerySql(Upd))

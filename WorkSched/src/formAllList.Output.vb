@@ -61,7 +61,7 @@ Partial Public Class formAllList
                 OSheetList.Range("A2").Resize(NRowsList + 1, NEESel).Value = CopyArray(CVals)
 
                 If SchedType = "Site" Then
-                    ' IEmpNameCol stays -1 when no Employee column is found. The tests below use
+                    ' IEmpNameCol stays -1 when no Employee column is found. The checks below use
                     ' >= 0, so any Employee column drives the lookup. If there are several
                     ' matches, the last one wins.
                     For I = 0 To NColsList - 1

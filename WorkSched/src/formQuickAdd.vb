@@ -187,7 +187,7 @@ Partial Public Class formQuickAdd
     Private Sub btnRefsSave_Click(ByVal sender As Object, ByVal ev As System.EventArgs) Handles btnRefsSave.Click
         Dim N As Integer
         ' Copying the boxes into the slots first makes every Firstname and Lastname a non-null
-        ' string, which the Length tests below depend on.
+        ' string, which the Length checks below depend on.
         RefStorePage()
         For i = 1 To NSlots
             E = Emps(i)
