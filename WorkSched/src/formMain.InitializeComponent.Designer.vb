@@ -7,7 +7,7 @@ Partial Class formMain
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Dim ClassName As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(formMain))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(formMain))
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.OF1 = New System.Windows.Forms.OpenFileDialog
         Me.HP = New System.Windows.Forms.HelpProvider
@@ -207,7 +207,7 @@ Partial Class formMain
         '
         'ilsMain
         '
-        Me.ilsMain.ImageStream = CType(ClassName.GetObject("ilsMain.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ilsMain.ImageStream = CType(resources.GetObject("ilsMain.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.ilsMain.TransparentColor = System.Drawing.Color.Transparent
         Me.ilsMain.Images.SetKeyName(0, "")
         Me.ilsMain.Images.SetKeyName(1, "")
@@ -241,7 +241,7 @@ Partial Class formMain
         '
         'tsbOpen
         '
-        Me.tsbOpen.Image = CType(ClassName.GetObject("tsbOpen.Image"), System.Drawing.Image)
+        Me.tsbOpen.Image = CType(resources.GetObject("tsbOpen.Image"), System.Drawing.Image)
         Me.tsbOpen.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbOpen.Name = "tsbOpen"
         Me.tsbOpen.Size = New System.Drawing.Size(40, 35)
@@ -256,7 +256,7 @@ Partial Class formMain
         '
         'tsbShowListAllForm
         '
-        Me.tsbShowListAllForm.Image = CType(ClassName.GetObject("tsbShowListAllForm.Image"), System.Drawing.Image)
+        Me.tsbShowListAllForm.Image = CType(resources.GetObject("tsbShowListAllForm.Image"), System.Drawing.Image)
         Me.tsbShowListAllForm.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbShowListAllForm.Name = "tsbShowListAllForm"
         Me.tsbShowListAllForm.Size = New System.Drawing.Size(36, 35)
@@ -271,7 +271,7 @@ Partial Class formMain
         '
         'tsbListCurrentTab
         '
-        Me.tsbListCurrentTab.Image = CType(ClassName.GetObject("tsbListCurrentTab.Image"), System.Drawing.Image)
+        Me.tsbListCurrentTab.Image = CType(resources.GetObject("tsbListCurrentTab.Image"), System.Drawing.Image)
         Me.tsbListCurrentTab.ImageTransparentColor = System.Drawing.Color.Gray
         Me.tsbListCurrentTab.Name = "tsbListCurrentTab"
         Me.tsbListCurrentTab.Size = New System.Drawing.Size(48, 35)
@@ -296,7 +296,7 @@ Partial Class formMain
         '
         'tsbCalendar
         '
-        Me.tsbCalendar.Image = CType(ClassName.GetObject("tsbCalendar.Image"), System.Drawing.Image)
+        Me.tsbCalendar.Image = CType(resources.GetObject("tsbCalendar.Image"), System.Drawing.Image)
         Me.tsbCalendar.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbCalendar.Name = "tsbCalendar"
         Me.tsbCalendar.Size = New System.Drawing.Size(58, 35)
@@ -331,7 +331,7 @@ Partial Class formMain
         '
         'tsbMailRefSch
         '
-        Me.tsbMailRefSch.Image = CType(ClassName.GetObject("tsbMailRefSch.Image"), System.Drawing.Image)
+        Me.tsbMailRefSch.Image = CType(resources.GetObject("tsbMailRefSch.Image"), System.Drawing.Image)
         Me.tsbMailRefSch.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbMailRefSch.Name = "tsbMailRefSch"
         Me.tsbMailRefSch.Size = New System.Drawing.Size(98, 35)
@@ -356,7 +356,7 @@ Partial Class formMain
         '
         'tsbHelp
         '
-        Me.tsbHelp.Image = CType(ClassName.GetObject("tsbHelp.Image"), System.Drawing.Image)
+        Me.tsbHelp.Image = CType(resources.GetObject("tsbHelp.Image"), System.Drawing.Image)
         Me.tsbHelp.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbHelp.Name = "tsbHelp"
         Me.tsbHelp.Size = New System.Drawing.Size(36, 35)
@@ -367,7 +367,7 @@ Partial Class formMain
         'tsbSave
         '
         Me.tsbSave.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tsbSave.Image = CType(ClassName.GetObject("tsbSave.Image"), System.Drawing.Image)
+        Me.tsbSave.Image = CType(resources.GetObject("tsbSave.Image"), System.Drawing.Image)
         Me.tsbSave.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbSave.Name = "tsbSave"
         Me.tsbSave.Size = New System.Drawing.Size(23, 20)
@@ -377,7 +377,7 @@ Partial Class formMain
         'PrintToolStripButton
         '
         Me.PrintToolStripButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.PrintToolStripButton.Image = CType(ClassName.GetObject("PrintToolStripButton.Image"), System.Drawing.Image)
+        Me.PrintToolStripButton.Image = CType(resources.GetObject("PrintToolStripButton.Image"), System.Drawing.Image)
         Me.PrintToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.PrintToolStripButton.Name = "PrintToolStripButton"
         Me.PrintToolStripButton.Size = New System.Drawing.Size(23, 20)
@@ -427,7 +427,7 @@ Partial Class formMain
         '
         'tsmiOpenExistingDB
         '
-        Me.tsmiOpenExistingDB.Image = CType(ClassName.GetObject("tsmiOpenExistingDB.Image"), System.Drawing.Image)
+        Me.tsmiOpenExistingDB.Image = CType(resources.GetObject("tsmiOpenExistingDB.Image"), System.Drawing.Image)
         Me.tsmiOpenExistingDB.Name = "tsmiOpenExistingDB"
         Me.tsmiOpenExistingDB.Size = New System.Drawing.Size(260, 22)
         Me.tsmiOpenExistingDB.Text = "&Open Existing Access Database..."
@@ -468,7 +468,7 @@ Partial Class formMain
         'tsmiImport
         '
         Me.tsmiImport.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiImportRefs, Me.tsmiImportTeams, Me.tsmiImportTmem, Me.tsmiImportSchools, Me.tsmiImportSites, Me.tsmiImportJobs, Me.tsmiImportAssignments, Me.tsmiImportCompany})
-        Me.tsmiImport.Image = CType(ClassName.GetObject("tsmiImport.Image"), System.Drawing.Image)
+        Me.tsmiImport.Image = CType(resources.GetObject("tsmiImport.Image"), System.Drawing.Image)
         Me.tsmiImport.Name = "tsmiImport"
         Me.tsmiImport.Size = New System.Drawing.Size(260, 22)
         Me.tsmiImport.Text = "&Import"
@@ -752,7 +752,7 @@ Partial Class formMain
         'tsmiExport
         '
         Me.tsmiExport.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiRefSchedules, Me.tsmiSiteSchedules, Me.tsmiRefs, Me.tsmiExportTeams, Me.txmiExportTmems, Me.tsmiCustomers, Me.tsmiSites, Me.tsmiJobs, Me.tsmiAssignments})
-        Me.tsmiExport.Image = CType(ClassName.GetObject("tsmiExport.Image"), System.Drawing.Image)
+        Me.tsmiExport.Image = CType(resources.GetObject("tsmiExport.Image"), System.Drawing.Image)
         Me.tsmiExport.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsmiExport.Name = "tsmiExport"
         Me.tsmiExport.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.E), System.Windows.Forms.Keys)
@@ -1036,7 +1036,7 @@ Partial Class formMain
         '
         'tsmiEmailRefsInternetPasswords
         '
-        Me.tsmiEmailRefsInternetPasswords.Image = CType(ClassName.GetObject("tsmiEmailRefsInternetPasswords.Image"), System.Drawing.Image)
+        Me.tsmiEmailRefsInternetPasswords.Image = CType(resources.GetObject("tsmiEmailRefsInternetPasswords.Image"), System.Drawing.Image)
         Me.tsmiEmailRefsInternetPasswords.Name = "tsmiEmailRefsInternetPasswords"
         Me.tsmiEmailRefsInternetPasswords.Size = New System.Drawing.Size(250, 22)
         Me.tsmiEmailRefsInternetPasswords.Text = "Internet Passwords..."
@@ -1179,7 +1179,7 @@ Partial Class formMain
         '
         'tsmiPrinterSetup
         '
-        Me.tsmiPrinterSetup.Image = CType(ClassName.GetObject("tsmiPrinterSetup.Image"), System.Drawing.Image)
+        Me.tsmiPrinterSetup.Image = CType(resources.GetObject("tsmiPrinterSetup.Image"), System.Drawing.Image)
         Me.tsmiPrinterSetup.Name = "tsmiPrinterSetup"
         Me.tsmiPrinterSetup.Size = New System.Drawing.Size(151, 22)
         Me.tsmiPrinterSetup.Text = "&Printer Setup..."
@@ -1202,7 +1202,7 @@ Partial Class formMain
         '
         Me.tsmiToolBar.Checked = True
         Me.tsmiToolBar.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.tsmiToolBar.Image = CType(ClassName.GetObject("tsmiToolBar.Image"), System.Drawing.Image)
+        Me.tsmiToolBar.Image = CType(resources.GetObject("tsmiToolBar.Image"), System.Drawing.Image)
         Me.tsmiToolBar.ImageTransparentColor = System.Drawing.Color.White
         Me.tsmiToolBar.Name = "tsmiToolBar"
         Me.tsmiToolBar.Size = New System.Drawing.Size(268, 22)
@@ -1213,7 +1213,7 @@ Partial Class formMain
         '
         Me.tsmiStatusBar.Checked = True
         Me.tsmiStatusBar.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.tsmiStatusBar.Image = CType(ClassName.GetObject("tsmiStatusBar.Image"), System.Drawing.Image)
+        Me.tsmiStatusBar.Image = CType(resources.GetObject("tsmiStatusBar.Image"), System.Drawing.Image)
         Me.tsmiStatusBar.Name = "tsmiStatusBar"
         Me.tsmiStatusBar.Size = New System.Drawing.Size(268, 22)
         Me.tsmiStatusBar.Text = "&Status Bar"
@@ -1270,7 +1270,7 @@ Partial Class formMain
         '
         'tsmiViewJobs
         '
-        Me.tsmiViewJobs.Image = CType(ClassName.GetObject("tsmiViewJobs.Image"), System.Drawing.Image)
+        Me.tsmiViewJobs.Image = CType(resources.GetObject("tsmiViewJobs.Image"), System.Drawing.Image)
         Me.tsmiViewJobs.ImageTransparentColor = System.Drawing.Color.Fuchsia
         Me.tsmiViewJobs.Name = "tsmiViewJobs"
         Me.tsmiViewJobs.Size = New System.Drawing.Size(268, 22)
@@ -1396,7 +1396,7 @@ Partial Class formMain
         '
         'WorkSchedulerWebPageToolStripMenuItem
         '
-        Me.WorkSchedulerWebPageToolStripMenuItem.Image = CType(ClassName.GetObject("WorkSchedulerWebPageToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.WorkSchedulerWebPageToolStripMenuItem.Image = CType(resources.GetObject("WorkSchedulerWebPageToolStripMenuItem.Image"), System.Drawing.Image)
         Me.WorkSchedulerWebPageToolStripMenuItem.Name = "WorkSchedulerWebPageToolStripMenuItem"
         Me.WorkSchedulerWebPageToolStripMenuItem.Size = New System.Drawing.Size(248, 22)
         Me.WorkSchedulerWebPageToolStripMenuItem.Text = "Work Scheduler Web Page"
@@ -1404,7 +1404,7 @@ Partial Class formMain
         '
         'WorkSchedulerOnlineViewerToolStripMenuItem
         '
-        Me.WorkSchedulerOnlineViewerToolStripMenuItem.Image = CType(ClassName.GetObject("WorkSchedulerOnlineViewerToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.WorkSchedulerOnlineViewerToolStripMenuItem.Image = CType(resources.GetObject("WorkSchedulerOnlineViewerToolStripMenuItem.Image"), System.Drawing.Image)
         Me.WorkSchedulerOnlineViewerToolStripMenuItem.ImageTransparentColor = System.Drawing.Color.Fuchsia
         Me.WorkSchedulerOnlineViewerToolStripMenuItem.Name = "WorkSchedulerOnlineViewerToolStripMenuItem"
         Me.WorkSchedulerOnlineViewerToolStripMenuItem.Size = New System.Drawing.Size(248, 22)
@@ -1425,7 +1425,7 @@ Partial Class formMain
         '
         'tsmiQuickAdd
         '
-        Me.tsmiQuickAdd.Image = CType(ClassName.GetObject("tsmiQuickAdd.Image"), System.Drawing.Image)
+        Me.tsmiQuickAdd.Image = CType(resources.GetObject("tsmiQuickAdd.Image"), System.Drawing.Image)
         Me.tsmiQuickAdd.Name = "tsmiQuickAdd"
         Me.tsmiQuickAdd.Size = New System.Drawing.Size(260, 22)
         Me.tsmiQuickAdd.Text = "Quick Add..."
@@ -1438,7 +1438,7 @@ Partial Class formMain
         Me.Controls.Add(Me.MenuStrip1)
         Me.Controls.Add(Me.stbMain)
         Me.HP.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.TableOfContents)
-        Me.Icon = CType(ClassName.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.IsMdiContainer = True
         Me.KeyPreview = True
         Me.MainMenuStrip = Me.MenuStrip1
