@@ -96,7 +96,7 @@ Public Class formEmpAddEdit
         For i = 0 To Me.lbUnavlDays.Items.Count - 1
             UADay = New clsEmployee.clsUADay
             Me.GetUADate(Me.lbUnavlDays.Items(i).ToString, UADay, False)
-            If Me.curItem.ItemID <> 0 AndAlso CancelUD(UADay) Then
+            If CancelUD(UADay) Then
                 ChkSave = False
                 Msg = Msg & Me.txtFirstname.Text & " " & Me.txtLastname.Text & " has Jobs scheduled on some selected Unavailable days." & vbNewLine & "Change his Unavailable days or his Scheduled Jobs to make these changes." & vbNewLine & vbNewLine & "These changes were not written to the database." & vbNewLine & vbNewLine
             End If
@@ -484,6 +484,8 @@ Public Class formEmpAddEdit
 
         Dim Assgn As New clsAss
         CancelUD = False
+        ' An employee not yet saved has no jobs: ID 0 would match the unassigned ones.
+        If Me.curItem.ItemID = 0 Then Return False
 
         ' A full day spans its date's midnight to the next midnight. BETWEEN includes both ends,
         ' so a job starting exactly at the next midnight also counts. Only JobStartDate is tested.
@@ -801,7 +803,7 @@ Public Class formEmpAddEdit
         UADay.dtEnd = Me.dtUAEndTime.Value
 
         bAsssRemoved = False
-        bCancel = Me.curItem.ItemID <> 0 AndAlso CancelUD(UADay)
+        bCancel = CancelUD(UADay)
         If Not bCancel Then
             Me.InsertUADay(UADay)
             bDaysChanged = True
@@ -927,7 +929,7 @@ Public Class formEmpAddEdit
         Do While UADay.dtUADate <= Me.calUA.SelectionRange.End
             ' Stops at the first refused day. Days already inserted stay in the list. The same
             ' UADay is reused because InsertUADay stores only its text.
-            bCancel = Me.curItem.ItemID <> 0 AndAlso CancelUD(UADay)
+            bCancel = CancelUD(UADay)
             If bCancel Then
                 If bAsssRemoved Then
                     MessageBox.Show(Me.curItem.Text & " was removed from some of his Assignments.", "Assignments were removed.", MessageBoxButtons.OK, MessageBoxIcon.Information)
