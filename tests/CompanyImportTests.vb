@@ -101,9 +101,10 @@ Public Class CompanyImportTests
             frmAll2.InitAllItemsTables()
             XCustomers.bCreateNextDIDs = False : XSites.bCreateNextDIDs = False : XEmployees.bCreateNextDIDs = False
             Db.Boxes.FileName = Path.Combine(Db.Dir, "asss.txt")
-            File.WriteAllLines(Db.Boxes.FileName, {"JobTitle,CustomerName,SiteName,JobStartDate,JobStartTime,JobEndDate,JobEndTime,Employee",
-                                                   "Paint,Zeta,Yard,03/08/27,9:00 AM,03/08/27,11:00 AM,Dunn Cy",
-                                                   "Sweep,Zeta,Yard,03/09/27,9:00 AM,03/09/27,11:00 AM,"})
+            ' Empty hours and rate cells are read as 0.
+            File.WriteAllLines(Db.Boxes.FileName, {"JobTitle,CustomerName,SiteName,JobStartDate,JobStartTime,JobEndDate,JobEndTime,Employee,HoursWorked,EmpHrlyRate",
+                                                   "Paint,Zeta,Yard,03/08/27,9:00 AM,03/08/27,11:00 AM,Dunn Cy,,",
+                                                   "Sweep,Zeta,Yard,03/09/27,9:00 AM,03/09/27,11:00 AM,,,"})
             ProgramDb.Raise(frmMain, "tsmiImportAssignmentsText_Click")
             Dim Job As Integer = CInt(ProgramDb.Scalar("Select J.Job_ID from (WS_Jobs J inner join WS_Sites S on J.Site_ID=S.Site_ID) inner join WS_Customers C on S.Customer_ID=C.Customer_ID " &
                                                        "where J.JobTitle='Paint' and S.SiteName='Yard' and C.CustomerName='Zeta'"))
@@ -114,6 +115,7 @@ Public Class CompanyImportTests
             Assert.Equal(3, CInt(ProgramDb.Scalar("Select count(*) from WS_Assignments")))
             Assert.Equal({2, 2, 3}, {"Customers where CustomerName='Zeta'", "Sites where SiteName='Yard'", "Employees where Lastname='Dunn'"}.Select(Function(w) CInt(ProgramDb.Scalar("Select DID from WS_" & w))))
             Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("1 Assignments Not Added because they did not have Title/Name.: ") AndAlso s.Contains("Sweep Zeta Yard"))
+            Assert.DoesNotContain(Db.Boxes.Shown, Function(s) s.StartsWith("Import Problem"))
         End Using
     End Sub
 

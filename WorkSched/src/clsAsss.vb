@@ -349,13 +349,13 @@ Public Class clsAsss
                     ANew.PaidRef = CType(IIf(tmp.ToUpper = "Y", True, False), Boolean)
 
                 Case Is = 14
-                    ANew.HoursWorked = CType(IIf(tmp.Length > 0, CType(tmp, Double), 0.0), Double)
+                    If (tmp.Length > 0) Then ANew.HoursWorked = CType(tmp, Double) Else ANew.HoursWorked = 0.0
                 Case Is = 15
                     ' An empty value gives a fee of 0. A value that is not a number goes to the
                     ' prompt.
                     If (tmp.Length > 0) Then ANew.FlatRateFee = CType(tmp, Double) Else ANew.FlatRateFee = 0.0
                 Case Is = 16
-                    ANew.EmpHrlyRate = CType(IIf(tmp.Length > 0, CType(tmp, Double), 0.0), Double)
+                    If (tmp.Length > 0) Then ANew.EmpHrlyRate = CType(tmp, Double) Else ANew.EmpHrlyRate = 0.0
                 Case Is = 17
                     ' DID must be an integer, or the prompt is shown.
                     ANew.DID = CType(tmp, Integer)
