@@ -44,11 +44,13 @@ Public Class CompanyImportTests
             Src.Open()
             Seed(Src)
             Src.CloseDB()
-            ' The login dialog the import opens is filled and closed with OK.
+            ' The login dialog the import opens is filled and closed with OK, or cancelled once Cancel is set.
+            Dim Cancel As Boolean = False
             AddHandler Tm.Tick, Sub()
                                     Dim F = Application.OpenForms.OfType(Of formSSLogin).FirstOrDefault
                                     If F Is Nothing Then Return
                                     Tm.Stop()
+                                    If Cancel Then F.btnCancel.PerformClick() : Return
                                     F.txtServer.Text = "srv" : F.txtDatabase.Text = "Sched" : F.chkIntegratedSecurity.Checked = True
                                     F.btnOK.PerformClick()
                                 End Sub
@@ -59,6 +61,13 @@ Public Class CompanyImportTests
             Assert.Equal("NY", Dbo.ReadDb("State", ""))
             Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("Imported Completed: Database: srv Sched"))
             Assert.DoesNotContain(Db.Boxes.Shown, Function(s) s.StartsWith("Unexpected exception"))
+
+            ' A Yes to clearing, then a cancelled login, leaves the company as it was.
+            Cancel = True : Db.Boxes.Answer = "Yes"
+            Tm.Start()
+            ProgramDb.Raise(frmMain, "tsmiImportCompanySS_Click")
+            Assert.Contains(Db.Boxes.Shown, Function(s) s.StartsWith("Clear Database Company: "))
+            Assert.Equal({1, 2, 1, 1, 1, 1, 2, 1, 1}, Counts())
         End Using
     End Sub
 

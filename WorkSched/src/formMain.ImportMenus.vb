@@ -20,6 +20,7 @@ Partial Public Class formMain
             End If
             ' The item lists trigger the prompt only above one item, but any stored announcement
             ' triggers it. Answering No imports on top of the existing data.
+            Dim bClear As Boolean = False
             If nTot > 0 _
             Or XEmployees.oItems.Count > 1 _
             Or XTeams.oItems.Count > 1 _
@@ -28,16 +29,13 @@ Partial Public Class formMain
             Or XSites.oItems.Count > 1 _
             Or XJobs.oItems.Count > 1 _
             Or XAsss.oItems.Count > 1 Then
-                ' Clearing happens before a source is chosen, so cancelling the login or file
-                ' dialog afterwards leaves the company already cleared.
+                ' Clearing waits until the source company is chosen, so cancelling the login or
+                ' file dialog afterwards leaves the company as it was.
                 If MessageBox.Show("Clear the Company before the Import?", "Clear Database Company", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
-                    ClearCompany()
+                    bClear = True
                 End If
             End If
 
-            ' Set before any table is copied: teams get new IDs only when the current company
-            ' already holds more than one team item.
-            XTeams.bCreateNextDIDs = (XTeams.oItems.Count > 1)
             Dbo2 = New clsDbo
 
             If bSqlServer Then
@@ -63,6 +61,11 @@ Partial Public Class formMain
             End If
 
             If Not OpenDb2GetCmp_ID2() Then Exit Sub
+            If bClear Then ClearCompany()
+
+            ' Set before any table is copied: teams get new IDs only when the current company
+            ' already holds more than one team item.
+            XTeams.bCreateNextDIDs = (XTeams.oItems.Count > 1)
 
             ' Tables are copied in this order, and a False from any step ends the import. Tables
             ' already copied stay in place, and preferences, announcements and the ID reset are
