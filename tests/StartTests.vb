@@ -28,6 +28,8 @@ Public Class StartTests
         Pref.GmailPassword = "pa=ss"
         Pref.Write()
         Pref.GmailPassword = ""
+        ' The password is not kept in the file as plain text.
+        Dim Written As String = File.ReadAllText(Pref.PreferencesFile)
 
         Dim Emps As Integer = -1, Custs As Integer = -1, Rows As Integer = -1, Title As String = ""
         Using Boxes As New Ui("Yes"), Tm As New System.Windows.Forms.Timer With {.Interval = 200}
@@ -63,6 +65,7 @@ Public Class StartTests
         Assert.Equal(2, Rows)
         Assert.Contains("Start.mdb", Title)
         Assert.Equal("pa=ss", ReadPwd)
+        Assert.DoesNotContain("pa=ss", Written)
         Directory.Delete(Dir, True)
     End Sub
 End Class

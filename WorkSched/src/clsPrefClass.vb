@@ -163,7 +163,8 @@ Public Class clsPrefClass
         If RefExDir.Length > 0 Then sw.WriteLine(KeyWordsI(2) & RefExDir)
         If SiteExDir.Length > 0 Then sw.WriteLine(KeyWordsI(3) & SiteExDir)
         sw.WriteLine(KeyWordsI(4) & AssignersGmailAddr)
-        sw.WriteLine(KeyWordsI(5) & GmailPassword)
+        ' The password is written encrypted for the current user, not as plain text.
+        sw.WriteLine(KeyWordsI(5) & Convert.ToBase64String(Security.Cryptography.ProtectedData.Protect(Text.Encoding.UTF8.GetBytes(GmailPassword), Nothing, Security.Cryptography.DataProtectionScope.CurrentUser)))
         If DefDB.Length > 0 Then sw.WriteLine(KeyWordsI(6) & DefDB)
         If DBDir.Length > 0 Then sw.WriteLine(KeyWordsI(7) & DBDir)
         sw.WriteLine(KeyWordsI(8) & ExcelExt)
@@ -227,7 +228,12 @@ Public Class clsPrefClass
                     AssignersGmailAddr = Valu
 
                 Case KeyWordsI(5)
-                    GmailPassword = Valu
+                    ' A value that does not decrypt was written as plain text, and is taken as it is.
+                    Try
+                        GmailPassword = Text.Encoding.UTF8.GetString(Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(Valu), Nothing, Security.Cryptography.DataProtectionScope.CurrentUser))
+                    Catch
+                        GmailPassword = Valu
+                    End Try
 
                 Case KeyWordsI(6)  'DefDB
                     DefDB = Valu
