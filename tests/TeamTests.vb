@@ -180,9 +180,13 @@ Public Class TeamTests
                                     clsGlobals.frmTmem.Hide()
                                 End Sub
             Tm.Start()
+            ' The membership form is made afresh for the membership; the team form is left alone.
+            Dim OldTmem As Form = clsGlobals.frmTmem, OldTeam As Form = clsGlobals.frmTeam
             Dim Item As New clsTmem With {.ItemID = M}
             Item.Show(Item.ItemID)
             Tm.Dispose()
+            Assert.NotSame(OldTmem, clsGlobals.frmTmem)
+            Assert.Same(OldTeam, clsGlobals.frmTeam)
             Assert.Equal("Bravo", Shown)
             Assert.Equal(0, Num("Select count(*) from WS_TeamMems where Employee_ID=2"))
         End Using

@@ -183,8 +183,8 @@ Imports SW = System.Windows
                  "No Teams Exist", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return
         End If
-        If frmTeam IsNot Nothing Then frmTeam.Dispose()
-        frmTeam = New formTeamAddEdit
+        If frmTmem IsNot Nothing Then frmTmem.Dispose()
+        frmTmem = New formTeamAddEdit
         frmTmem.bLoaded = False : frmTmem.WindowState = FormWindowState.Normal : frmTmem.Setup() : frmTmem.bLoaded = True
         ' The All List grid passes the membership's ID: its team is the one to show.
         If ItemID > 0 AndAlso XTmems.oItems.Contains(ItemID) Then TeamID = CType(XTmems.oItems(ItemID), clsTmem).Team.ItemID
