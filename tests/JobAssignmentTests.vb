@@ -57,8 +57,11 @@ Public Class JobAssignmentTests
             F = JobForm(ID)
             F.lbEmpAssigned.Items.Remove("Brown, Bob")
             F.cmbStatus.Text = "Done"
+            ' Mon 22:00 to Thu 06:00 is 2 days 8 hours: 2*8 + 8 hours worked.
+            F.dtpJobStartDate.Value = #3/1/2027 10:00:00 PM# : F.dtpJobEndDate.Value = #3/4/2027 6:00:00 AM#
             F.cmdSave.PerformClick()
             Assert.Equal("Done", Scalar("Select Status from WS_Jobs"))
+            Assert.Equal("24", Scalar("Select HoursWorked from WS_Assignments where Employee_ID=1"))
             Assert.Equal("1", Scalar("Select count(*) from WS_Assignments where Employee_ID=1 and Job_ID=" & ID))
             Assert.Equal("0", Scalar("Select count(*) from WS_Assignments where Employee_ID=2"))
 
@@ -242,10 +245,15 @@ Public Class JobAssignmentTests
             Dim J As New clsJob With {.Site_ID = 1, .JobTitle = "Camp", .Status = "ToDo", .JobStartDate = Date.Today.AddDays(1).AddHours(9)}
             J.JobEndDate = J.JobStartDate.AddHours(49)
             J.AddtoDB(False, True)
+            ' A job ending earlier in the day than it starts: 2 days 8 hours count 2*8 + 8.
+            Dim N As New clsJob With {.Site_ID = 1, .JobTitle = "Night", .Status = "ToDo", .JobStartDate = Date.Today.AddDays(5).AddHours(22)}
+            N.JobEndDate = N.JobStartDate.AddHours(56)
+            N.AddtoDB(False, True)
             Reload()
             F.nudNumAssign.Value = 1
             ProgramDb.Raise(F, "btnCreateAssign_Click")
-            Assert.Equal("17", Scalar("Select HoursWorked from WS_Assignments"))
+            Assert.Equal("17", Scalar("Select HoursWorked from WS_Assignments where Job_ID=" & J.ItemID))
+            Assert.Equal("24", Scalar("Select HoursWorked from WS_Assignments where Job_ID=" & N.ItemID))
         End Using
     End Sub
 

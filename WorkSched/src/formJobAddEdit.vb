@@ -551,12 +551,11 @@ Public Class formJobAddEdit
                     If t.Days < 1 Then
                         A.HoursWorked = t.TotalHours
                     ElseIf bDateTimeChanged Then
-                        ' Multi-day jobs count 8 hours per whole day plus the whole-hour
-                        ' difference of the times of day. Example: Mon 09:00 to Wed 17:30 gives t
-                        ' = 2 days 8:30, so 2*8 + 8 = 24 (the 30 minutes are dropped). When the
-                        ' end time of day is earlier than the start time of day, the second term
-                        ' is negative: Mon 22:00 to Thu 06:00 gives 16 + (-16) = 0.
-                        A.HoursWorked = (t.Days * 8) + (dtJobEndDateTime.TimeOfDay - dtJobStartDateTime.TimeOfDay).Hours
+                        ' Multi-day jobs count 8 hours per whole day plus the whole hours left
+                        ' over. Example: Mon 09:00 to Wed 17:30 gives t = 2 days 8:30, so 2*8 + 8
+                        ' = 24 (the 30 minutes are dropped), and Mon 22:00 to Thu 06:00 gives t =
+                        ' 2 days 8:00, so 24 as well.
+                        A.HoursWorked = (t.Days * 8) + t.Hours
                     End If
                 End If
                 A.SavetoDB()
@@ -579,7 +578,7 @@ Public Class formJobAddEdit
                     If t.Days < 1 Then
                         A.HoursWorked = t.TotalHours
                     ElseIf bDateTimeChanged Then
-                        A.HoursWorked = (t.Days * 8) + (dtJobEndDateTime.TimeOfDay - dtJobStartDateTime.TimeOfDay).Hours
+                        A.HoursWorked = (t.Days * 8) + t.Hours
                     End If
                 End If
 

@@ -279,9 +279,9 @@ Public Class formSetAssignments
                 clsGlobals.A.Pos = clsGlobals.i
                 clsGlobals.A.G = clsGlobals.G
                 'set length as the Job dialog sets it (formJobAddEdit.SaveEmpsAssigned): under a day the total hours,
-                'a day or more 8 hours a whole day plus the whole-hour difference of the times of day.
+                'a day or more 8 hours a whole day plus the whole hours left over.
                 Dim t As TimeSpan = clsGlobals.G.JobEndDate - clsGlobals.G.JobStartDate
-                Dim hrs As Double = If(t.Days < 1, t.TotalHours, (t.Days * 8) + (clsGlobals.G.JobEndDate.TimeOfDay - clsGlobals.G.JobStartDate.TimeOfDay).Hours)
+                Dim hrs As Double = If(t.Days < 1, t.TotalHours, (t.Days * 8) + t.Hours)
                 clsGlobals.A.HoursWorked = hrs
                 clsGlobals.A.AddtoDB(True, True)
                 clsGlobals.G.Assignments.Add(clsGlobals.A.ID, clsGlobals.A)
