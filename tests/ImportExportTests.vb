@@ -178,6 +178,10 @@ Public Class ImportExportTests
             ProgramDb.Raise(clsGlobals.frmMain, "mnuFromText_Click")
             Assert.Equal({"Ames Blue Crew", "Cole Blue Crew", "Diaz Red Crew"}, clsGlobals.Dbo.GetTab("Select E.Lastname, T.TeamTitle from WS_Employees E inner join WS_Teams T on E.PrimaryTeam_ID=T.Team_ID order by E.Lastname", "T").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)))
             Assert.Equal({"1 Blue Crew", "2 Red Crew"}, clsGlobals.Dbo.GetTab("Select DID, TeamTitle from WS_Teams order by DID", "T").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)))
+            ' A fixed-width file whose last field is shorter than its header is read as far as it goes.
+            File.WriteAllLines(Db.Boxes.FileName, {"Firstname  Lastname", "Eve        Lin"})
+            ProgramDb.Raise(clsGlobals.frmMain, "mnuFromText_Click")
+            Assert.Equal(1, CInt(ProgramDb.Scalar("Select count(*) from WS_Employees where Firstname='Eve' and Lastname='Lin'")))
         End Using
     End Sub
 

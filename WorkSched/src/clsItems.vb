@@ -510,10 +510,12 @@ Public MustInherit Class clsItems
             If SRLine = Nothing Then Return False
             If ISplitType = 1 Then
                 SRLineNew = ""
+                ' A data line shorter than the header line is padded to its length, so a short
+                ' last field is read as far as it goes.
+                SRLine = SRLine.PadRight(ImpSrcColStartPos(NCol + 1))
                 For i As Integer = 1 To NCol
                     ' Commas are removed from each slice so they cannot create extra fields after
-                    ' the rejoin. Each data line must reach the header line's length, or Substring
-                    ' throws and the import stops in Import's catch.
+                    ' the rejoin.
                     SRLineNew += SRLine.Substring(ImpSrcColStartPos(i), ImpSrcColLen(i)).Replace(",", "").Trim +
                                    CType(IIf(i < NCol, ",", ""), String)
                 Next
