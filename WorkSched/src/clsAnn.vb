@@ -70,9 +70,10 @@ Public Class clsAnn
         ItemID = Rw("Ann_ID")
         ' Resetting first means a null column leaves an empty value rather than one from the
         ' previously read row.
-        DID = 0 : ItemText = "" : Name = ""
+        DID = 0 : ItemText = "" : Name = "" : Ann_Message = "" : Ann_Date = ""
         If Not IsDBNull(Rw("DID")) Then DID = Rw("DID")
-        If Not IsDBNull(Rw("ItemText")) Then ItemText = Rw("ItemText")
+        If Not IsDBNull(Rw("ItemText")) Then ItemText = Rw("ItemText") : Ann_Message = ItemText : Name = ItemText
+        If Not IsDBNull(Rw("Ann_Date")) Then Ann_Date = Rw("Ann_Date").ToString
     End Sub
 
     Public Overrides Sub Show(ByVal IAnnNum As Integer)
