@@ -145,13 +145,13 @@ Public Class clsBox                           ' A BOX in the calendar -> a DayTi
 
     Public Sub SetPercentOffLeftRightTopBottomFromAbsLeftRightTopBottom(ContainerBox As clsBox)
 
-        ' ITop and ILeft are divided as they are, without the container's ITop and ILeft taken
-        ' off. For example, height 200, ITop 20 and IHeight 160 give PerOffTop 0.1 and
-        ' PerOffBottom 0.1.
-        If (ContainerBox.IHeight > 0) Then PerOffTop = CType(ITop, Double) / CType(ContainerBox.IHeight, Double)
-        If (ContainerBox.IWid > 0) Then PerOffLeft = CType(ILeft, Double) / CType(ContainerBox.IWid, Double)
-        If (ContainerBox.IHeight > 0) Then PerOffBottom = 1 - CType(IBottom, Double) / CType(ContainerBox.IHeight, Double)
-        If (ContainerBox.IWid > 0) Then PerOffRight = 1 - CType(IRight, Double) / CType(ContainerBox.IWid, Double)
+        ' Offsets are measured from the container's own ITop and ILeft, as the absolute setter above
+        ' adds them back. For example, a container at ITop 100 with height 200, and ITop 120 with
+        ' IHeight 160, give PerOffTop 0.1 and PerOffBottom 0.1.
+        If (ContainerBox.IHeight > 0) Then PerOffTop = CType(ITop - ContainerBox.ITop, Double) / CType(ContainerBox.IHeight, Double)
+        If (ContainerBox.IWid > 0) Then PerOffLeft = CType(ILeft - ContainerBox.ILeft, Double) / CType(ContainerBox.IWid, Double)
+        If (ContainerBox.IHeight > 0) Then PerOffBottom = 1 - CType(IBottom - ContainerBox.ITop, Double) / CType(ContainerBox.IHeight, Double)
+        If (ContainerBox.IWid > 0) Then PerOffRight = 1 - CType(IRight - ContainerBox.ILeft, Double) / CType(ContainerBox.IWid, Double)
 
     End Sub
 
